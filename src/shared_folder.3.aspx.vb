@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Imports Telerik.Web.UI
 Imports System.Data
 Imports System.Web
@@ -276,16 +276,16 @@ Partial Public Class passwords_shared_folder
                     Dim strPWID As String = ""
                     Dim Audit2 As String = ""
                     Dim PasswordListLevel As Integer = 0
-                    Dim cn As New OleDbConnection("Provider=SQLNCLI11;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
-                    Dim cmd As New OleDbCommand(Audit2, cn)
-                    Dim dr As OleDbDataReader
+                    Dim cn As New OdbcConnection("Driver=FreeTDS;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
+                    Dim cmd As New OdbcCommand(Audit2, cn)
+                    Dim dr As OdbcDataReader
                     cn.Open()
 
                     Audit2 = "SELECT Passwords.PasswordID, Passwords.Title, PasswordLists.PasswordList, Passwords.PasswordListID, Passwords.UserName, Passwords.Description "
                     Audit2 += "FROM [Passwords] "
                     Audit2 += "INNER JOIN [PasswordLists] ON PasswordLists.PasswordListID = Passwords.PasswordListID "
                     Audit2 += "WHERE (Passwords.LinkID = ?)"
-                    cmd = New OleDbCommand(Audit2, cn)
+                    cmd = New OdbcCommand(Audit2, cn)
                     cmd.Parameters.AddWithValue("LinkID", MenuItemArray(5).ToString)
                     dr = cmd.ExecuteReader()
                     If dr.HasRows = True Then

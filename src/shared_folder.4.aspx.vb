@@ -359,11 +359,11 @@ Partial Class passwords_shared_folder
     Public Shared Function DetermineAllPasswordListIDValues() As String
 
         Dim PasswordListID As String = ""
-        Dim cmd As OleDb.OleDbCommand
+        Dim cmd As Odbc.OdbcCommand
         Dim sb As String = ""
 
         Try
-            Dim conn As New OleDb.OleDbConnection("Provider=SQLNCLI11;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
+            Dim conn As New Odbc.OdbcConnection("Driver=FreeTDS;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
             conn.Open()
 
             sb = ";WITH cteTreeViewState(PasswordListID, ParentListID) AS " & _
@@ -387,14 +387,14 @@ Partial Class passwords_shared_folder
                          "WHERE (PasswordLists.Folder = 0) AND ((PasswordListsACL.UserID = ?) OR (SecurityGroupsMembership.UserID = ?)) " & _
                          "OPTION (MAXRECURSION 0);"
 
-            cmd = New OleDb.OleDbCommand(sb, conn)
+            cmd = New Odbc.OdbcCommand(sb, conn)
             cmd.CommandTimeout = 0
 
             cmd.Parameters.AddWithValue("@PasswordListID", HttpContext.Current.Session("PasswordListID"))
             cmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
             cmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
 
-            Dim Reader As OleDb.OleDbDataReader = cmd.ExecuteReader()
+            Dim Reader As Odbc.OdbcDataReader = cmd.ExecuteReader()
 
             Dim passwordLists As New List(Of Passwordstate.PasswordListPath)
 

@@ -39,7 +39,7 @@ Partial Public Class passwords_shared_folder
                 Response.Redirect("/passwords/shared/viewpendingaccessrequests.aspx")
             End If
 
-            PasswordListsToSearch = PasswordList.DetermineAllPasswordListIDValues()
+            PasswordListsToSearch = DetermineAllPasswordListIDValues()
 
             ' On this page the ID held in PasswordListID is a folder ID, so it is copied across
             ' for the folder screens.
@@ -149,7 +149,7 @@ Partial Public Class passwords_shared_folder
             End If
 
             ' This field does not survive between requests, so it is rebuilt on each postback.
-            PasswordListsToSearch = PasswordList.DetermineAllPasswordListIDValues()
+            PasswordListsToSearch = DetermineAllPasswordListIDValues()
 
         End If
 
