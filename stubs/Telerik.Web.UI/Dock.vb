@@ -1,0 +1,80 @@
+' Stand-in for Telerik UI for ASP.NET AJAX (Telerik.Web.UI): RadDock, RadDockZone and RadDockLayout.
+' Written from the page's own calls; plain divs, no dragging or docking commands.
+Imports System.Web
+Imports System.Web.UI
+Imports System.Web.UI.WebControls
+
+Namespace Telerik.Web.UI.Dock
+    Public Enum DefaultCommands
+        None
+    End Enum
+End Namespace
+
+Namespace Telerik.Web.UI
+
+    Public Enum DockMode
+        Docked
+    End Enum
+
+    Public Enum DockHandle
+        None
+    End Enum
+
+    Public Enum RenderMode
+        Native
+    End Enum
+
+    ''' <summary>A title bar over its content.</summary>
+    Public Class RadDock
+        Inherits WebControl
+
+        Private _contentTemplate As ITemplate
+
+        Public Sub New()
+            MyBase.New(HtmlTextWriterTag.Div)
+        End Sub
+
+        ''' <summary>
+        ''' Instantiated as soon as it is set: a handler on one grid's Init reaches a grid in a later dock, so every
+        ''' dock's content has to exist when the page's control tree is built.
+        ''' </summary>
+        Public Property ContentTemplate As ITemplate
+            Get
+                Return _contentTemplate
+            End Get
+            Set(value As ITemplate)
+                _contentTemplate = value
+                value.InstantiateIn(Me)
+            End Set
+        End Property
+
+        Public Property Title As String
+        Public Property DockMode As DockMode
+        Public Property DockHandle As DockHandle
+        Public Property DefaultCommands As Telerik.Web.UI.Dock.DefaultCommands
+        Public Property AllowedZones As String()
+
+        Protected Overrides Sub RenderContents(w As HtmlTextWriter)
+            w.Write("<div class=""rdTitleBar""><em>" & HttpUtility.HtmlEncode(Title) & "</em></div><div class=""rdContent"">")
+            RenderChildren(w)
+            w.Write("</div>")
+        End Sub
+    End Class
+
+    ''' <summary>A div of its docks.</summary>
+    Public Class RadDockZone
+        Inherits WebControl
+        Public Sub New()
+            MyBase.New(HtmlTextWriterTag.Div)
+        End Sub
+        Public Property Orientation As Orientation
+    End Class
+
+    ''' <summary>Renders its children.</summary>
+    Public Class RadDockLayout
+        Inherits Control
+        Public Property Skin As String
+        Public Property RenderingMode As RenderMode
+    End Class
+
+End Namespace
