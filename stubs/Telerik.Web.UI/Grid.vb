@@ -3,8 +3,10 @@
 '
 ' - Binding: NeedDataSource, then DataSource (DataTable, DataView or any IEnumerable) filtered by
 '   MasterTableView.FilterExpression (DataView.RowFilter), sorted by SortExpressions, paged by
-'   AllowPaging/PageSize/CurrentPageIndex. One GridDataItem per row: ID "r<index>", so controls in a row have
-'   ClientIDs such as "SearchPasswordsGrid_r0_SearchPasswordsRadMenu". Each item is data-bound, then ItemDataBound.
+'   AllowPaging/PageSize/CurrentPageIndex. One GridDataItem per row, ID "r<index>" (the grid is a naming container,
+'   so a control in a row has a UniqueID such as "SearchPasswordsGrid$r0$SearchPasswordsRadMenu"). Each item is
+'   data-bound, then ItemDataBound is raised. A command (CommandName/CommandArgument) from a control in a row
+'   bubbles up as ItemCommand.
 ' - The grid binds in Load on a postback (before postback events, so the controls in rows exist and get their
 '   events) and in PreRender when nothing bound it yet. Rebind() binds again.
 ' - Pager links post back as __doPostBack('<grid UniqueID>', 'Page$<zero-based page>').
@@ -155,12 +157,11 @@ Namespace Telerik.Web.UI
                 count = Math.Min(PageSize, rows.Count - first)
             End If
 
-            ' Rows are rebuilt from data on every bind; state saved for the previous rows must not leak into them.
-            ClearChildViewState()
             Controls.Clear()
             MasterTableView.DataKeyValues.List.Clear()
             For i = 0 To count - 1
-                Dim item As New GridDataItem(MasterTableView, i, rows(first + i)) With {.ID = "r" & i}
+                ' Rows are rebuilt from data on every request, so they keep no view state of their own.
+                Dim item As New GridDataItem(MasterTableView, i, rows(first + i)) With {.ID = "r" & i, .EnableViewState = False}
                 Controls.Add(item)
                 Dim keys As New Hashtable
                 For Each key In If(MasterTableView.DataKeyNames, New String() {})
@@ -177,7 +178,7 @@ Namespace Telerik.Web.UI
                 RaiseEvent ItemDataBound(Me, New GridItemEventArgs(item))
             Next
             If count = 0 AndAlso MasterTableView.NoRecordsTemplate IsNot Nothing Then
-                Dim noRecords As New Control With {.ID = "NoRecords"}
+                Dim noRecords As New Control With {.ID = "NoRecords", .EnableViewState = False}
                 Controls.Add(noRecords)
                 MasterTableView.NoRecordsTemplate.InstantiateIn(noRecords)
             End If

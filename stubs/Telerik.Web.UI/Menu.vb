@@ -182,7 +182,7 @@ Namespace Telerik.Web.UI
     ''' </summary>
     Friend Module ClientEvent
         Private Const Script As String = "function radStandInEvent(h,s,t,v){var c=false,i={get_text:function(){return t},get_value:function(){return v}}," &
-            "a={get_item:function(){return i},set_cancel:function(x){c=x},get_cancel:function(){return c}};return !(h&&window[h](s,a)===false)&&!c;}"
+            "a={get_item:function(){return i},set_cancel:function(x){c=x},get_cancel:function(){return c}};return !(h&&window[h](s,a)===false)&&!c;}" & vbLf
 
         Sub Register(page As Page)
             page.ClientScript.RegisterClientScriptBlock(GetType(ClientEvent), "radStandInEvent", Script, True)
