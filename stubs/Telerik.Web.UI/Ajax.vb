@@ -35,7 +35,7 @@ Namespace Telerik.Web.UI
             Page.ClientScript.GetPostBackEventReference(Me, "")
         End Sub
 
-        Public Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
+        Private Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
             RaiseEvent AjaxRequest(Me, New AjaxRequestEventArgs())
         End Sub
 

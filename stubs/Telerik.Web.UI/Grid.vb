@@ -191,7 +191,7 @@ Namespace Telerik.Web.UI
             Return True
         End Function
 
-        Public Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
+        Private Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
             If eventArgument.StartsWith("Page$") Then
                 CurrentPageIndex = CInt(eventArgument.Substring(5))
                 Bind()

@@ -91,14 +91,14 @@ Namespace Telerik.Web.UI
             Next
         End Sub
 
-        Public Function LoadPostData(postDataKey As String, postCollection As NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData
+        Private Function LoadPostData(postDataKey As String, postCollection As NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData
             Dim index = Items.List.FindIndex(Function(i) i.OptionValue = postCollection(postDataKey))
             If index < 0 OrElse index = SelectedIndex Then Return False
             SelectedIndex = index
             Return True
         End Function
 
-        Public Sub RaisePostDataChangedEvent() Implements IPostBackDataHandler.RaisePostDataChangedEvent
+        Private Sub RaisePostDataChangedEvent() Implements IPostBackDataHandler.RaisePostDataChangedEvent
             RaiseEvent SelectedIndexChanged(Me, New RadComboBoxSelectedIndexChangedEventArgs())
         End Sub
     End Class

@@ -78,7 +78,7 @@ Namespace Telerik.Web.UI
             Page.ClientScript.GetPostBackEventReference(Me, "")
         End Sub
 
-        Public Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
+        Private Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
             Dim items = Me.Items
             Dim item As RadMenuItem = Nothing
             For Each index In eventArgument.Split(":"c)
