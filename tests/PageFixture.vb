@@ -4,9 +4,12 @@ Imports System.Net.Sockets
 Imports System.Net.Http
 Imports Microsoft.Data.Sqlite
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the program the way the README does (start.sh) on a fresh database file and free loopback
-''' ports, once for all tests, and stops it afterwards.
+''' ports, once for each test class, and stops it afterwards. The classes run one after another, since
+''' the SQL Server port is the one in site/web.config.
 ''' </summary>
 Public Class PageFixture
     Implements IDisposable
@@ -72,7 +75,3 @@ Public Class PageFixture
     End Sub
 End Class
 
-<CollectionDefinition("page")>
-Public Class PageCollection
-    Implements ICollectionFixture(Of PageFixture)
-End Class

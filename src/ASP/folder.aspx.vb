@@ -73,6 +73,12 @@ Partial Public Class passwords_shared_folder_aspx
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's System.Web has the ValidateRequestMode enum but not the Control property that
+    ''' FrameworkInitialize sets; site/web.config turns request validation off for the site instead.
+    ''' </summary>
+    Private Shadows Property ValidateRequestMode As ValidateRequestMode
+
     Private Sub __PageInspector_EndRenderTracing(ByVal ParamArray parameters As Object())
         If __PageInspector_EndRenderTracingMethod IsNot Nothing Then
             __PageInspector_EndRenderTracingMethod.Invoke(Nothing, parameters)
