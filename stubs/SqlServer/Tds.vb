@@ -1,0 +1,337 @@
+' Stand-in for SQL Server: one client connection speaking TDS 7.x, as Mono's System.Data.SqlClient and
+' FreeTDS use it: PRELOGIN (no encryption), LOGIN7 (any login), SQL batches, RPC sp_executesql and attention.
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports Microsoft.Data.Sqlite
+
+Public Class TdsSession
+
+    ''' <summary>SQL_Latin1_General_CP1_CI_AS</summary>
+    Shared ReadOnly Collation As Byte() = {&H9, &H4, &HD0, 0, &H34}
+    ReadOnly client As TcpClient, stream As NetworkStream, db As SqliteConnection
+    ReadOnly response As New MemoryStream, w As New BinaryWriter(response)
+    Dim version As UInteger = &H74000004UI, packetSize As Integer = 4096
+
+    Public Sub New(client As TcpClient, db As SqliteConnection)
+        Me.client = client
+        Me.db = db
+        stream = client.GetStream()
+    End Sub
+
+    ReadOnly Property Tds72 As Boolean
+        Get
+            Return version >= &H72000000UI
+        End Get
+    End Property
+
+    Public Sub Run()
+        Try
+            Do
+                Dim type As Byte, data = Receive(type)
+                If data Is Nothing Then Exit Do
+                Try
+                    Select Case type
+                        Case &H12 : PreLogin()
+                        Case &H10 : Login(data)
+                        Case 1 : Results(Encoding.Unicode.GetString(data, Headers(data), data.Length - Headers(data)), Nothing, False)
+                        Case 3 : Rpc(data)
+                        Case 6 : Done(&HFD, &H20, 0, 0) ' attention: the request is already answered
+                    End Select
+                Catch ex As Exception When Not TypeOf ex Is IOException
+                    response.SetLength(0)
+                    ErrorToken(ex.Message)
+                    Done(&HFD, 2, 0, 0)
+                End Try
+                Send()
+            Loop
+        Catch ex As IOException
+        Finally
+            client.Dispose()
+            db.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>One message from the client (its packets joined); Nothing when the client has gone.</summary>
+    Function Receive(ByRef type As Byte) As Byte()
+        Dim message As New MemoryStream, header(7) As Byte
+        Try
+            Do
+                stream.ReadExactly(header)
+                type = header(0)
+                Dim body(header(2) * 256 + header(3) - 9) As Byte
+                stream.ReadExactly(body)
+                message.Write(body)
+            Loop Until (header(1) And 1) = 1
+        Catch ex As EndOfStreamException
+            Return Nothing
+        End Try
+        Return message.ToArray
+    End Function
+
+    ''' <summary>Sends the tokens written so far as one message of tabular-result packets.</summary>
+    Sub Send()
+        Dim data = response.ToArray, offset = 0, id = 1
+        response.SetLength(0)
+        Do
+            Dim size = Math.Min(packetSize - 8, data.Length - offset)
+            Dim packet(size + 7) As Byte
+            packet(0) = 4
+            packet(1) = If(offset + size = data.Length, 1, 0)
+            packet(2) = (size + 8) >> 8
+            packet(3) = (size + 8) And 255
+            packet(6) = id And 255
+            Buffer.BlockCopy(data, offset, packet, 8, size)
+            stream.Write(packet)
+            offset += size
+            id += 1
+        Loop Until offset = data.Length
+    End Sub
+
+    ''' <summary>TDS 7.2+ requests start with ALL_HEADERS; this is its length.</summary>
+    Function Headers(data As Byte()) As Integer
+        Return If(Tds72, BitConverter.ToInt32(data, 0), 0)
+    End Function
+
+    Sub PreLogin()
+        ' VERSION, ENCRYPTION = ENCRYPT_NOT_SUP, INSTOPT, MARS off
+        w.Write(New Byte() {0, 0, 21, 0, 6, 1, 0, 27, 0, 1, 2, 0, 28, 0, 1, 4, 0, 29, 0, 1, &HFF, 16, 0, 3, &HE8, 0, 0, 2, 0, 0})
+    End Sub
+
+    Sub Login(data As Byte())
+        version = BitConverter.ToUInt32(data, 4)
+        Dim size = BitConverter.ToInt32(data, 8)
+        If size >= 512 AndAlso size <= 32767 Then packetSize = size
+        Dim database = Encoding.Unicode.GetString(data, BitConverter.ToUInt16(data, 68), 2 * BitConverter.ToUInt16(data, 70))
+        EnvChange(1, BVarChar(database), BVarChar("master"))
+        EnvChange(7, New Byte() {5}.Concat(Collation).ToArray, {0})
+        EnvChange(4, BVarChar(packetSize.ToString), BVarChar("4096"))
+        Dim name = BVarChar("Microsoft SQL Server"), tdsVersion = BitConverter.GetBytes(version)
+        Array.Reverse(tdsVersion)
+        w.Write(CByte(&HAD))
+        w.Write(CUShort(1 + 4 + name.Length + 4))
+        w.Write(CByte(1))
+        w.Write(tdsVersion)
+        w.Write(name)
+        w.Write(New Byte() {16, 0, 3, &HE8})
+        Done(&HFD, 0, 0, 0)
+    End Sub
+
+    Sub EnvChange(type As Byte, newValue As Byte(), oldValue As Byte())
+        w.Write(CByte(&HE3))
+        w.Write(CUShort(1 + newValue.Length + oldValue.Length))
+        w.Write(type)
+        w.Write(newValue)
+        w.Write(oldValue)
+    End Sub
+
+    Shared Function BVarChar(text As String) As Byte()
+        Return {CByte(text.Length)}.Concat(Encoding.Unicode.GetBytes(text)).ToArray
+    End Function
+
+    Sub Done(token As Byte, status As Integer, command As Integer, count As Long)
+        w.Write(token)
+        w.Write(CUShort(status))
+        w.Write(CUShort(command))
+        If Tds72 Then w.Write(count) Else w.Write(CInt(count))
+    End Sub
+
+    Sub ErrorToken(message As String)
+        message = Left(message, 2000)
+        Dim server = BVarChar("SqlServer"), proc = BVarChar("")
+        w.Write(CByte(&HAA))
+        w.Write(CUShort(4 + 1 + 1 + 2 + 2 * message.Length + server.Length + proc.Length + If(Tds72, 4, 2)))
+        w.Write(50000)
+        w.Write(CByte(1))
+        w.Write(CByte(16))
+        w.Write(CUShort(message.Length))
+        w.Write(Encoding.Unicode.GetBytes(message))
+        w.Write(server)
+        w.Write(proc)
+        If Tds72 Then w.Write(1) Else w.Write(CShort(1))
+    End Sub
+
+    ''' <summary>Runs a batch and writes its results: per statement a result set and DONE (DONEINPROC in an RPC).</summary>
+    Sub Results(sql As String, parameters As Dictionary(Of String, Object), rpc As Boolean)
+        Dim pending As StatementResult = Nothing, failed = False
+        Dim statementDone = Sub(more As Boolean) Done(If(rpc, &HFF, &HFD), If(more, 1, 0) Or If(pending.Count >= 0, &H10, 0), pending.Command, Math.Max(pending.Count, 0))
+        Try
+            For Each result In TSql.Execute(db, sql, parameters)
+                If pending IsNot Nothing Then statementDone(True)
+                If result.Names IsNot Nothing Then ResultSet(result)
+                pending = result
+            Next
+        Catch ex As Exception
+            If pending IsNot Nothing Then statementDone(True)
+            pending = Nothing
+            ErrorToken(ex.Message)
+            failed = True
+        End Try
+        If rpc Then
+            If pending IsNot Nothing Then statementDone(True)
+            w.Write(CByte(&H79))
+            w.Write(0)
+            Done(&HFE, If(failed, 2, 0), &HE0, 0)
+        ElseIf pending IsNot Nothing Then
+            statementDone(False)
+        Else
+            Done(&HFD, If(failed, 2, 0), 0, 0)
+        End If
+    End Sub
+
+    Sub ResultSet(result As StatementResult)
+        Dim plp(result.Names.Length - 1) As Boolean
+        w.Write(CByte(&H81))
+        w.Write(CUShort(result.Names.Length))
+        For i = 0 To result.Names.Length - 1
+            If Tds72 Then w.Write(0) Else w.Write(CShort(0))
+            w.Write(CUShort(1)) ' nullable
+            Select Case result.Types(i)
+                Case "int" : w.Write(New Byte() {&H26, 4})
+                Case "bigint" : w.Write(New Byte() {&H26, 8})
+                Case "bit" : w.Write(New Byte() {&H68, 1})
+                Case "float" : w.Write(New Byte() {&H6D, 8})
+                Case "datetime" : w.Write(New Byte() {&H6F, 8})
+                Case Else
+                    Dim column = i, text = result.Types(i) = "nvarchar"
+                    plp(i) = result.Rows.Any(Function(r) r(column) IsNot Nothing AndAlso If(text, 2 * r(column).Length, r(column).Length) > 8000)
+                    w.Write(CByte(If(text, &HE7, &HA5)))
+                    w.Write(CUShort(If(plp(i), &HFFFF, 8000)))
+                    If text Then w.Write(Collation)
+            End Select
+            w.Write(BVarChar(result.Names(i)))
+        Next
+        For Each row In result.Rows
+            w.Write(CByte(&HD1))
+            For i = 0 To row.Length - 1
+                Dim value = row(i)
+                Select Case result.Types(i)
+                    Case "int", "bigint", "bit", "float", "datetime"
+                        If value Is Nothing Then
+                            w.Write(CByte(0))
+                        ElseIf TypeOf value Is Integer Then
+                            w.Write(CByte(4)) : w.Write(CInt(value))
+                        ElseIf TypeOf value Is Long Then
+                            w.Write(CByte(8)) : w.Write(CLng(value))
+                        ElseIf TypeOf value Is Boolean Then
+                            w.Write(CByte(1)) : w.Write(CByte(If(value, 1, 0)))
+                        ElseIf TypeOf value Is Double Then
+                            w.Write(CByte(8)) : w.Write(CDbl(value))
+                        Else
+                            Dim d = CDate(value)
+                            w.Write(CByte(8))
+                            w.Write(CInt((d.Date - New Date(1900, 1, 1)).TotalDays))
+                            w.Write(CUInt(Math.Min(Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3), 25919999)))
+                        End If
+                    Case Else
+                        Dim bytes As Byte() = If(value Is Nothing, Nothing, If(TypeOf value Is String, Encoding.Unicode.GetBytes(CStr(value)), value))
+                        If Not plp(i) Then
+                            w.Write(CUShort(If(bytes Is Nothing, &HFFFF, bytes.Length)))
+                            If bytes IsNot Nothing Then w.Write(bytes)
+                        ElseIf bytes Is Nothing Then
+                            w.Write(ULong.MaxValue)
+                        Else
+                            w.Write(CLng(bytes.Length))
+                            If bytes.Length > 0 Then w.Write(bytes.Length) : w.Write(bytes)
+                            w.Write(0)
+                        End If
+                End Select
+            Next
+        Next
+    End Sub
+
+    ''' <summary>An RPC: sp_executesql with its statement, declarations and named parameters.</summary>
+    Sub Rpc(data As Byte())
+        Dim pos = Headers(data), nameLength = BitConverter.ToUInt16(data, pos), proc As String
+        If nameLength = &HFFFF Then
+            proc = BitConverter.ToUInt16(data, pos + 2).ToString
+            pos += 4
+        Else
+            proc = Encoding.Unicode.GetString(data, pos + 2, 2 * nameLength)
+            pos += 2 + 2 * nameLength
+        End If
+        pos += 2 ' option flags
+        Dim names As New List(Of String), values As New List(Of Object)
+        While pos < data.Length AndAlso data(pos) <> &H80 AndAlso data(pos) <> &HFF
+            names.Add(Encoding.Unicode.GetString(data, pos + 1, 2 * data(pos)))
+            pos += 2 + 2 * data(pos) ' name, status flags
+            values.Add(Value(data, pos))
+        End While
+        If proc <> "10" AndAlso Not proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) Then
+            Throw New NotSupportedException("Could not find stored procedure '" & proc & "'.")
+        End If
+        ' FreeTDS sends the values unnamed, in the order of the declarations (@P1 NVARCHAR(4000), ...).
+        Dim declared = If(values.Count > 1, Regex.Matches(CStr(values(1)), "@\w+").Select(Function(m) m.Value).ToList, New List(Of String))
+        Dim parameters As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For i = 2 To values.Count - 1
+            parameters(If(names(i) = "", declared(i - 2), names(i))) = values(i)
+        Next
+        Results(values(0), parameters, True)
+    End Sub
+
+    ''' <summary>Reads one RPC parameter value (TYPE_INFO, then the value) as a .NET value; Nothing for NULL.</summary>
+    Function Value(data As Byte(), ByRef pos As Integer) As Object
+        Dim type = data(pos)
+        pos += 1
+        Select Case type
+            Case &H26, &H68, &H6D, &H6F ' INTN, BITN, FLTN, DATETIMN
+                Dim length = data(pos + 1), at = pos + 2
+                pos += 2 + length
+                If length = 0 Then Return Nothing
+                Select Case type
+                    Case &H68 : Return data(at) <> 0
+                    Case &H6D : Return If(length = 4, CDbl(BitConverter.ToSingle(data, at)), BitConverter.ToDouble(data, at))
+                    Case &H6F : Return New Date(1900, 1, 1).AddDays(BitConverter.ToInt32(data, at)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(data, at + 4) / 0.3))
+                End Select
+                Select Case length
+                    Case 1 : Return CInt(data(at))
+                    Case 2 : Return CInt(BitConverter.ToInt16(data, at))
+                    Case 4 : Return BitConverter.ToInt32(data, at)
+                    Case Else : Return BitConverter.ToInt64(data, at)
+                End Select
+            Case &HE7, &HEF, &HA7, &HAF, &HA5, &HAD ' NVARCHAR, NCHAR, VARCHAR, CHAR, VARBINARY, BINARY
+                Dim max = BitConverter.ToUInt16(data, pos), bytes As Byte() = Nothing
+                pos += If(type = &HA5 OrElse type = &HAD, 2, 7)
+                If max = &HFFFF Then
+                    Dim total = BitConverter.ToUInt64(data, pos)
+                    pos += 8
+                    If total <> ULong.MaxValue Then
+                        Dim chunks As New MemoryStream
+                        Do
+                            Dim chunk = BitConverter.ToInt32(data, pos)
+                            chunks.Write(data, pos + 4, chunk)
+                            pos += 4 + chunk
+                            If chunk = 0 Then Exit Do
+                        Loop
+                        bytes = chunks.ToArray
+                    End If
+                Else
+                    Dim length = BitConverter.ToUInt16(data, pos)
+                    pos += 2
+                    If length <> &HFFFF Then bytes = data.AsSpan(pos, length).ToArray : pos += length
+                End If
+                If bytes Is Nothing OrElse type = &HA5 OrElse type = &HAD Then Return bytes
+                Return If(type = &HE7 OrElse type = &HEF, Encoding.Unicode, Encoding.Latin1).GetString(bytes)
+            Case &H2A ' DATETIME2N: time in 10^-scale seconds, then days since 0001-01-01
+                Dim scale = data(pos), length = data(pos + 1), at = pos + 2
+                pos += 2 + length
+                If length = 0 Then Return Nothing
+                Dim time = 0L
+                For i = length - 4 To 0 Step -1
+                    time = time * 256 + data(at + i)
+                Next
+                Dim days = data(at + length - 3) + data(at + length - 2) * 256 + data(at + length - 1) * 65536
+                Return New Date(TimeSpan.TicksPerDay * days + time * 10 ^ (7 - scale))
+            Case &H63, &H23, &H22 ' NTEXT, TEXT, IMAGE
+                pos += If(type = &H22, 4, 9)
+                Dim length = BitConverter.ToInt32(data, pos), bytes = If(length < 0, Nothing, data.AsSpan(pos + 4, length).ToArray)
+                pos += 4 + Math.Max(length, 0)
+                If bytes Is Nothing OrElse type = &H22 Then Return bytes
+                Return If(type = &H63, Encoding.Unicode, Encoding.Latin1).GetString(bytes)
+            Case Else
+                Throw New NotSupportedException("Parameter type 0x" & type.ToString("X2") & " is not supported.")
+        End Select
+    End Function
+
+End Class
