@@ -45,6 +45,7 @@ Public Module TSql
                 For Each name In Regex.Matches(sql, "@\w+").Select(Function(m) m.Value).Distinct()
                     If parameters IsNot Nothing AndAlso parameters.ContainsKey(name) Then cmd.Parameters.AddWithValue(name, ToSqlite(parameters(name)))
                 Next
+                Dim command = Regex.Match(Commands, "(?<=^|,)" & verb & ":(\d+)")
                 Using reader = cmd.ExecuteReader()
                     If reader.FieldCount > 0 Then
                         result.Names = Enumerable.Range(0, reader.FieldCount).Select(Function(i) reader.GetName(i)).ToArray
@@ -61,10 +62,9 @@ Public Module TSql
                             Next
                         Next
                         result.Count = result.Rows.Count
-                    ElseIf Commands.Contains(verb & ":") Then
+                    ElseIf command.Success Then
                         result.Count = reader.RecordsAffected
                     End If
-                    Dim command = Regex.Match(Commands, verb & ":(\d+)")
                     result.Command = If(result.Names IsNot Nothing, 193, If(command.Success, CInt(command.Groups(1).Value), 0))
                 End Using
             End Using
@@ -153,10 +153,10 @@ Public Module TSql
         s = Regex.Replace(s, "\(\s*MAX\s*\)", "", IgnoreCase)
         s = Regex.Replace(s, "\b(BIG)?INT\s+IDENTITY\s*(\(\s*\d+\s*,\s*\d+\s*\))?", "INTEGER", IgnoreCase)
         s = Regex.Replace(s, "\bISNULL\s*\(", "ifnull(", IgnoreCase)
-        s = Regex.Replace(s, "\bLEN\s*\(", "length(", IgnoreCase)
         s = Regex.Replace(s, "\bGETDATE\s*\(\s*\)", "(strftime('%Y-%m-%d %H:%M:%f','now','localtime'))", IgnoreCase)
         s = Regex.Replace(s, "\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", IgnoreCase)
         s = Regex.Replace(s, "(?<=\x02\s*)\+|\+(?=\s*\x01)", "||")
+        s = RewriteCalls(s, "LEN", Function(a) $"length(rtrim({a(0)}, ' '))")
         s = RewriteCalls(s, "CONVERT", Function(a) $"CAST({a(1)} AS {a(0)})")
         s = RewriteCalls(s, "DATEADD", Function(a) $"strftime('%Y-%m-%d %H:%M:%f', {a(2)}, ({a(1)}) || ' {a(0).ToLowerInvariant}s')")
         s = Top(s)
