@@ -200,7 +200,7 @@ Public Class TdsSession
                     w.Write(CUShort(If(plp(i), &HFFFF, 8000)))
                     If text Then w.Write(Collation)
             End Select
-            w.Write(BVarChar(result.Names(i)))
+            w.Write(BVarChar(Left(result.Names(i), 128))) ' SQLite names an expression by its text
         Next
         For Each row In result.Rows
             w.Write(CByte(&HD1))
