@@ -44,6 +44,40 @@ Public Class FolderTests
         Assert.DoesNotContain("Download Document", disabled)
     End Sub
 
+    ''' <summary>A folder at a site shows the site's name; a custom permalink replaces the id; stored text is shown as text.</summary>
+    <Fact>
+    Public Sub FolderAtASiteWithACustomPermalink()
+        Dim page = Fixture.OpenFolder(4, "UPDATE PasswordLists SET CustomPermalink = 'branch', Description = '<b>Branch</b> & co' WHERE PasswordListID = 4",
+                                      "UPDATE PasswordLists SET CustomPermalink = NULL, Description = 'Credentials kept at the branch office.' WHERE PasswordListID = 4")
+        Assert.Equal("Folder - Branch Office", page.Text("TitleLabel"))
+        Assert.Equal("Branch Office", page.Text("SiteLocation"))
+        Assert.Equal("http://127.0.0.1:8080/fid=branch", page.Text("Permalink"))
+        Assert.Equal("<b>Branch</b> & co", page.Text("Description"))
+    End Sub
+
+    ''' <summary>Settings switch off what the rights allow: documents, cloning, the permissions button, and on a passive node every change.</summary>
+    <Fact>
+    Public Sub SettingsSwitchOffButtons()
+        Dim page = Fixture.OpenWith("UPDATE SystemSettings SET AllowDocuments = 0, CreateFoldersPasswordsHome = 0, ShowManageFolderPermissions = 0",
+                                    "UPDATE SystemSettings SET AllowDocuments = 1, CreateFoldersPasswordsHome = 1, ShowManageFolderPermissions = 1")
+        Assert.Contains("stLink_Disabled", page.Document.GetElementById("AddButton").ClassName)
+        Assert.StartsWith("This feature has been disabled", page.Document.GetElementById("AddButton").GetAttribute("title"))
+        Assert.Contains("stLink_Disabled", page.Document.GetElementById("CloneButton").ClassName)
+        Assert.StartsWith("You have not been given permission to create Folders", page.Document.GetElementById("CloneButton").GetAttribute("title"))
+        Assert.Null(page.Document.GetElementById("ViewPermissionsButton"))
+        Assert.Null(page.Document.GetElementById("ButtonSpacer"))
+        Assert.Equal(2 * 4, page.Document.QuerySelectorAll("#RadGrid1 a.rmDisabled").Length)
+        Assert.Empty(page.Document.QuerySelectorAll("#RadGrid2 a.rmDisabled"))
+        Dim passive = Fixture.OpenWith("UPDATE SystemSettings SET PassiveNode = 1", "UPDATE SystemSettings SET PassiveNode = 0")
+        For Each id In {"AddButton", "AddLinkButton"}
+            Assert.Contains("stLink_Disabled", passive.Document.GetElementById(id).ClassName)
+        Next
+        Assert.True(passive.Document.GetElementById("GridActionsComboBox").HasAttribute("disabled"))
+        Assert.True(passive.Document.GetElementById("GridActionsComboBox2").HasAttribute("disabled"))
+        Assert.Equal(2 * 3, passive.Document.QuerySelectorAll("#RadGrid1 a.rmDisabled").Length)
+        Assert.Equal(2 * 2, passive.Document.QuerySelectorAll("#RadGrid2 a.rmDisabled").Length)
+    End Sub
+
     ''' <summary>The text names the first of: a propagating parent, own propagation, manual permissions, else inheritance.</summary>
     <Fact>
     Public Sub PermissionModelTextFollowsTheFolderSettings()
