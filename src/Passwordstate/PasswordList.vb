@@ -58,8 +58,9 @@ Namespace Passwordstate
         ''' <summary>
         ''' The user's right on each folder with the folder's propagation flag and parent, for the
         ''' buttons and the permission-model text. A folder the user has no row on still comes
-        ''' back, with "G" (no access), so the buttons never keep the previous folder's right;
-        ''' several rows are ordered so the last is the highest right.
+        ''' back, with "G" (no access), so the buttons never keep the previous folder's right.
+        ''' Rights held directly and through groups come back as one row with the highest (A, M,
+        ''' V sort in that order), because the page disables the buttons on any row with V.
         ''' </summary>
         Public Shared Function QueryPasswordListAccess(ByVal PasswordListIDs As String()) As DataTable
             Dim dt As New DataTable
@@ -71,10 +72,10 @@ Namespace Passwordstate
                     SQLcmd.Parameters.AddWithValue("@PasswordListID" & i, PasswordListIDs(i))
                 Next
                 SQLcmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
-                SQLcmd.CommandText = "SELECT ISNULL(PasswordListsACL.Permissions, N'G') AS Permissions, PasswordLists.PropagatePermissions, TreeViewState.ParentListID " &
+                SQLcmd.CommandText = "SELECT ISNULL(MIN(PasswordListsACL.Permissions), N'G') AS Permissions, PasswordLists.PropagatePermissions, TreeViewState.ParentListID " &
                     "FROM [PasswordLists] INNER JOIN [TreeViewState] ON TreeViewState.PasswordListID = PasswordLists.PasswordListID " &
                     "LEFT OUTER JOIN [PasswordListsACL] ON PasswordListsACL.PasswordListID = PasswordLists.PasswordListID AND (PasswordListsACL.UserID = @UserID OR PasswordListsACL.SecurityGroupID IN (SELECT SecurityGroupID FROM [SecurityGroupsMembership] WHERE UserID = @UserID)) " &
-                    "WHERE PasswordLists.PasswordListID IN (" & String.Join(", ", ParameterNames) & ") ORDER BY PasswordListsACL.Permissions DESC"
+                    "WHERE PasswordLists.PasswordListID IN (" & String.Join(", ", ParameterNames) & ") GROUP BY PasswordLists.PasswordListID, PasswordLists.PropagatePermissions, TreeViewState.ParentListID"
                 Dim SQLda As New SqlDataAdapter(SQLcmd)
                 SQLda.Fill(dt)
             End Using
