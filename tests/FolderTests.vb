@@ -28,8 +28,16 @@ Public Class FolderTests
         Dim admin = Fixture.OpenWith(settings, "UPDATE SystemSettings SET AllowViewPasswordListPermissions = 1")
         Dim viewer = Fixture.OpenWith(settings & "UPDATE PasswordListsACL SET Permissions = 'V' WHERE UserID = 'demo' AND PasswordListID = 1",
                                       "UPDATE SystemSettings SET AllowViewPasswordListPermissions = 1; UPDATE PasswordListsACL SET Permissions = 'A' WHERE UserID = 'demo' AND PasswordListID = 1")
-        For Each id In {"CloneButton", "AddButton", "AddLinkButton", "ViewPermissionsButton", "EditPropertiesButton"}
-            Assert.Equal("stLink", admin.Document.GetElementById(id).ClassName)
+        ' Viewer directly, administrator through a group: the higher right counts.
+        Dim both = Fixture.OpenWith("UPDATE PasswordListsACL SET Permissions = 'V' WHERE UserID = 'demo' AND PasswordListID = 1; INSERT INTO SecurityGroupsMembership (SecurityGroupID, UserID) VALUES (1, 'demo'); " &
+                                    "INSERT INTO PasswordListsACL (PasswordListID, SecurityGroupID, Permissions) VALUES (1, 1, 'A')",
+                                    "UPDATE PasswordListsACL SET Permissions = 'A' WHERE UserID = 'demo' AND PasswordListID = 1; DELETE FROM SecurityGroupsMembership WHERE UserID = 'demo'; " &
+                                    "DELETE FROM PasswordListsACL WHERE PasswordListID = 1 AND SecurityGroupID = 1")
+        For Each page In {admin, both}
+            For Each id In {"CloneButton", "AddButton", "AddLinkButton", "ViewPermissionsButton", "EditPropertiesButton"}
+                Assert.Equal("stLink", page.Document.GetElementById(id).ClassName)
+            Next
+            Assert.Empty(page.Document.QuerySelectorAll("a.rmDisabled"))
         Next
         For Each id In {"CloneButton", "AddButton", "AddLinkButton"}
             Assert.Contains("stLink_Disabled", viewer.Document.GetElementById(id).ClassName)
@@ -37,7 +45,6 @@ Public Class FolderTests
         Next
         Assert.Contains("stLink_Disabled", viewer.Document.GetElementById("ViewPermissionsButton").ClassName)
         Assert.Equal("stLink", viewer.Document.GetElementById("EditPropertiesButton").ClassName)
-        Assert.Empty(admin.Document.QuerySelectorAll("a.rmDisabled"))
         ' Viewer: of each document row only the download stays, of each link row nothing.
         Dim disabled = viewer.Document.QuerySelectorAll("a.rmDisabled").Select(Function(a) a.TextContent.Trim()).ToList()
         Assert.Equal(2 * 3 + 2 * 2, disabled.Count)
