@@ -70,6 +70,14 @@ Public Class DocumentsTests
         Assert.Equal("/error/recordnotfound.aspx", page.PostBack("DownloadDocumentButton").Location)
     End Sub
 
+    ''' <summary>The document's name asks the browser to post the download button into a new tab.</summary>
+    <Fact>
+    Public Sub DocumentNameOpensTheDocument()
+        Dim page = New Browser(Fixture).Get("/passwords/shared/folder.aspx").PostBack("RadGrid1$r0$LinkButton1")
+        Assert.Contains("openInNewTab();", page.Html)
+        Assert.Equal("Servers holds the server accounts; Web Accounts holds the portal logins.", page.PostBack("DownloadDocumentButton").Html)
+    End Sub
+
     <Fact>
     Public Sub ToggleIDsShowsAndHidesTheIdColumn()
         Dim page = New Browser(Fixture).Get("/passwords/shared/folder.aspx")
