@@ -64,7 +64,21 @@ Public Class SearchMenuTests
         page = Fixture.SearchWith("UPDATE Users SET DefaultRSL = 1 WHERE UserID = 'demo'", "UPDATE Users SET DefaultRSL = 0 WHERE UserID = 'demo'", "Web Server 01")
         page.ClickMenu("Web Server 01", "Remote Session Launcher with these Credentials")
         Assert.Contains("window.open('/hosts/launchfrompasswordstab.aspx');", page.Html)
-        Assert.Equal(1L, Count("SELECT COUNT(*) FROM Auditing WHERE ActivityName = 'Remote Session Connection'"))
+        Assert.Equal(1L, Count("SELECT COUNT(*) FROM Auditing WHERE ActivityName = 'Remote Session Connection' AND PasswordID = 1"))
+    End Sub
+
+    ''' <summary>On a list that requires check-out, launching checks the password out for the list's time (2 hours).</summary>
+    <Fact>
+    Public Sub LauncherChecksOutAPasswordThatRequiresIt()
+        Dim id = Fixture.AddPassword(2, "Launchout Host", "HostID = 1, AccountTypeID = 1")
+        Fixture.Execute("UPDATE PasswordLists SET RequiresCheckOut = 1 WHERE PasswordListID = 2")
+        Try
+            Fixture.SearchWith("Launchout").ClickMenu("Launchout Host", "Remote Session Launcher with these Credentials")
+        Finally
+            Fixture.Execute("UPDATE PasswordLists SET RequiresCheckOut = 0 WHERE PasswordListID = 2")
+        End Try
+        Assert.Equal(1L, Count("SELECT COUNT(*) FROM Passwords WHERE CheckOutUserID = 'demo' AND CheckInAt BETWEEN strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+119 minutes') " &
+                               "AND strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+121 minutes') AND PasswordID = " & id))
     End Sub
 
     <Fact>

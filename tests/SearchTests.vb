@@ -78,6 +78,7 @@ Public Class SearchTests
         Assert.Equal("Tree Path = \Demo Folder\Servers", page.RowElement("Backup Service", "PasswordListImage").GetAttribute("title"))
 
         page.PostBack("SearchPasswordsGrid", "Page$1")
+        Assert.Equal("Page 2 of 2, 2 items", page.Document.QuerySelector("#SearchPasswordsGrid .rgInfoPart").TextContent)
         Assert.Equal(expected, page.Headers())
         Assert.Equal("Tree Path = \Demo Folder\Web Accounts", page.RowElement("Backup Service", "PasswordListImage").GetAttribute("title"))
     End Sub
