@@ -17,17 +17,22 @@ Public Class SearchMenuTests
         Return CLng(Fixture.Scalar(sql))
     End Function
 
+    ''' <summary>The list changes passwords on check-in, so both copies fall due as they come back.</summary>
     <Fact>
     Public Sub CheckInHandsThePasswordAndItsLinkedCopyBack()
         Dim out = "CheckOutUserID = 'demo', CheckInAt = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+1 day'), LinkID = 101"
         Dim id = Fixture.AddPassword(2, "Checkin Alpha", out)
         Dim copy = Fixture.AddPassword(3, "Checkin Copy", out)
         Dim page = Fixture.SearchWith("Checkin")
-
-        page.ClickMenu("Checkin Alpha", "Check-In Password")
+        Fixture.Execute("UPDATE PasswordLists SET ChangeOnCheckin = 1 WHERE PasswordListID = 2")
+        Try
+            page.ClickMenu("Checkin Alpha", "Check-In Password")
+        Finally
+            Fixture.Execute("UPDATE PasswordLists SET ChangeOnCheckin = 0 WHERE PasswordListID = 2")
+        End Try
 
         Assert.Contains("displayPopupMessage('Password Checked Back In.');", page.Html)
-        Assert.Equal(0L, Count("SELECT COUNT(*) FROM Passwords WHERE CheckOutUserID IS NOT NULL AND PasswordID IN (" & id & ", " & copy & ")"))
+        Assert.Equal(2L, Count("SELECT COUNT(*) FROM Passwords WHERE CheckOutUserID IS NULL AND CheckInAt IS NULL AND ExpiryDate <= strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime') AND PasswordID IN (" & id & ", " & copy & ")"))
         Assert.Equal("hidden", page.ItemState("Checkin Alpha", "Check-In Password"))
     End Sub
 
@@ -143,11 +148,17 @@ Public Class SearchMenuTests
         Dim id = Fixture.AddPassword(2, "Expiring Soon", "PasswordResetEnabled = 1, ExpiryDate = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+100 days')")
         Dim page = Fixture.SearchWith("Expiring")
         Assert.Equal("on", page.ItemState("Expiring Soon", "Expire Password Now"))
+        Assert.DoesNotContain("color:Red", ExpiryCell(page, "Expiring Soon").GetAttribute("style"))
 
         page.ClickMenu("Expiring Soon", "Expire Password Now")
 
         Assert.Equal(1L, Count("SELECT COUNT(*) FROM Passwords WHERE ExpiryDate <= strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime') AND PasswordID = " & id))
-        Assert.Contains("color:Red", page.Document.QuerySelectorAll("#SearchPasswordsGrid tr.rgRow, #SearchPasswordsGrid tr.rgAltRow")(page.Row("Expiring Soon")).LastElementChild.GetAttribute("style"))
+        Assert.Contains("color:Red", ExpiryCell(page, "Expiring Soon").GetAttribute("style"))
     End Sub
+
+    ''' <summary>The row's last cell, the Expiry Date column.</summary>
+    Private Shared Function ExpiryCell(page As Browser, title As String) As AngleSharp.Dom.IElement
+        Return page.Document.QuerySelectorAll("#SearchPasswordsGrid tr.rgRow, #SearchPasswordsGrid tr.rgAltRow")(page.Row(title)).LastElementChild
+    End Function
 
 End Class

@@ -13,7 +13,7 @@ Public Class SearchTests
 
     ''' <summary>
     ''' Only lists under the folder (at any depth) that the user can read, directly or through a group,
-    ''' are searched, and not the recycle bin.
+    ''' are searched, and not the recycle bin; a search from the toolbar searches from Passwords Home.
     ''' </summary>
     <Fact>
     Public Sub SearchButtonFindsPasswordsInTheReadableListsUnderTheFolder()
@@ -36,6 +36,9 @@ Public Class SearchTests
         Assert.Equal({"Offsite Alpha", "Offsite Group", "Offsite Nested"}, page.Titles())
         Assert.NotNull(page.Document.GetElementById("EraseButton"))
         Assert.Contains("HideLoadingAnimation();", page.Html)
+
+        page = New Browser(Fixture).Get("/passwords/shared/folder.aspx?SearchToolbar=true").Search("offsite")
+        Assert.Equal({"Offsite Alpha", "Offsite Branch", "Offsite Group", "Offsite Nested"}, page.Titles())
     End Sub
 
     ''' <summary>Any word of the text matches; the term stays in the Session, so the page opens with it again.</summary>
