@@ -128,18 +128,26 @@ Public Class RowRulesTests
     End Sub
 
     ''' <summary>
-    ''' The launcher shows for credentials on a host only; with the browser launcher as default and recording
-    ''' on, it warns that the session will be recorded.
+    ''' The launcher shows for credentials on a host only, when launching with matching passwords is on;
+    ''' with the browser launcher as default and recording on, it warns that the session will be recorded.
     ''' </summary>
     <Fact>
     Public Sub LauncherShowsForHostCredentialsAndWarnsOfRecording()
+        Const Launcher = "Remote Session Launcher with these Credentials"
+        Fixture.AddPassword(2, "Sqlhost Server", "HostID = 1, AccountTypeID = 2")
         Dim page = Fixture.SearchWith("Server")
-        Assert.Equal("on", page.ItemState("Web Server 01", "Remote Session Launcher with these Credentials"))
-        Assert.Equal("hidden", page.ItemState("Database Server", "Remote Session Launcher with these Credentials"))
+        Assert.Equal("on", page.ItemState("Web Server 01", Launcher))
+        Assert.Equal("on", page.ItemState("Sqlhost Server", Launcher))
+        Assert.Equal("hidden", page.ItemState("Database Server", Launcher))
 
+        ' The browser launcher can't open SQL Server accounts.
         page = Fixture.SearchWith("UPDATE Users SET DefaultRSL = 1 WHERE UserID = 'demo'", "UPDATE Users SET DefaultRSL = 0 WHERE UserID = 'demo'", "Server")
-        Assert.Equal("on:This Remote Session will be recorded.", page.ItemState("Web Server 01", "Remote Session Launcher with these Credentials"))
-        Assert.Contains("color:Red", page.MenuItem("Web Server 01", "Remote Session Launcher with these Credentials").GetAttribute("style"))
+        Assert.Equal("on:This Remote Session will be recorded.", page.ItemState("Web Server 01", Launcher))
+        Assert.Contains("color:Red", page.MenuItem("Web Server 01", Launcher).GetAttribute("style"))
+        Assert.Equal("hidden", page.ItemState("Sqlhost Server", Launcher))
+
+        page = Fixture.SearchWith("UPDATE SystemSettings SET RSLMatchingPasswords = 0", "UPDATE SystemSettings SET RSLMatchingPasswords = 1", "Server")
+        Assert.Equal("hidden", page.ItemState("Web Server 01", Launcher))
     End Sub
 
     <Fact>
