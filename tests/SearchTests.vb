@@ -70,7 +70,10 @@ Public Class SearchTests
         Assert.Empty(page.Titles())
     End Sub
 
-    ''' <summary>The user's column choice and page size hold for the results and their later pages.</summary>
+    ''' <summary>
+    ''' The user's column choice and page size hold for the results and their later pages; a new search starts
+    ''' on the first page.
+    ''' </summary>
     <Fact>
     Public Sub ColumnsAndPagingFollowTheUsersPreferences()
         Dim page = Fixture.SearchWith("UPDATE HomePageColumns SET UserName_Visible = 0, TreePath_Visible = 0, ExpiryDate_Visible = 0 WHERE UserID = 'demo'; UPDATE Users SET HomePage_Records = 1 WHERE UserID = 'demo'",
@@ -84,6 +87,9 @@ Public Class SearchTests
         Assert.Equal("Page 2 of 2, 2 items", page.Document.QuerySelector("#SearchPasswordsGrid .rgInfoPart").TextContent)
         Assert.Equal(expected, page.Headers())
         Assert.Equal("Tree Path = \Demo Folder\Web Accounts", page.RowElement("Backup Service", "PasswordListImage").GetAttribute("title"))
+
+        page.Search("backup")
+        Assert.Equal("Page 1 of 2, 2 items", page.Document.QuerySelector("#SearchPasswordsGrid .rgInfoPart").TextContent)
     End Sub
 
     <Theory>
