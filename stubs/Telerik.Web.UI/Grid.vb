@@ -7,8 +7,9 @@
 '   so a control in a row has a UniqueID such as "SearchPasswordsGrid$r0$SearchPasswordsRadMenu"). Each item is
 '   data-bound, then ItemDataBound is raised. A command (CommandName/CommandArgument) from a control in a row
 '   bubbles up as ItemCommand.
-' - The grid binds in Load on a postback (before postback events, so the controls in rows exist and get their
-'   events) and in PreRender when nothing bound it yet. Rebind() binds again.
+' - The grid binds in Load on a postback aimed at a control in its rows (before postback events, so those controls
+'   exist and get their events) and in PreRender when nothing bound it yet. Rebind() binds again. Other postbacks
+'   raise their events before NeedDataSource, as the real grid, which keeps its rows in ViewState, does.
 ' - Pager links post back as __doPostBack('<grid UniqueID>', 'Page$<zero-based page>').
 ' - Paging, the pager mode, sort and filter expressions and column visibility are kept in ViewState.
 Imports System.Collections
@@ -122,7 +123,9 @@ Namespace Telerik.Web.UI
 
         Protected Overrides Sub OnLoad(e As EventArgs)
             MyBase.OnLoad(e)
-            If Page.IsPostBack AndAlso Not _bound Then Bind()
+            Dim prefix = UniqueID & "$"
+            If Page.IsPostBack AndAlso Not _bound AndAlso (("" & Page.Request.Form("__EVENTTARGET")).StartsWith(prefix) OrElse
+                Page.Request.Form.AllKeys.Any(Function(k) k IsNot Nothing AndAlso k.StartsWith(prefix))) Then Bind()
         End Sub
 
         Protected Overrides Sub OnPreRender(e As EventArgs)
