@@ -1,0 +1,87 @@
+Imports System.Text
+Imports AngleSharp.Dom
+Imports AngleSharp.Html.Dom
+
+''' <summary>
+''' The search grid's rows as the page renders them: expiry highlight, strength and bad passwords, masking and
+''' the XOR'd values the copy divs carry. Each test sets the system settings it relies on before it signs in.
+''' </summary>
+Public Class RowRenderingTests
+    Implements IClassFixture(Of PageFixture)
+
+    Private ReadOnly Fixture As PageFixture
+
+    Public Sub New(fixture As PageFixture)
+        Me.Fixture = fixture
+    End Sub
+
+    Private Function Search(words As String, Optional settings As String = Nothing) As Browser
+        If settings IsNot Nothing Then ShowPasswordTests.NonQuery(Fixture, "UPDATE SystemSettings SET " & settings)
+        Return New Browser(Fixture).Get("/passwords/shared/folder.aspx").PostBack("RadComboBox1", "", New Dictionary(Of String, String) From {{"RadComboBox1", words}})
+    End Function
+
+    ''' <summary>The row of a password, found by the PasswordID in its user name's copy div.</summary>
+    Private Shared Function Row(page As Browser, passwordId As Integer) As IHtmlTableRowElement
+        Return page.Document.QuerySelectorAll("#SearchPasswordsGrid tr").OfType(Of IHtmlTableRowElement).Single(
+            Function(tr) tr.QuerySelector("div.multiple[commandargument^='UserName']")?.GetAttribute("commandargument").Split("¿"c)(3) = passwordId.ToString)
+    End Function
+
+    Private Shared Function StrengthImage(page As Browser, passwordId As Integer) As String
+        Return Row(page, passwordId).QuerySelector("img[id*='_PasswordStrengthImage_']").GetAttribute("src")
+    End Function
+
+    <Fact>
+    Public Sub ExpiryDateIsRedWithinAMonthOrWhenPast()
+        ShowPasswordTests.NonQuery(Fixture, "UPDATE Passwords SET ExpiryDate = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '-5 days') WHERE PasswordID = 4")
+        Dim page = Search("server backup")
+        Dim red = Function(id As Integer) Row(page, id).Cells.Last().GetAttribute("style").Contains("color:Red")
+        Assert.True(red(1), "in 10 days")
+        Assert.True(red(4), "5 days ago")
+        Assert.False(red(2), "in 90 days")
+        Assert.False(red(3), "no expiry date")
+        Assert.Equal(Date.Today.AddDays(-5).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture), Row(page, 4).Cells.Last().TextContent)
+    End Sub
+
+    ''' <summary>Password 3 is the bad password "letmein"; password 4 becomes "LetMeIn2024!", which only contains it.</summary>
+    <Fact>
+    Public Sub BadPasswordsTakeTheBadPasswordStrength()
+        ShowPasswordTests.NonQuery(Fixture, "UPDATE Passwords SET Password = 'LetMeIn2024!' WHERE PasswordID = 4")
+        Dim exact = Search("backup", "BadPasswordStrengthIndicator = 3, UseRegExMatchingBadPasswords = 0")
+        Assert.Equal("/images/pstrength3_l.png", StrengthImage(exact, 3))
+        Assert.Equal("Strong", Row(exact, 3).QuerySelector("div.multiple[commandargument^='Password']").GetAttribute("commandargument").Split("¿"c)(6))
+        Assert.Equal("/images/pstrength4_l.png", StrengthImage(exact, 4))
+        Dim contains = Search("backup", "BadPasswordStrengthIndicator = 3, UseRegExMatchingBadPasswords = 1")
+        Assert.Equal("/images/pstrength3_l.png", StrengthImage(contains, 4))
+        Assert.Equal("Strong", Row(contains, 4).QuerySelector("a[id*='_MaskedPasswordButton2_']").GetAttribute("hiddenValues").Split("¿"c)(4))
+        Dim off = Search("backup", "BadPasswordStrengthIndicator = 5, UseRegExMatchingBadPasswords = 1")
+        Assert.Equal("/images/pstrength1_l.png", StrengthImage(off, 3))
+        Assert.Equal("Weak", Row(off, 3).QuerySelector("div.multiple[commandargument^='Password']").GetAttribute("commandargument").Split("¿"c)(6))
+    End Sub
+
+    ''' <summary>The button's text and its hiddenValues field 3 are the same mask: the client script compares them.</summary>
+    <Fact>
+    Public Sub MaskIsAsLongAsThePasswordOrTheMaskingLength()
+        For Each setting In {0, 5}
+            Dim page = Search("server backup", "PasswordMaskingLength = " & setting)
+            For Each pair In {(Id:=1, Length:=12), (Id:=3, Length:=7)}
+                Dim button = Row(page, pair.Id).QuerySelector("a[id*='_MaskedPasswordButton_']")
+                Dim mask As New String("*"c, If(setting = 0, pair.Length, setting))
+                Assert.Equal(mask, button.TextContent)
+                Assert.Equal(mask, button.GetAttribute("hiddenValues").Split("¿"c)(3))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>decodeValue in the page's script: hex bytes XOR "9119", read as UTF-8.</summary>
+    <Fact>
+    Public Sub CopyDivsCarryTheValueXoredWithTheKey()
+        ShowPasswordTests.NonQuery(Fixture, "INSERT INTO Passwords (PasswordListID, Title, UserName, Password) VALUES (2, 'Umlaut Account', 'jürgen', 'Pässwörd€9')")
+        Dim divs = Search("server backup umlaut").Document.QuerySelectorAll("#SearchPasswordsGrid div.multiple")
+        Assert.Equal(8, divs.Length)
+        For Each div In divs
+            Dim fields = div.GetAttribute("commandargument").Split("¿"c)
+            Dim bytes = Convert.FromHexString(div.Id).Select(Function(b, i) CByte(b Xor AscW("9119"(i Mod 4)))).ToArray()
+            Assert.Equal(CStr(Fixture.Scalar($"SELECT {fields(0)} FROM Passwords WHERE PasswordID = {fields(3)}")), Encoding.UTF8.GetString(bytes))
+        Next
+    End Sub
+End Class
