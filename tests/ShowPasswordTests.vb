@@ -36,12 +36,15 @@ Public Class ShowPasswordTests
             {"hiddenPasswordField", values}, {"PasswordID", values.Split("¿"c)(0)}, {"ObjectID", button.Id}})
     End Function
 
+    ''' <summary>The description's apostrophe comes back in hiddenValues HTML-encoded ("&amp;#39;"), as the page encodes it.</summary>
     <Fact>
     Public Sub ShowsThePasswordAndRecordsTheView()
+        NonQuery(Fixture, "UPDATE Passwords SET Description = 'IIS web server (Bob''s)' WHERE PasswordID = 1")
         Dim page = ClickMasked(Search("server"), "Web Server 01")
         Assert.Equal("Xk9#mP2$vL7q", page.Document.GetElementById("TheValue").GetAttribute("value"))
         Assert.Contains("showHidePassword('False');", page.Html)
-        Assert.Equal(1L, Fixture.Scalar("SELECT COUNT(*) FROM Auditing WHERE ActivityName = 'Password Viewed' AND PasswordListID = 2 AND PasswordID = 1 AND UserID = 'demo'"))
+        Assert.Equal(1L, Fixture.Scalar("SELECT COUNT(*) FROM Auditing WHERE ActivityName = 'Password Viewed' AND PasswordListID = 2 AND PasswordID = 1 AND UserID = 'demo' " &
+                                        "AND Description LIKE '% viewed the password for ''Web Server 01'' (Servers). (Title = Web Server 01, UserName = administrator, Description = IIS web server (Bob''s)).'"))
         Assert.Equal(1L, Fixture.Scalar("SELECT COUNT(*) FROM EmailQueue WHERE ToAddress = 'demo@example.com' AND Subject = 'Password Viewed: Web Server 01'"))
     End Sub
 
