@@ -18,7 +18,7 @@ Public Class DocumentsTests
 
     <Fact>
     Public Sub ListsTheFolderDocuments()
-        Fixture.RunSql("UPDATE Documents SET Modified = '2026-03-04 10:00:00' WHERE DocumentID = 1")
+        Fixture.Execute("UPDATE Documents SET Modified = '2026-03-04 10:00:00' WHERE DocumentID = 1")
         Dim page = New Browser(Fixture).Get("/passwords/shared/folder.aspx")
         Assert.Equal({"readme.txt", "report.html"}, Names(page))
         Assert.Equal({"readme.txt", "How the demo folder is organised", "3/4/2026", "Demo User"}, Cells(page, 0).Skip(1))
@@ -28,7 +28,7 @@ Public Class DocumentsTests
     ''' <summary>The modified date takes the user's culture, or the system's when the user has none.</summary>
     <Fact>
     Public Sub ModifiedDateFollowsTheCulture()
-        Fixture.RunSql("UPDATE Documents SET Modified = '2026-03-04 10:00:00' WHERE DocumentID = 1")
+        Fixture.Execute("UPDATE Documents SET Modified = '2026-03-04 10:00:00' WHERE DocumentID = 1")
         Dim german = Fixture.OpenWith("UPDATE Users SET UserCultureInfo = 'de-DE' WHERE UserID = 'demo'", "UPDATE Users SET UserCultureInfo = 'en-US' WHERE UserID = 'demo'")
         Assert.Equal("04.03.2026", Cells(german, 0)(3))
         Dim british = Fixture.OpenWith("UPDATE Users SET UserCultureInfo = '' WHERE UserID = 'demo'; UPDATE SystemSettings SET CultureInfo = 'en-GB'",
@@ -38,7 +38,7 @@ Public Class DocumentsTests
 
     <Fact>
     Public Sub DeleteRemovesTheDocument()
-        Fixture.RunSql("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES (10, 1, 'old.txt', 'Old notes', 'x', '2026-01-01 00:00:00', 'Demo User')")
+        Fixture.Execute("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES (10, 1, 'old.txt', 'Old notes', 'x', '2026-01-01 00:00:00', 'Demo User')")
         Dim page = New Browser(Fixture).Get("/passwords/shared/folder.aspx")
         Assert.Contains("old.txt", Names(page))
         page.ClickMenuItem("Delete", "10¿old.txt¿")
@@ -61,12 +61,12 @@ Public Class DocumentsTests
     ''' <summary>Only documents a browser renders as markup (by extension, in any case) are sanitised; a document gone meanwhile answers with the not-found page.</summary>
     <Fact>
     Public Sub DownloadDependsOnTheDocument()
-        Fixture.RunSql("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES " &
+        Fixture.Execute("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES " &
                        "(11, 4, 'NOTES.HTM', '', '<p>a</p><script>b</script>', '2026-01-01 00:00:00', 'Demo User'), (12, 4, 'notes.txt', '', '<p>a</p><script>b</script>', '2026-01-01 00:00:00', 'Demo User')")
         Assert.Equal("<p>a</p>", Fixture.OpenFolder(4).ClickMenuItem("Download Document", "11¿").PostBack("DownloadDocumentButton").Html)
         Assert.Equal("<p>a</p><script>b</script>", Fixture.OpenFolder(4).ClickMenuItem("Download Document", "12¿").PostBack("DownloadDocumentButton").Html)
         Dim page = Fixture.OpenFolder(4).ClickMenuItem("Download Document", "12¿")
-        Fixture.RunSql("DELETE FROM Documents WHERE DocumentID = 12")
+        Fixture.Execute("DELETE FROM Documents WHERE DocumentID = 12")
         Assert.Equal("/error/recordnotfound.aspx", page.PostBack("DownloadDocumentButton").Location)
     End Sub
 

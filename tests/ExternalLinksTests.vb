@@ -21,7 +21,7 @@ Public Class ExternalLinksTests
 
     <Fact>
     Public Sub DeleteRemovesTheLink()
-        Fixture.RunSql("INSERT INTO ExternalLinks (ExternalLinkID, PasswordListID, URL, Description) VALUES (10, 1, 'https://old.example.com', 'Old site')")
+        Fixture.Execute("INSERT INTO ExternalLinks (ExternalLinkID, PasswordListID, URL, Description) VALUES (10, 1, 'https://old.example.com', 'Old site')")
         Dim page = New Browser(Fixture).Get("/passwords/shared/folder.aspx")
         Assert.Equal(3, Rows(page).Length)
         page.ClickMenuItem("Delete", "10¿Old site")

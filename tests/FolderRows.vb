@@ -1,6 +1,5 @@
 Imports System.Runtime.CompilerServices
 Imports System.Text.RegularExpressions
-Imports Microsoft.Data.Sqlite
 
 ''' <summary>
 ''' Helpers for the folder tests: the sign-in fills the Session on a session's first request, so a test
@@ -8,25 +7,14 @@ Imports Microsoft.Data.Sqlite
 ''' </summary>
 Public Module FolderRows
 
-    ''' <summary>Runs statements on the stand-in's SQLite file.</summary>
-    <Extension>
-    Public Sub RunSql(fixture As PageFixture, sql As String)
-        Using conn As New SqliteConnection("Data Source=" & fixture.DatabaseFile)
-            conn.Open()
-            Using cmd As New SqliteCommand(sql, conn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     ''' <summary>Opens the page in a new session while the change holds, then undoes the change.</summary>
     <Extension>
     Public Function OpenWith(fixture As PageFixture, change As String, undo As String, Optional query As String = "") As Browser
-        fixture.RunSql(change)
+        fixture.Execute(change)
         Try
             Return New Browser(fixture).Get("/passwords/shared/folder.aspx" & query)
         Finally
-            fixture.RunSql(undo)
+            fixture.Execute(undo)
         End Try
     End Function
 

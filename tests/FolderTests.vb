@@ -88,7 +88,7 @@ Public Class FolderTests
     ''' <summary>The text names the first of: a propagating parent, own propagation, manual permissions, else inheritance.</summary>
     <Fact>
     Public Sub PermissionModelTextFollowsTheFolderSettings()
-        Fixture.RunSql("INSERT INTO PasswordLists (PasswordListID, PasswordList, Description, Folder, TreePath, PropagatePermissions, ManualFolderPermissions) VALUES (5, 'Nested', '', 1, '\Demo Folder', 1, 1), (6, 'Plain', '', 1, '\Branch Office', 0, 0); " &
+        Fixture.Execute("INSERT INTO PasswordLists (PasswordListID, PasswordList, Description, Folder, TreePath, PropagatePermissions, ManualFolderPermissions) VALUES (5, 'Nested', '', 1, '\Demo Folder', 1, 1), (6, 'Plain', '', 1, '\Branch Office', 0, 0); " &
                        "INSERT INTO TreeViewState (PasswordListID, ParentListID) VALUES (5, 1), (6, 4); " &
                        "INSERT INTO PasswordListsACL (PasswordListID, UserID, Permissions) VALUES (5, 'demo', 'A'), (6, 'demo', 'A')")
         Dim cases = {(1, "This Folder is propagating permissions down to all nested Folders and Password Lists.", "folder_p"),
@@ -113,7 +113,7 @@ Public Class FolderTests
             ' Home is remembered as the last viewed folder.
             Assert.Equal(0L, Fixture.Scalar("SELECT HPPasswordListID FROM Users WHERE UserID = 'demo'"))
         Finally
-            Fixture.RunSql("UPDATE Users SET HPPasswordListID = 1 WHERE UserID = 'demo'")
+            Fixture.Execute("UPDATE Users SET HPPasswordListID = 1 WHERE UserID = 'demo'")
         End Try
     End Sub
 

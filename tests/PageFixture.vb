@@ -69,6 +69,16 @@ Public Class PageFixture
         End Using
     End Function
 
+    ''' <summary>Changes rows in the stand-in's SQLite file (before a new Browser's first request, where sign-in reads them).</summary>
+    Public Sub Execute(sql As String)
+        Using conn As New SqliteConnection("Data Source=" & DatabaseFile)
+            conn.Open()
+            Using cmd As New SqliteCommand(sql, conn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         StartProcess.Kill(True)
         StartProcess.WaitForExit()

@@ -16,8 +16,8 @@ Public Class RowRenderingTests
     End Sub
 
     Private Function Search(words As String, Optional settings As String = Nothing) As Browser
-        If settings IsNot Nothing Then ShowPasswordTests.NonQuery(Fixture, "UPDATE SystemSettings SET " & settings)
-        Return New Browser(Fixture).Get("/passwords/shared/folder.aspx").PostBack("RadComboBox1", "", New Dictionary(Of String, String) From {{"RadComboBox1", words}})
+        If settings IsNot Nothing Then Fixture.Execute("UPDATE SystemSettings SET " & settings)
+        Return Fixture.SearchWith(words)
     End Function
 
     ''' <summary>The row of a password, found by the PasswordID in its user name's copy div.</summary>
@@ -32,7 +32,7 @@ Public Class RowRenderingTests
 
     <Fact>
     Public Sub ExpiryDateIsRedWithinAMonthOrWhenPast()
-        ShowPasswordTests.NonQuery(Fixture, "UPDATE Passwords SET ExpiryDate = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '-5 days') WHERE PasswordID = 4")
+        Fixture.Execute("UPDATE Passwords SET ExpiryDate = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '-5 days') WHERE PasswordID = 4")
         Dim page = Search("server backup")
         Dim red = Function(id As Integer) Row(page, id).Cells.Last().GetAttribute("style").Contains("color:Red")
         Assert.True(red(1), "in 10 days")
@@ -45,7 +45,7 @@ Public Class RowRenderingTests
     ''' <summary>Password 3 is the bad password "letmein"; password 4 becomes "LetMeIn2024!", which only contains it.</summary>
     <Fact>
     Public Sub BadPasswordsTakeTheBadPasswordStrength()
-        ShowPasswordTests.NonQuery(Fixture, "UPDATE Passwords SET Password = 'LetMeIn2024!' WHERE PasswordID = 4")
+        Fixture.Execute("UPDATE Passwords SET Password = 'LetMeIn2024!' WHERE PasswordID = 4")
         Dim exact = Search("backup", "BadPasswordStrengthIndicator = 3, UseRegExMatchingBadPasswords = 0")
         Assert.Equal("/images/pstrength3_l.png", StrengthImage(exact, 3))
         Assert.Equal("Strong", Row(exact, 3).QuerySelector("div.multiple[commandargument^='Password']").GetAttribute("commandargument").Split("¿"c)(6))
@@ -75,7 +75,7 @@ Public Class RowRenderingTests
     ''' <summary>decodeValue in the page's script: hex bytes XOR "9119", read as UTF-8.</summary>
     <Fact>
     Public Sub CopyDivsCarryTheValueXoredWithTheKey()
-        ShowPasswordTests.NonQuery(Fixture, "INSERT INTO Passwords (PasswordListID, Title, UserName, Password) VALUES (2, 'Umlaut Account', 'jürgen', 'Pässwörd€9')")
+        Fixture.Execute("INSERT INTO Passwords (PasswordListID, Title, UserName, Password) VALUES (2, 'Umlaut Account', 'jürgen', 'Pässwörd€9')")
         Dim divs = Search("server backup umlaut").Document.QuerySelectorAll("#SearchPasswordsGrid div.multiple")
         Assert.Equal(8, divs.Length)
         For Each div In divs

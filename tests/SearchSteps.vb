@@ -1,24 +1,12 @@
 Imports System.Runtime.CompilerServices
 Imports System.Text.RegularExpressions
 Imports AngleSharp.Dom
-Imports Microsoft.Data.Sqlite
 
 ''' <summary>
 ''' Steps of the search-grid tests: rows set in the stand-in's database, a search, a row of the results
 ''' (rows are found by their title) and the items of that row's action menu.
 ''' </summary>
 Public Module SearchSteps
-
-    ''' <summary>Runs statements on the stand-in's SQLite file.</summary>
-    <Extension>
-    Public Sub Execute(fixture As PageFixture, sql As String)
-        Using conn As New SqliteConnection("Data Source=" & fixture.DatabaseFile)
-            conn.Open()
-            Using cmd As New SqliteCommand(sql, conn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     ''' <summary>Adds a password (list, title, then any "Column = value" settings) and returns its id.</summary>
     <Extension>

@@ -1,5 +1,4 @@
 Imports AngleSharp.Dom
-Imports Microsoft.Data.Sqlite
 
 ''' <summary>
 ''' Showing and copying a password from the search grid, posted as the page's client script posts them:
@@ -14,20 +13,6 @@ Public Class ShowPasswordTests
         Me.Fixture = fixture
     End Sub
 
-    ''' <summary>Changes rows in the stand-in's SQLite file (before a new Browser's first GET where sign-in reads them).</summary>
-    Friend Shared Sub NonQuery(fixture As PageFixture, sql As String)
-        Using conn As New SqliteConnection("Data Source=" & fixture.DatabaseFile)
-            conn.Open()
-            Using cmd As New SqliteCommand(sql, conn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
-    Private Function Search(words As String) As Browser
-        Return New Browser(Fixture).Get("/passwords/shared/folder.aspx").PostBack("RadComboBox1", "", New Dictionary(Of String, String) From {{"RadComboBox1", words}})
-    End Function
-
     ''' <summary>initiateShowHidePassword: the button's hiddenValues, its first field and its id go with GetValueButton.</summary>
     Private Shared Function ClickMasked(page As Browser, title As String) As Browser
         Dim button = page.Document.QuerySelectorAll("a[id*='_MaskedPasswordButton_']").First(Function(a) a.GetAttribute("hiddenValues").Split("¿"c)(1) = title)
@@ -39,8 +24,8 @@ Public Class ShowPasswordTests
     ''' <summary>The description's apostrophe comes back in hiddenValues HTML-encoded ("&amp;#39;"), as the page encodes it.</summary>
     <Fact>
     Public Sub ShowsThePasswordAndRecordsTheView()
-        NonQuery(Fixture, "UPDATE Passwords SET Description = 'IIS web server (Bob''s)' WHERE PasswordID = 1")
-        Dim page = ClickMasked(Search("server"), "Web Server 01")
+        Fixture.Execute("UPDATE Passwords SET Description = 'IIS web server (Bob''s)' WHERE PasswordID = 1")
+        Dim page = ClickMasked(Fixture.SearchWith("server"), "Web Server 01")
         Assert.Equal("Xk9#mP2$vL7q", page.Document.GetElementById("TheValue").GetAttribute("value"))
         Assert.Contains("showHidePassword('False');", page.Html)
         Assert.Equal(1L, Fixture.Scalar("SELECT COUNT(*) FROM Auditing WHERE ActivityName = 'Password Viewed' AND PasswordListID = 2 AND PasswordID = 1 AND UserID = 'demo' " &
@@ -50,8 +35,8 @@ Public Class ShowPasswordTests
 
     <Fact>
     Public Sub ShowingAPasswordDeletedMeanwhileRedirects()
-        Dim page = Search("backup")
-        NonQuery(Fixture, "UPDATE Passwords SET Deleted = 1 WHERE PasswordID = 3")
+        Dim page = Fixture.SearchWith("backup")
+        Fixture.Execute("UPDATE Passwords SET Deleted = 1 WHERE PasswordID = 3")
         Assert.Equal("/error/recordnotfound.aspx", ClickMasked(page, "Backup Service").Location)
     End Sub
 
@@ -59,9 +44,9 @@ Public Class ShowPasswordTests
     ''' the row has the show button): the first view uses it up, and OneTimeAccessButton's rebind drops the list.</summary>
     <Fact>
     Public Sub OneTimeAccessIsUsedUpByTheFirstView()
-        NonQuery(Fixture, "UPDATE PasswordListsACL SET Permissions = 'V', OneTimeAccess = 1 WHERE UserID = 'demo' AND PasswordListID = 3; " &
+        Fixture.Execute("UPDATE PasswordListsACL SET Permissions = 'V', OneTimeAccess = 1 WHERE UserID = 'demo' AND PasswordListID = 3; " &
                  "UPDATE PasswordLists SET ProvideAccessReason = 0 WHERE PasswordListID = 3")
-        Dim page = ClickMasked(Search("portal"), "Intranet Portal")
+        Dim page = ClickMasked(Fixture.SearchWith("portal"), "Intranet Portal")
         Assert.Equal("Hn3$kW8!pQ2x", page.Document.GetElementById("TheValue").GetAttribute("value"))
         Assert.Contains("showHidePassword('True');", page.Html)
         Assert.Equal(0L, Fixture.Scalar("SELECT COUNT(*) FROM PasswordListsACL WHERE UserID = 'demo' AND PasswordListID = 3"))
@@ -72,8 +57,8 @@ Public Class ShowPasswordTests
     ''' <summary>The copy div's ClipboardJS success handler: commandargument's first six fields and its last (UserName).</summary>
     <Fact>
     Public Sub CopyingIsAuditedAndAPasswordCopyNotifies()
-        NonQuery(Fixture, "INSERT INTO EmailSubscriptions (UserID, EventName, PasswordListID) VALUES ('demo', 'Password Copied To Clipboard', 2)")
-        Dim page = Search("server")
+        Fixture.Execute("INSERT INTO EmailSubscriptions (UserID, EventName, PasswordListID) VALUES ('demo', 'Password Copied To Clipboard', 2)")
+        Dim page = Fixture.SearchWith("server")
         For Each field In {"Password", "UserName"}
             Dim fields = page.Document.QuerySelectorAll("div.multiple").Select(Function(d) d.GetAttribute("commandargument").Split("¿"c)).
                 First(Function(c) c(0) = field AndAlso c(1) = "Web Server 01")
