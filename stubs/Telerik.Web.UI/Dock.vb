@@ -1,6 +1,5 @@
 ' Stand-in for Telerik UI for ASP.NET AJAX (Telerik.Web.UI): RadDock, RadDockZone and RadDockLayout.
 ' Written from the page's own calls; plain divs, no dragging or docking commands.
-Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
@@ -24,7 +23,7 @@ Namespace Telerik.Web.UI
         Native
     End Enum
 
-    ''' <summary>A title bar over its content.</summary>
+    ''' <summary>Its content in a box; with DockHandle None, the page's only setting, no title bar is shown.</summary>
     Public Class RadDock
         Inherits WebControl
 
@@ -55,7 +54,7 @@ Namespace Telerik.Web.UI
         Public Property AllowedZones As String()
 
         Protected Overrides Sub RenderContents(w As HtmlTextWriter)
-            w.Write("<div class=""rdTitleBar""><em>" & HttpUtility.HtmlEncode(Title) & "</em></div><div class=""rdContent"">")
+            w.Write("<div class=""rdContent"">")
             RenderChildren(w)
             w.Write("</div>")
         End Sub
