@@ -2,13 +2,13 @@
 # Starts the folder page: the SQL Server stand-in on its database file (made from src/Database when
 # it does not exist yet), fastcgi-mono-server4 serving site/, and nginx in front of it on loopback.
 # Builds nothing (run the README's build first). Ctrl-C stops all three.
-# Variables: HTTP_PORT (8080), FCGI_PORT (9080), DB_FILE (./Passwordstate.db), RUN_DIR (a new temporary folder).
+# Variables: HTTP_PORT (8080), FCGI_PORT (9080), DB_FILE (./demo.db), RUN_DIR (a new temporary folder).
 # The SQL Server port is the one in site/web.config.
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
 HTTP_PORT=${HTTP_PORT:-8080}
 FCGI_PORT=${FCGI_PORT:-9080}
-DB_FILE=${DB_FILE:-$here/Passwordstate.db}
+DB_FILE=${DB_FILE:-$here/demo.db}
 RUN_DIR=${RUN_DIR:-$(mktemp -d)}
 SQL_PORT=$(grep -o 'Server=127.0.0.1,[0-9]*' "$here/site/web.config" | cut -d, -f2)
 pids=()

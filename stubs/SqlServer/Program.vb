@@ -13,7 +13,7 @@ Imports Microsoft.Data.Sqlite
 Module Program
 
     Function Main(args As String()) As Integer
-        Dim port = 14330, database = "Passwordstate.db", scripts As New List(Of String)
+        Dim port = 14330, database = "demo.db", scripts As New List(Of String)
         For i = 0 To args.Length - 2
             Select Case args(i)
                 Case "--port" : port = CInt(args(i + 1))
