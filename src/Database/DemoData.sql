@@ -71,7 +71,7 @@ INSERT INTO [Passwords] (PasswordListID, Title, UserName, Description, Password,
 VALUES (3, N'Intranet Portal', N'jsmith', N'Staff intranet', N'Hn3$kW8!pQ2x', N'https://intranet.example.com', N'Shared with the help desk.', DATEADD(day, 200, GETDATE()));
 GO
 
-INSERT INTO [PasswordsACL] (PasswordID, UserID, Permissions) VALUES (5, N'viewer', N'V');                -- PasswordACLID 1
+INSERT INTO [PasswordsACL] (PasswordID) VALUES (5);                                                   -- PasswordACLID 1
 INSERT INTO [FavoritePasswords] (UserID, PasswordID) VALUES (N'demo', 1);                                -- FavoritePasswordID 1
 GO
 

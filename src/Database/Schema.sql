@@ -73,10 +73,9 @@ GO
 
 -- A feature granted to a user (UserID) or to a security group (SecurityGroupID).
 CREATE TABLE [FeaturePermissions] (
-    FeaturePermissionID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    FeatureName         NVARCHAR(100)     NOT NULL,
-    UserID              NVARCHAR(255)     NULL,
-    SecurityGroupID     INT               NULL
+    FeatureName     NVARCHAR(100) NOT NULL,
+    UserID          NVARCHAR(255) NULL,
+    SecurityGroupID INT           NULL
 );
 GO
 
@@ -88,7 +87,6 @@ GO
 
 CREATE TABLE [PasswordStrengthPolicies] (
     PasswordStrengthPolicyID   INT           NOT NULL PRIMARY KEY,
-    PolicyName                 NVARCHAR(100) NOT NULL,
     MinimumLowerCaseCharacters INT           NOT NULL,
     MinimumUpperCaseCharacters INT           NOT NULL,
     MinimumNumericCharacters   INT           NOT NULL,
@@ -109,8 +107,7 @@ GO
 
 -- Stored in lower case: the page lower-cases the password and then matches exactly.
 CREATE TABLE [BadPasswords] (
-    BadPasswordID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    BadPassword   NVARCHAR(255)     NOT NULL
+    BadPassword NVARCHAR(255) NOT NULL
 );
 GO
 
@@ -162,12 +159,11 @@ GO
 -- A right (V view, M modify, A admin) on a folder or list, for a user or a security group.
 -- A one-time row is used up (deleted) when the user first sees or copies a password of the list.
 CREATE TABLE [PasswordListsACL] (
-    PasswordListACLID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    PasswordListID    INT               NOT NULL,
-    UserID            NVARCHAR(255)     NULL,
-    SecurityGroupID   INT               NULL,
-    Permissions       NVARCHAR(1)       NOT NULL,
-    OneTimeAccess     BIT               NOT NULL DEFAULT 0
+    PasswordListID  INT           NOT NULL,
+    UserID          NVARCHAR(255) NULL,
+    SecurityGroupID INT           NULL,
+    Permissions     NVARCHAR(1)   NOT NULL,
+    OneTimeAccess   BIT           NOT NULL DEFAULT 0
 );
 GO
 
@@ -196,13 +192,11 @@ CREATE TABLE [Passwords] (
 );
 GO
 
--- Individual permissions on a password (the grid marks such passwords with an icon).
+-- Passwords with individual permissions: the grid only marks them with an icon, so who holds
+-- them is not kept here.
 CREATE TABLE [PasswordsACL] (
-    PasswordACLID   INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    PasswordID      INT               NOT NULL,
-    UserID          NVARCHAR(255)     NULL,
-    SecurityGroupID INT               NULL,
-    Permissions     NVARCHAR(1)       NOT NULL
+    PasswordACLID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    PasswordID    INT               NOT NULL
 );
 GO
 
@@ -262,45 +256,40 @@ CREATE TABLE [GridSettings] (
 GO
 
 CREATE TABLE [Auditing] (
-    AuditingID     BIGINT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    AuditDate      DATETIME             NOT NULL,
-    UserID         NVARCHAR(255)        NULL,
-    ActivityName   NVARCHAR(100)        NOT NULL,
-    Description    NVARCHAR(MAX)        NOT NULL,
-    PasswordListID INT                  NULL,
-    PasswordID     INT                  NULL,
-    HostID         INT                  NULL
+    AuditDate      DATETIME      NOT NULL,
+    UserID         NVARCHAR(255) NULL,
+    ActivityName   NVARCHAR(100) NOT NULL,
+    Description    NVARCHAR(MAX) NOT NULL,
+    PasswordListID INT           NULL,
+    PasswordID     INT           NULL,
+    HostID         INT           NULL
 );
 GO
 
 CREATE TABLE [DebugInfo] (
-    DebugInfoID BIGINT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    LogDate     DATETIME             NOT NULL,
-    Title       NVARCHAR(255)        NOT NULL,
-    Details     NVARCHAR(MAX)        NOT NULL,
-    Category    NVARCHAR(50)         NOT NULL,
-    UserID      NVARCHAR(255)        NULL,
-    PageURL     NVARCHAR(1000)       NULL
+    LogDate  DATETIME       NOT NULL,
+    Title    NVARCHAR(255)  NOT NULL,
+    Details  NVARCHAR(MAX)  NOT NULL,
+    Category NVARCHAR(50)   NOT NULL,
+    UserID   NVARCHAR(255)  NULL,
+    PageURL  NVARCHAR(1000) NULL
 );
 GO
 
 -- A user's subscription to an event on one list (PasswordListID) or on all lists (NULL).
 CREATE TABLE [EmailSubscriptions] (
-    EmailSubscriptionID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    UserID              NVARCHAR(255)     NOT NULL,
-    EventName           NVARCHAR(100)     NOT NULL,
-    PasswordListID      INT               NULL
+    UserID         NVARCHAR(255) NOT NULL,
+    EventName      NVARCHAR(100) NOT NULL,
+    PasswordListID INT           NULL
 );
 GO
 
 -- Messages waiting for the mail service.
 CREATE TABLE [EmailQueue] (
-    EmailQueueID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    ToAddress    NVARCHAR(255)     NOT NULL,
-    Subject      NVARCHAR(500)     NOT NULL,
-    Body         NVARCHAR(MAX)     NOT NULL,
-    QueuedDate   DATETIME          NOT NULL,
-    SentDate     DATETIME          NULL
+    ToAddress  NVARCHAR(255) NOT NULL,
+    Subject    NVARCHAR(500) NOT NULL,
+    Body       NVARCHAR(MAX) NOT NULL,
+    QueuedDate DATETIME      NOT NULL
 );
 GO
 
@@ -316,9 +305,9 @@ VALUES (N'en-US', 0, 1, 1, 1,
     0, 0, N'30', N'', N'', N'http://127.0.0.1:8080', N'#2d3e50');
 GO
 
-INSERT INTO [PasswordStrengthPolicies] (PasswordStrengthPolicyID, PolicyName, MinimumLowerCaseCharacters, MinimumUpperCaseCharacters,
+INSERT INTO [PasswordStrengthPolicies] (PasswordStrengthPolicyID, MinimumLowerCaseCharacters, MinimumUpperCaseCharacters,
     MinimumNumericCharacters, MinimumSymbolCharacters, PreferredPasswordLength, RequiresUpperAndLowerCase, CalculationWeightings)
-VALUES (1, N'Default Policy', 1, 1, 1, 1, 12, 1, N'40;15;15;15;15');
+VALUES (1, 1, 1, 1, 1, 12, 1, N'40;15;15;15;15');
 GO
 
 INSERT INTO [SiteLocations] (SiteID, SiteLocation) VALUES (0, N'Internal');
