@@ -72,7 +72,6 @@ VALUES (3, N'Intranet Portal', N'jsmith', N'Staff intranet', N'Hn3$kW8!pQ2x', N'
 GO
 
 INSERT INTO [PasswordsACL] (PasswordID) VALUES (5);                                                   -- PasswordACLID 1
-INSERT INTO [FavoritePasswords] (UserID, PasswordID) VALUES (N'demo', 1);                                -- FavoritePasswordID 1
 GO
 
 -- DocumentIDs 1 and 2, both on folder 1; the second holds a script the download must strip.
