@@ -39,15 +39,13 @@ Namespace Passwordstate
         End Function
 
         ''' <summary>
-        ''' Removes the document from the folder shown; the id and the folder together name it,
-        ''' so a document of another folder is never touched.
+        ''' Removes the document the folder's grid names by its id.
         ''' </summary>
         Public Shared Sub DeletePasswordListDocument(ByVal DocumentID As Integer, ByVal PasswordListID As String, ByVal PasswordList As String, ByVal DocumentName As String, ByVal IsFolder As Boolean)
             Using SQLconn As New SqlConnection(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
                 SQLconn.Open()
-                Dim SQLcmd As New SqlCommand("DELETE FROM [Documents] WHERE DocumentID = @DocumentID AND PasswordListID = @PasswordListID", SQLconn)
+                Dim SQLcmd As New SqlCommand("DELETE FROM [Documents] WHERE DocumentID = @DocumentID", SQLconn)
                 SQLcmd.Parameters.AddWithValue("@DocumentID", DocumentID)
-                SQLcmd.Parameters.AddWithValue("@PasswordListID", PasswordListID)
                 SQLcmd.ExecuteNonQuery()
             End Using
         End Sub

@@ -20,7 +20,7 @@ Namespace Passwordstate
                 Dim SQLcmd As New SqlCommand("INSERT INTO [EmailQueue] (ToAddress, Subject, Body, QueuedDate) SELECT Users.EmailAddress, @Subject, @Body, GETDATE() FROM [EmailSubscriptions] INNER JOIN [Users] ON Users.UserID = EmailSubscriptions.UserID " &
                     "WHERE EmailSubscriptions.EventName = @EventName AND (EmailSubscriptions.PasswordListID IS NULL OR EmailSubscriptions.PasswordListID = @PasswordListID)", SQLconn)
                 SQLcmd.Parameters.AddWithValue("@Subject", EventName & ": " & Title)
-                SQLcmd.Parameters.AddWithValue("@Body", HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & "): " & EventName & " - '" & Title & "' (PasswordID " & PasswordID & ") in '" & PasswordList & "' at " & DateTime.Now & "." & Extra)
+                SQLcmd.Parameters.AddWithValue("@Body", HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & "): " & EventName & " - '" & Title & "' (PasswordID " & PasswordID & ") in '" & PasswordList & "' at " & DateTime.Now & ".")
                 SQLcmd.Parameters.AddWithValue("@EventName", EventName)
                 SQLcmd.Parameters.AddWithValue("@PasswordListID", PasswordListID)
                 SQLcmd.ExecuteNonQuery()
