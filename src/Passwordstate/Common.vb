@@ -91,6 +91,19 @@ Namespace Passwordstate
             Return "/images/filetypes/" & Extension & "-16.png"
         End Function
 
+        ''' <summary>
+        ''' Adds one parameter for each value and returns their names for an IN (...) list, so the
+        ''' ids the page passes stay parameters however many there are.
+        ''' </summary>
+        Friend Shared Function AddInParameters(ByVal SQLcmd As SqlCommand, ByVal Name As String, ByVal Values As String()) As String
+            Dim Names As New List(Of String)
+            For Each Value As String In Values
+                Names.Add(Name & Names.Count)
+                SQLcmd.Parameters.AddWithValue(Names(Names.Count - 1), Value)
+            Next
+            Return String.Join(", ", Names)
+        End Function
+
     End Class
 
 End Namespace

@@ -24,12 +24,8 @@ Namespace Passwordstate
                 Dim SQLcmd As New SqlCommand("", SQLconn)
                 SQLcmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
 
-                Dim ListParameters As New List(Of String)
-                For Each ListID As String In PasswordListIDs.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
-                    ListParameters.Add("@PasswordListID" & ListParameters.Count)
-                    SQLcmd.Parameters.AddWithValue(ListParameters.Last, ListID)
-                Next
-                If ListParameters.Count = 0 Then ListParameters.Add("NULL")
+                Dim ListParameters As String = Common.AddInParameters(SQLcmd, "@PasswordListID", PasswordListIDs.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries))
+                If ListParameters = "" Then ListParameters = "NULL"
 
                 Dim WordConditions As New List(Of String)
                 For Each Word As String In SearchText.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
@@ -54,7 +50,7 @@ Namespace Passwordstate
                     "INNER JOIN [PasswordStrengthPolicies] ON PasswordStrengthPolicies.PasswordStrengthPolicyID = PasswordLists.PasswordStrengthPolicyID " &
                     "LEFT OUTER JOIN [AccountTypes] ON AccountTypes.AccountTypeID = Passwords.AccountTypeID " &
                     "LEFT OUTER JOIN [Users] AS CheckOutUsers ON CheckOutUsers.UserID = Passwords.CheckOutUserID " &
-                    "WHERE Passwords.Deleted = 0 AND Passwords.PasswordListID IN (" & String.Join(", ", ListParameters) & ") AND (" & String.Join(" OR ", WordConditions) & ") ORDER BY Passwords.Title"
+                    "WHERE Passwords.Deleted = 0 AND Passwords.PasswordListID IN (" & ListParameters & ") AND (" & String.Join(" OR ", WordConditions) & ") ORDER BY Passwords.Title"
                 Dim SQLda As New SqlDataAdapter(SQLcmd)
                 SQLda.Fill(dt)
             End Using

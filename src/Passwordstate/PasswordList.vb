@@ -35,12 +35,7 @@ Namespace Passwordstate
             Dim dt As New DataTable
             Using SQLconn As New SqlConnection(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
                 Dim SQLcmd As New SqlCommand("", SQLconn)
-                Dim ParameterNames As New List(Of String)
-                For i As Integer = 0 To PasswordListIDs.Length - 1
-                    ParameterNames.Add("@PasswordListID" & i)
-                    SQLcmd.Parameters.AddWithValue("@PasswordListID" & i, PasswordListIDs(i))
-                Next
-                SQLcmd.CommandText = "SELECT PasswordList, PasswordListID, Description, SiteID, ManualFolderPermissions, CustomPermalink FROM [PasswordLists] WHERE PasswordListID IN (" & String.Join(", ", ParameterNames) & ")"
+                SQLcmd.CommandText = "SELECT PasswordList, PasswordListID, Description, SiteID, ManualFolderPermissions, CustomPermalink FROM [PasswordLists] WHERE PasswordListID IN (" & Common.AddInParameters(SQLcmd, "@PasswordListID", PasswordListIDs) & ")"
                 Dim SQLda As New SqlDataAdapter(SQLcmd)
                 SQLda.Fill(dt)
             End Using
@@ -66,16 +61,11 @@ Namespace Passwordstate
             Dim dt As New DataTable
             Using SQLconn As New SqlConnection(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
                 Dim SQLcmd As New SqlCommand("", SQLconn)
-                Dim ParameterNames As New List(Of String)
-                For i As Integer = 0 To PasswordListIDs.Length - 1
-                    ParameterNames.Add("@PasswordListID" & i)
-                    SQLcmd.Parameters.AddWithValue("@PasswordListID" & i, PasswordListIDs(i))
-                Next
                 SQLcmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
                 SQLcmd.CommandText = "SELECT ISNULL(MIN(PasswordListsACL.Permissions), N'G') AS Permissions, PasswordLists.PropagatePermissions, TreeViewState.ParentListID " &
                     "FROM [PasswordLists] INNER JOIN [TreeViewState] ON TreeViewState.PasswordListID = PasswordLists.PasswordListID " &
                     "LEFT OUTER JOIN [PasswordListsACL] ON PasswordListsACL.PasswordListID = PasswordLists.PasswordListID AND (PasswordListsACL.UserID = @UserID OR PasswordListsACL.SecurityGroupID IN (SELECT SecurityGroupID FROM [SecurityGroupsMembership] WHERE UserID = @UserID)) " &
-                    "WHERE PasswordLists.PasswordListID IN (" & String.Join(", ", ParameterNames) & ") GROUP BY PasswordLists.PasswordListID, PasswordLists.PropagatePermissions, TreeViewState.ParentListID"
+                    "WHERE PasswordLists.PasswordListID IN (" & Common.AddInParameters(SQLcmd, "@PasswordListID", PasswordListIDs) & ") GROUP BY PasswordLists.PasswordListID, PasswordLists.PropagatePermissions, TreeViewState.ParentListID"
                 Dim SQLda As New SqlDataAdapter(SQLcmd)
                 SQLda.Fill(dt)
             End Using

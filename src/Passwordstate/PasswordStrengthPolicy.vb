@@ -16,12 +16,7 @@ Namespace Passwordstate
             Dim dt As New DataTable
             Using SQLconn As New SqlConnection(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
                 Dim SQLcmd As New SqlCommand("", SQLconn)
-                Dim ParameterNames As New List(Of String)
-                For i As Integer = 0 To PolicyIDs.Length - 1
-                    ParameterNames.Add("@PolicyID" & i)
-                    SQLcmd.Parameters.AddWithValue("@PolicyID" & i, PolicyIDs(i))
-                Next
-                SQLcmd.CommandText = "SELECT MinimumLowerCaseCharacters, MinimumUpperCaseCharacters, MinimumNumericCharacters, MinimumSymbolCharacters, PreferredPasswordLength, RequiresUpperAndLowerCase, CalculationWeightings FROM [PasswordStrengthPolicies] WHERE PasswordStrengthPolicyID IN (" & String.Join(", ", ParameterNames) & ")"
+                SQLcmd.CommandText = "SELECT MinimumLowerCaseCharacters, MinimumUpperCaseCharacters, MinimumNumericCharacters, MinimumSymbolCharacters, PreferredPasswordLength, RequiresUpperAndLowerCase, CalculationWeightings FROM [PasswordStrengthPolicies] WHERE PasswordStrengthPolicyID IN (" & Common.AddInParameters(SQLcmd, "@PolicyID", PolicyIDs) & ")"
                 Dim SQLda As New SqlDataAdapter(SQLcmd)
                 SQLda.Fill(dt)
             End Using
