@@ -80,7 +80,7 @@ CREATE TABLE [FeaturePermissions] (
 GO
 
 CREATE TABLE [SiteLocations] (
-    SiteID       INT           NOT NULL PRIMARY KEY,                  -- 0 = Internal
+    SiteID       INT           NOT NULL PRIMARY KEY,
     SiteLocation NVARCHAR(100) NOT NULL
 );
 GO
@@ -131,7 +131,7 @@ CREATE TABLE [PasswordLists] (
     Description              NVARCHAR(MAX)  NULL,
     Folder                   BIT            NOT NULL DEFAULT 0,
     TreePath                 NVARCHAR(4000) NOT NULL DEFAULT N'\',    -- path of the parent: '\' or '\A\B'
-    SiteID                   INT            NOT NULL DEFAULT 0,
+    SiteID                   INT            NOT NULL DEFAULT 0,       -- 0 = Internal, which has no SiteLocations row
     ImageFileName            NVARCHAR(255)  NULL,                     -- under ~/images/lookupimages/
     CustomPermalink          NVARCHAR(255)  NULL,
     ManualFolderPermissions  BIT            NOT NULL DEFAULT 0,
@@ -294,7 +294,8 @@ CREATE TABLE [EmailQueue] (
 GO
 
 -- Rows the page needs to open at all: the system settings, policy 1 (its strength indicator),
--- the Internal site, and Passwords Home (row 0, a folder) with its tree root.
+-- and Passwords Home (row 0, a folder) with its tree root. Site 0 needs no row: the page names
+-- it "Internal" itself.
 INSERT INTO [SystemSettings] (CultureInfo, PassiveNode, AllowDocuments, AllowViewPasswordListPermissions, CreateFoldersPasswordsHome,
     ShowManageFolderPermissions, ExpireNowViewAccess, ModifyPermissions, EnableCompareScreen, BrowserRSL, ClientRSL, RSLMatchingPasswords,
     SessionRecordingWarning, ShowEmailPermalinks, ShowSelfDestructPassword, SyncLinkedPasswordDeleteStatus, BadPasswordStrengthIndicator,
@@ -308,9 +309,6 @@ GO
 INSERT INTO [PasswordStrengthPolicies] (PasswordStrengthPolicyID, MinimumLowerCaseCharacters, MinimumUpperCaseCharacters,
     MinimumNumericCharacters, MinimumSymbolCharacters, PreferredPasswordLength, RequiresUpperAndLowerCase, CalculationWeightings)
 VALUES (1, 1, 1, 1, 1, 12, 1, N'40;15;15;15;15');
-GO
-
-INSERT INTO [SiteLocations] (SiteID, SiteLocation) VALUES (0, N'Internal');
 GO
 
 INSERT INTO [PasswordLists] (PasswordListID, PasswordList, Description, Folder, TreePath) VALUES (0, N'Passwords Home', N'', 1, N'\');
