@@ -1,7 +1,7 @@
 ' Stand-in for Telerik UI for ASP.NET AJAX (Telerik.Web.UI): RadGrid, its table view, columns and items.
 ' Written from the page's own calls; renders a plain HTML table and posts back with ASP.NET's __doPostBack.
 '
-' - Binding: NeedDataSource, then DataSource (DataTable, DataView or any IEnumerable) filtered by
+' - Binding: NeedDataSource, then DataSource (a DataTable, or any IEnumerable) filtered by
 '   MasterTableView.FilterExpression (DataView.RowFilter), sorted by SortExpressions, paged by
 '   AllowPaging/PageSize/CurrentPageIndex. One GridDataItem per row, ID "r<index>" (the grid is a naming container,
 '   so a control in a row has a UniqueID such as "SearchPasswordsGrid$r0$SearchPasswordsRadMenu"). Each item is
@@ -133,9 +133,8 @@ Namespace Telerik.Web.UI
             RaiseEvent NeedDataSource(Me, New GridNeedDataSourceEventArgs())
 
             Dim rows As New List(Of Object)
-            Dim view = TryCast(DataSource, DataView)
-            If TypeOf DataSource Is DataTable Then view = New DataView(DirectCast(DataSource, DataTable))
-            If view IsNot Nothing Then
+            If TypeOf DataSource Is DataTable Then
+                Dim view As New DataView(DirectCast(DataSource, DataTable))
                 If Not String.IsNullOrEmpty(MasterTableView.FilterExpression) Then view.RowFilter = MasterTableView.FilterExpression
                 If MasterTableView.SortExpressions.List.Count > 0 Then
                     view.Sort = String.Join(", ", MasterTableView.SortExpressions.List.Select(Function(s) "[" & s.FieldName & "] ASC"))
@@ -162,13 +161,13 @@ Namespace Telerik.Web.UI
                 Dim item As New GridDataItem(MasterTableView, i, rows(first + i)) With {.ID = "r" & i, .EnableViewState = False}
                 Controls.Add(item)
                 Dim keys As New Hashtable
-                For Each key In If(MasterTableView.DataKeyNames, New String() {})
+                For Each key In MasterTableView.DataKeyNames
                     keys(key) = DataBinder.Eval(item.DataItem, key)
                 Next
                 MasterTableView.DataKeyValues.List.Add(keys)
                 For Each column In Columns.List
                     Dim cell As New TableCell
-                    item.Cells(If(column.UniqueName, "")) = cell
+                    item.Cells(column.UniqueName) = cell
                     item.Controls.Add(cell)
                     column.InitializeCell(cell, item.DataItem)
                 Next
@@ -190,10 +189,8 @@ Namespace Telerik.Web.UI
         End Function
 
         Private Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
-            If eventArgument.StartsWith("Page$") Then
-                CurrentPageIndex = CInt(eventArgument.Substring(5))
-                Bind()
-            End If
+            CurrentPageIndex = CInt(eventArgument.Substring(5))
+            Bind()
         End Sub
 
         Protected Overrides Sub RenderContents(w As HtmlTextWriter)

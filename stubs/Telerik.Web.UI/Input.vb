@@ -7,10 +7,11 @@
 '   OnClientSelectedIndexChanging as
 '       handler(sender, args)
 '   sender: the <select> element; args.get_item().get_text() / .get_value(): the newly chosen option;
-'   args.set_cancel(true) or returning false puts the previous selection back and skips the postback.
-'   Otherwise, with AutoPostBack, __doPostBack('<UniqueID>', '') posts the form and SelectedIndexChanged is raised.
+'   args.set_cancel(true) puts the previous selection back and skips the postback. Otherwise
+'   __doPostBack('<UniqueID>', '') posts the form (both combo boxes have AutoPostBack) and SelectedIndexChanged
+'   is raised.
 '   The helper radStandInEvent is in Menu.vb.
-' - RadTextBox is an ASP.NET TextBox (Text, TextChanged, AutoPostBack). ClientEvents.OnValueChanged names a
+' - RadTextBox is an ASP.NET TextBox (Text, TextChanged, AutoPostBack). ClientEvents.OnValueChanged names the
 '   page function called as handler(sender, null) on change, sender = the <input> element, before the
 '   AutoPostBack postback.
 Imports System.Collections.Generic
@@ -70,12 +71,9 @@ Namespace Telerik.Web.UI
 
         Protected Overrides Sub AddAttributesToRender(w As HtmlTextWriter)
             w.AddAttribute(HtmlTextWriterAttribute.Name, UniqueID)
-            If AutoPostBack OrElse Not String.IsNullOrEmpty(OnClientSelectedIndexChanging) Then
-                w.AddAttribute(HtmlTextWriterAttribute.Onchange, "var o=this.options[this.selectedIndex];if(" &
-                    ClientEvent.Expr(OnClientSelectedIndexChanging, "this", "o.text", "o.value") & "){" &
-                    If(AutoPostBack, Page.ClientScript.GetPostBackEventReference(Me, "") & ";", "") &
-                    "}else{this.selectedIndex=" & SelectedIndex & ";}")
-            End If
+            w.AddAttribute(HtmlTextWriterAttribute.Onchange, "var o=this.options[this.selectedIndex];if(" &
+                ClientEvent.Expr(OnClientSelectedIndexChanging, "this", "o.text", "o.value") & "){" &
+                Page.ClientScript.GetPostBackEventReference(Me, "") & ";}else{this.selectedIndex=" & SelectedIndex & ";}")
             MyBase.AddAttributesToRender(w)
         End Sub
 
@@ -129,7 +127,7 @@ Namespace Telerik.Web.UI
         Public ReadOnly Property ClientEvents As New InputClientEvents
 
         Protected Overrides Sub AddAttributesToRender(w As HtmlTextWriter)
-            If Not String.IsNullOrEmpty(ClientEvents.OnValueChanged) Then Attributes("onchange") = ClientEvents.OnValueChanged & "(this,null);"
+            Attributes("onchange") = ClientEvents.OnValueChanged & "(this,null);"
             MyBase.AddAttributesToRender(w)
         End Sub
     End Class

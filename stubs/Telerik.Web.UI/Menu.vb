@@ -6,7 +6,7 @@
 '       handler(sender, args)
 '   sender: the menu's outer <div> element (id = the menu's ClientID);
 '   args.get_item().get_text() / args.get_item().get_value(): the clicked item's Text and Value (as set on the
-'   server, e.g. during the grid's ItemDataBound); args.set_cancel(true) or returning false stops the click.
+'   server, e.g. during the grid's ItemDataBound); args.set_cancel(true) stops the click.
 '   The root item (the one holding sub-items) also goes through the handler, then toggles its sub-list.
 ' - Otherwise an item with PostBack on (the default) posts back with
 '       __doPostBack('<menu UniqueID>', '<index path>')      e.g. '0:1' = second sub-item of the first root item
@@ -177,19 +177,19 @@ Namespace Telerik.Web.UI
 
     ''' <summary>
     ''' The one client helper menus and combo boxes share: radStandInEvent(handlerName, sender, text, value) calls
-    ''' window[handlerName](sender, args) when a name is given and returns False when the handler returned false or
-    ''' called args.set_cancel(true). args.get_item() has get_text() and get_value().
+    ''' window[handlerName](sender, args) and returns false when the handler called args.set_cancel(true).
+    ''' args.get_item() has get_text() and get_value().
     ''' </summary>
     Friend Module ClientEvent
         Private Const Script As String = "function radStandInEvent(h,s,t,v){var c=false,i={get_text:function(){return t},get_value:function(){return v}}," &
-            "a={get_item:function(){return i},set_cancel:function(x){c=x},get_cancel:function(){return c}};return !(h&&window[h](s,a)===false)&&!c;}" & vbLf
+            "a={get_item:function(){return i},set_cancel:function(x){c=x}};window[h](s,a);return !c;}" & vbLf
 
         Sub Register(page As Page)
             page.ClientScript.RegisterClientScriptBlock(GetType(ClientEvent), "radStandInEvent", Script, True)
         End Sub
 
         Function Quote(value As String) As String
-            Return "'" & HttpUtility.JavaScriptStringEncode(If(value, "")) & "'"
+            Return "'" & HttpUtility.JavaScriptStringEncode(value) & "'"
         End Function
 
         Function Expr(handler As String, senderJs As String, textJs As String, valueJs As String) As String

@@ -54,8 +54,7 @@ Namespace Telerik.Web.UI
 
         Protected Overrides Sub OnPreRender(e As EventArgs)
             MyBase.OnPreRender(e)
-            Dim target = TryCast(NamingContainer.FindControl(TargetControlID), IAttributeAccessor)
-            If target Is Nothing Then Return
+            Dim target = DirectCast(NamingContainer.FindControl(TargetControlID), IAttributeAccessor)
             Dim tip = "document.getElementById('" & ClientID & "')"
             target.SetAttribute("onmouseover", tip & ".style.display='block';")
             target.SetAttribute("onmouseout", "if(event.relatedTarget!==" & tip & ")" & tip & ".style.display='none';")
@@ -113,8 +112,8 @@ Namespace Telerik.Web.UI
         Private _result As String
         Public Sub ProcessGroup(group As RadFilterGroupExpression)
             _result = String.Join(" " & group.GroupOperation.ToString().ToUpperInvariant() & " ",
-                group.Expressions.List.OfType(Of RadFilterContainsFilterExpression).Select(
-                    Function(x) "([" & x.FieldName & "] LIKE '%" & If(x.Value, "").Replace("'", "''") & "%')"))
+                group.Expressions.List.Cast(Of RadFilterContainsFilterExpression).Select(
+                    Function(x) "([" & x.FieldName & "] LIKE '%" & x.Value.Replace("'", "''") & "%')"))
         End Sub
         Public ReadOnly Property Result As String
             Get
