@@ -34,7 +34,6 @@ Module Program
         ' A .res file: an empty 32-byte entry, then the entry header (DataSize, HeaderSize,
         ' TYPE = 0xFFFF + 0x0EBB, NAME = 0xFFFF + 101, DataVersion, MemoryFlags, LanguageId,
         ' Version, Characteristics) and the data, padded to a DWORD boundary.
-        Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(args(1))))
         Using w As New BinaryWriter(File.Create(args(1)))
             w.Write(New Byte() {0, 0, 0, 0, 32, 0, 0, 0, &HFF, &HFF, 0, 0, &HFF, &HFF, 0, 0})
             w.Write(New Byte(15) {})
