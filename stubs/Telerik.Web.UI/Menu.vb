@@ -8,7 +8,7 @@
 '   args.get_item().get_text() / args.get_item().get_value(): the clicked item's Text and Value (as set on the
 '   server, e.g. during the grid's ItemDataBound); args.set_cancel(true) stops the click.
 '   The root item (the one holding sub-items) also goes through the handler, then toggles its sub-list.
-' - Otherwise an item with PostBack on (the default) posts back with
+' - Otherwise an item without sub-items posts back with
 '       __doPostBack('<menu UniqueID>', '<index path>')      e.g. '0:1' = second sub-item of the first root item
 '   which raises ItemClick on the server with that item.
 ' - Disabled items render with class "rmDisabled", their ToolTip as title and no click script; invisible items
@@ -107,12 +107,8 @@ Namespace Telerik.Web.UI
                 If Not item.ForeColor.IsEmpty Then w.AddStyleAttribute(HtmlTextWriterStyle.Color, ColorTranslator.ToHtml(item.ForeColor))
                 If item.Enabled Then
                     w.AddAttribute(HtmlTextWriterAttribute.Class, "rmLink")
-                    Dim action = ""
-                    If item.Items.Count > 0 Then
-                        action = "var g=this.parentNode.lastChild;g.style.display=g.style.display=='block'?'none':'block';"
-                    ElseIf item.PostBack Then
-                        action = Page.ClientScript.GetPostBackEventReference(Me, itemPath) & ";"
-                    End If
+                    Dim action = If(item.Items.Count > 0, "var g=this.parentNode.lastChild;g.style.display=g.style.display=='block'?'none':'block';",
+                                    Page.ClientScript.GetPostBackEventReference(Me, itemPath) & ";")
                     w.AddAttribute(HtmlTextWriterAttribute.Onclick, "if(" & ClientEvent.Expr(OnClientItemClicking, "document.getElementById('" & ClientID & "')",
                         ClientEvent.Quote(item.Text), ClientEvent.Quote(item.Value)) & "){" & action & "}return false;")
                 Else
@@ -139,7 +135,7 @@ Namespace Telerik.Web.UI
         Public Property HoveredImageUrl As String
         Public Property ExpandedImageUrl As String
         Public Property FocusedCssClass As String
-        Public Property PostBack As Boolean = True
+        Public Property PostBack As Boolean
         Public ReadOnly Property GroupSettings As New MenuItemGroupSettings
         Public ReadOnly Property Items As New RadMenuItemCollection
     End Class
