@@ -53,14 +53,12 @@ Namespace Telerik.Web.UI
             End Set
         End Property
 
-        ''' <summary>Setting a value no item has leaves the selection as it is.</summary>
         Public Property SelectedValue As String
             Get
-                Return If(SelectedIndex < Items.List.Count, Items.List(SelectedIndex).OptionValue, "")
+                Return Items.List(SelectedIndex).OptionValue
             End Get
             Set(value As String)
-                Dim index = Items.List.FindIndex(Function(i) i.OptionValue = value)
-                If index >= 0 Then SelectedIndex = index
+                SelectedIndex = Items.List.FindIndex(Function(i) i.OptionValue = value)
             End Set
         End Property
 
