@@ -72,16 +72,21 @@ Namespace Telerik.Web.UI
         Inherits WebControl
         Implements INamingContainer, IPostBackEventHandler
 
+        Private Shared ReadOnly FilterFunctions As String() = {"NoFilter", "Contains", "DoesNotContain", "StartsWith", "EndsWith",
+            "EqualTo", "NotEqualTo", "GreaterThan", "LessThan", "GreaterThanOrEqualTo", "LessThanOrEqualTo", "Between",
+            "NotBetween", "IsEmpty", "NotIsEmpty", "IsNull", "NotIsNull", "Custom"}
         Private _bound As Boolean
         Private _rowCount As Integer
         Private _pageCount As Integer
 
         Public Sub New()
             MyBase.New(HtmlTextWriterTag.Div)
+            For Each name In FilterFunctions
+                FilterMenu.Items.Add(New RadMenuItem With {.Text = name})
+            Next
         End Sub
 
         Public ReadOnly Property MasterTableView As New GridTableView
-        ''' <summary>Holds no items: the stand-in renders no filter menu.</summary>
         Public ReadOnly Property FilterMenu As New GridFilterMenu
         Public ReadOnly Property HeaderStyle As New TableItemStyle
         Public ReadOnly Property GroupingSettings As New GridGroupingSettings
