@@ -5,6 +5,7 @@
 '     __doPostBack('<RadAjaxManager1 UniqueID>', argument)
 ' (RadAjaxManager1 sits directly in the form, so its UniqueID equals its ClientID, "RadAjaxManager1"), which
 ' raises AjaxRequest on the server. The manager itself renders nothing.
+Imports System.Collections.Generic
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
@@ -23,6 +24,7 @@ Namespace Telerik.Web.UI
         Inherits WebControl
         Implements IPostBackEventHandler
 
+        ''' <summary>Only holds what the page sets: full postbacks update every control.</summary>
         Public ReadOnly Property AjaxSettings As New AjaxSettingsCollection
 
         Public Event AjaxRequest As RadAjaxControl.AjaxRequestDelegate
@@ -41,9 +43,10 @@ Namespace Telerik.Web.UI
         End Sub
     End Class
 
-    ''' <summary>Keeps nothing: full postbacks update every control.</summary>
     Public Class AjaxSettingsCollection
+        Private ReadOnly _list As New List(Of AjaxSetting)
         Public Sub Add(setting As AjaxSetting)
+            _list.Add(setting)
         End Sub
     End Class
 
@@ -53,7 +56,9 @@ Namespace Telerik.Web.UI
     End Class
 
     Public Class AjaxUpdatedControlsCollection
+        Private ReadOnly _list As New List(Of AjaxUpdatedControl)
         Public Sub Add(updatedControl As AjaxUpdatedControl)
+            _list.Add(updatedControl)
         End Sub
     End Class
 
