@@ -6,9 +6,9 @@
 '       handler(sender, args)
 '   sender: the menu's outer <div> element (id = the menu's ClientID);
 '   args.get_item().get_text() / args.get_item().get_value(): the clicked item's Text and Value (as set on the
-'   server, e.g. during the grid's ItemDataBound); args.set_cancel(true) or returning false stops the click.
+'   server, e.g. during the grid's ItemDataBound); args.set_cancel(true) stops the click.
 '   The root item (the one holding sub-items) also goes through the handler, then toggles its sub-list.
-' - Otherwise an item with PostBack on (the default) posts back with
+' - Otherwise an item without sub-items posts back with
 '       __doPostBack('<menu UniqueID>', '<index path>')      e.g. '0:1' = second sub-item of the first root item
 '   which raises ItemClick on the server with that item.
 ' - Disabled items render with class "rmDisabled", their ToolTip as title and no click script; invisible items
@@ -107,12 +107,8 @@ Namespace Telerik.Web.UI
                 If Not item.ForeColor.IsEmpty Then w.AddStyleAttribute(HtmlTextWriterStyle.Color, ColorTranslator.ToHtml(item.ForeColor))
                 If item.Enabled Then
                     w.AddAttribute(HtmlTextWriterAttribute.Class, "rmLink")
-                    Dim action = ""
-                    If item.Items.Count > 0 Then
-                        action = "var g=this.parentNode.lastChild;g.style.display=g.style.display=='block'?'none':'block';"
-                    ElseIf item.PostBack Then
-                        action = Page.ClientScript.GetPostBackEventReference(Me, itemPath) & ";"
-                    End If
+                    Dim action = If(item.Items.Count > 0, "var g=this.parentNode.lastChild;g.style.display=g.style.display=='block'?'none':'block';",
+                                    Page.ClientScript.GetPostBackEventReference(Me, itemPath) & ";")
                     w.AddAttribute(HtmlTextWriterAttribute.Onclick, "if(" & ClientEvent.Expr(OnClientItemClicking, "document.getElementById('" & ClientID & "')",
                         ClientEvent.Quote(item.Text), ClientEvent.Quote(item.Value)) & "){" & action & "}return false;")
                 Else
@@ -139,7 +135,7 @@ Namespace Telerik.Web.UI
         Public Property HoveredImageUrl As String
         Public Property ExpandedImageUrl As String
         Public Property FocusedCssClass As String
-        Public Property PostBack As Boolean = True
+        Public Property PostBack As Boolean
         Public ReadOnly Property GroupSettings As New MenuItemGroupSettings
         Public ReadOnly Property Items As New RadMenuItemCollection
     End Class
@@ -177,19 +173,19 @@ Namespace Telerik.Web.UI
 
     ''' <summary>
     ''' The one client helper menus and combo boxes share: radStandInEvent(handlerName, sender, text, value) calls
-    ''' window[handlerName](sender, args) when a name is given and returns False when the handler returned false or
-    ''' called args.set_cancel(true). args.get_item() has get_text() and get_value().
+    ''' window[handlerName](sender, args) and returns false when the handler called args.set_cancel(true).
+    ''' args.get_item() has get_text() and get_value().
     ''' </summary>
     Friend Module ClientEvent
         Private Const Script As String = "function radStandInEvent(h,s,t,v){var c=false,i={get_text:function(){return t},get_value:function(){return v}}," &
-            "a={get_item:function(){return i},set_cancel:function(x){c=x},get_cancel:function(){return c}};return !(h&&window[h](s,a)===false)&&!c;}" & vbLf
+            "a={get_item:function(){return i},set_cancel:function(x){c=x}};window[h](s,a);return !c;}" & vbLf
 
         Sub Register(page As Page)
             page.ClientScript.RegisterClientScriptBlock(GetType(ClientEvent), "radStandInEvent", Script, True)
         End Sub
 
         Function Quote(value As String) As String
-            Return "'" & HttpUtility.JavaScriptStringEncode(If(value, "")) & "'"
+            Return "'" & HttpUtility.JavaScriptStringEncode(value) & "'"
         End Function
 
         Function Expr(handler As String, senderJs As String, textJs As String, valueJs As String) As String
