@@ -22,7 +22,7 @@ Public Module TSql
 
     Public Const DateFormat = "yyyy-MM-dd HH:mm:ss.fff"
     Const IgnoreCase As RegexOptions = RegexOptions.IgnoreCase
-    Const Commands = "SELECT:193,INSERT:195,DELETE:196,UPDATE:197,WITH:197"
+    Const Commands = "SELECT:193,INSERT:195,DELETE:196,UPDATE:197"
 
     Public Function Open(connectionString As String) As SqliteConnection
         Dim db As New SqliteConnection(connectionString)
@@ -38,7 +38,6 @@ Public Module TSql
     Public Iterator Function Execute(db As SqliteConnection, batch As String, parameters As Dictionary(Of String, Object)) As IEnumerable(Of StatementResult)
         For Each sql In Translate(batch)
             Dim verb = Regex.Match(sql, "^\W*(\w+)").Groups(1).Value.ToUpperInvariant
-            If verb = "SET" Then Continue For ' SET NOCOUNT ON and the like
             Dim result As New StatementResult
             Using cmd = db.CreateCommand()
                 cmd.CommandText = sql
@@ -133,15 +132,6 @@ Public Module TSql
             ElseIf rest = "--" Then
                 i = batch.IndexOf(vbLf, i)
                 If i < 0 Then i = batch.Length
-            ElseIf rest = "/*" Then
-                i = batch.IndexOf("*/", i)
-                i = If(i < 0, batch.Length, i + 2)
-                code.Append(" "c)
-            ElseIf rest.StartsWith("[") Then
-                Dim e = batch.IndexOf("]"c, i)
-                If e < 0 Then e = batch.Length - 1
-                code.Append(batch, i, e - i + 1)
-                i = e + 1
             Else
                 code.Append(batch(i))
                 i += 1
@@ -154,12 +144,8 @@ Public Module TSql
         s = Regex.Replace(s, "\b(BIG)?INT\s+IDENTITY\s*(\(\s*\d+\s*,\s*\d+\s*\))?", "INTEGER", IgnoreCase)
         s = Regex.Replace(s, "\bISNULL\s*\(", "ifnull(", IgnoreCase)
         s = Regex.Replace(s, "\bGETDATE\s*\(\s*\)", "(strftime('%Y-%m-%d %H:%M:%f','now','localtime'))", IgnoreCase)
-        s = Regex.Replace(s, "\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", IgnoreCase)
-        s = Regex.Replace(s, "(?<=\x02\s*)\+|\+(?=\s*\x01)", "||")
         s = RewriteCalls(s, "LEN", Function(a) $"length(rtrim({a(0)}, ' '))")
-        s = RewriteCalls(s, "CONVERT", Function(a) $"CAST({a(1)} AS {a(0)})")
         s = RewriteCalls(s, "DATEADD", Function(a) $"strftime('%Y-%m-%d %H:%M:%f', {a(2)}, ({a(1)}) || ' {a(0).ToLowerInvariant}s')")
-        s = Top(s)
 
         Return s.Split(";"c).Where(Function(statement) statement.Trim.Length > 0).Select(
             Function(statement)
@@ -184,22 +170,6 @@ Public Module TSql
             Loop
             args.Add(s.Substring(start, e - start).Trim)
             s = s.Substring(0, m.Index) & rewrite(args.ToArray) & s.Substring(e + 1)
-        Loop
-    End Function
-
-    ''' <summary>SELECT TOP n … → SELECT … LIMIT n, at the end of that SELECT (its closing parenthesis or statement end).</summary>
-    Function Top(s As String) As String
-        Do
-            Dim m = Regex.Match(s, "\bSELECT(\s+DISTINCT)?\s+TOP\s*(?:\(\s*([^)]+?)\s*\)|(\d+|@\w+))", IgnoreCase)
-            If Not m.Success Then Return s
-            Dim depth = 0, e = m.Index + m.Length
-            Do Until e = s.Length OrElse (depth = 0 AndAlso (s(e) = ")"c OrElse s(e) = ";"c))
-                If s(e) = "("c Then depth += 1
-                If s(e) = ")"c Then depth -= 1
-                e += 1
-            Loop
-            s = s.Substring(0, m.Index) & "SELECT" & m.Groups(1).Value & s.Substring(m.Index + m.Length, e - m.Index - m.Length) &
-                " LIMIT " & m.Groups(2).Value & m.Groups(3).Value & " " & s.Substring(e)
         Loop
     End Function
 
