@@ -9,7 +9,7 @@ Imports Microsoft.Data.Sqlite
 ''' <summary>What one statement gave back: a result set (Names not Nothing) and/or a count of changed rows.</summary>
 Public Class StatementResult
     Public Names As String()
-    ''' <summary>int, bigint, bit, float, datetime, nvarchar or varbinary</summary>
+    ''' <summary>int, bit, datetime or nvarchar</summary>
     Public Types As String()
     Public Rows As New List(Of Object())
     ''' <summary>Rows changed by INSERT/UPDATE/DELETE, rows read by SELECT; -1 when the statement counts nothing.</summary>
@@ -20,7 +20,6 @@ End Class
 
 Public Module TSql
 
-    Public Const DateFormat = "yyyy-MM-dd HH:mm:ss.fff"
     Const IgnoreCase As RegexOptions = RegexOptions.IgnoreCase
     Const Commands = "SELECT:193,INSERT:195,DELETE:196,UPDATE:197"
 
@@ -42,7 +41,7 @@ Public Module TSql
             Using cmd = db.CreateCommand()
                 cmd.CommandText = sql
                 For Each name In Regex.Matches(sql, "@\w+").Select(Function(m) m.Value).Distinct()
-                    If parameters IsNot Nothing AndAlso parameters.ContainsKey(name) Then cmd.Parameters.AddWithValue(name, ToSqlite(parameters(name)))
+                    If parameters IsNot Nothing AndAlso parameters.ContainsKey(name) Then cmd.Parameters.AddWithValue(name, If(parameters(name), DBNull.Value))
                 Next
                 Dim command = Regex.Match(Commands, "(?<=^|,)" & verb & ":(\d+)")
                 Using reader = cmd.ExecuteReader()
@@ -75,16 +74,9 @@ Public Module TSql
     Function SqlType(declared As String, values As IEnumerable(Of Object)) As String
         If declared.Contains("BIT") Then Return "bit"
         If declared.Contains("DATE") Then Return "datetime"
-        If declared = "BIGINT" Then Return "bigint"
-        If declared.Contains("INT") AndAlso declared <> "INTEGER" Then Return "int"
-        If declared.Contains("FLOAT") OrElse declared.Contains("DEC") OrElse declared.Contains("NUMERIC") Then Return "float"
+        If declared.Contains("INT") Then Return "int"
         If declared.Contains("CHAR") Then Return "nvarchar"
-        If declared.Contains("BINARY") Then Return "varbinary"
-        Dim first = values.FirstOrDefault(Function(v) v IsNot DBNull.Value)
-        If TypeOf first Is Long Then Return If(values.All(Function(v) v Is DBNull.Value OrElse (v >= Integer.MinValue AndAlso v <= Integer.MaxValue)), "int", "bigint")
-        If TypeOf first Is Double Then Return "float"
-        If TypeOf first Is Byte() Then Return "varbinary"
-        Return "nvarchar"
+        Return If(TypeOf values.FirstOrDefault(Function(v) v IsNot DBNull.Value) Is Long, "int", "nvarchar")
     End Function
 
     ''' <summary>A SQLite value as the .NET value of its SQL Server type (Nothing for NULL).</summary>
@@ -92,24 +84,10 @@ Public Module TSql
         If value Is DBNull.Value Then Return Nothing
         Select Case type
             Case "int" : Return Convert.ToInt32(value, CultureInfo.InvariantCulture)
-            Case "bigint" : Return Convert.ToInt64(value, CultureInfo.InvariantCulture)
-            Case "float" : Return Convert.ToDouble(value, CultureInfo.InvariantCulture)
-            Case "bit"
-                If TypeOf value Is String Then Return value = "1" OrElse String.Equals(value, "True", StringComparison.OrdinalIgnoreCase)
-                Return Convert.ToDouble(value) <> 0
+            Case "bit" : Return Convert.ToDouble(value) <> 0
             Case "datetime" : Return Date.Parse(CStr(value), CultureInfo.InvariantCulture)
-            Case "varbinary" : Return If(TypeOf value Is Byte(), value, Encoding.UTF8.GetBytes(CStr(value)))
-            Case Else : Return If(TypeOf value Is Byte(), Encoding.UTF8.GetString(CType(value, Byte())), Convert.ToString(value, CultureInfo.InvariantCulture))
+            Case Else : Return Convert.ToString(value, CultureInfo.InvariantCulture)
         End Select
-    End Function
-
-    ''' <summary>A parameter's value as SQLite stores it: dates as sortable text, booleans as 0/1.</summary>
-    Function ToSqlite(value As Object) As Object
-        If value Is Nothing Then Return DBNull.Value
-        If TypeOf value Is Date Then Return CDate(value).ToString(DateFormat, CultureInfo.InvariantCulture)
-        If TypeOf value Is Boolean Then Return If(value, 1L, 0L)
-        If TypeOf value Is Decimal Then Return CDbl(value)
-        Return value
     End Function
 
     ''' <summary>Splits a batch into statements and rewrites the T-SQL that SQLite lacks.</summary>

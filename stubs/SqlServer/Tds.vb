@@ -189,16 +189,14 @@ Public Class TdsSession
             w.Write(CUShort(1)) ' nullable
             Select Case result.Types(i)
                 Case "int" : w.Write(New Byte() {&H26, 4})
-                Case "bigint" : w.Write(New Byte() {&H26, 8})
                 Case "bit" : w.Write(New Byte() {&H68, 1})
-                Case "float" : w.Write(New Byte() {&H6D, 8})
                 Case "datetime" : w.Write(New Byte() {&H6F, 8})
                 Case Else
-                    Dim column = i, text = result.Types(i) = "nvarchar"
-                    plp(i) = result.Rows.Any(Function(r) r(column) IsNot Nothing AndAlso If(text, 2 * r(column).Length, r(column).Length) > 8000)
-                    w.Write(CByte(If(text, &HE7, &HA5)))
+                    Dim column = i
+                    plp(i) = result.Rows.Any(Function(r) r(column) IsNot Nothing AndAlso 2 * r(column).Length > 8000)
+                    w.Write(CByte(&HE7))
                     w.Write(CUShort(If(plp(i), &HFFFF, 8000)))
-                    If text Then w.Write(Collation)
+                    w.Write(Collation)
             End Select
             w.Write(BVarChar(Left(result.Names(i), 128))) ' SQLite names an expression by its text
         Next
@@ -207,17 +205,13 @@ Public Class TdsSession
             For i = 0 To row.Length - 1
                 Dim value = row(i)
                 Select Case result.Types(i)
-                    Case "int", "bigint", "bit", "float", "datetime"
+                    Case "int", "bit", "datetime"
                         If value Is Nothing Then
                             w.Write(CByte(0))
                         ElseIf TypeOf value Is Integer Then
                             w.Write(CByte(4)) : w.Write(CInt(value))
-                        ElseIf TypeOf value Is Long Then
-                            w.Write(CByte(8)) : w.Write(CLng(value))
                         ElseIf TypeOf value Is Boolean Then
                             w.Write(CByte(1)) : w.Write(CByte(If(value, 1, 0)))
-                        ElseIf TypeOf value Is Double Then
-                            w.Write(CByte(8)) : w.Write(CDbl(value))
                         Else
                             Dim d = CDate(value)
                             w.Write(CByte(8))
@@ -225,7 +219,7 @@ Public Class TdsSession
                             w.Write(CUInt(Math.Min(Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3), 25919999)))
                         End If
                     Case Else
-                        Dim bytes As Byte() = If(value Is Nothing, Nothing, If(TypeOf value Is String, Encoding.Unicode.GetBytes(CStr(value)), value))
+                        Dim bytes = If(value Is Nothing, Nothing, Encoding.Unicode.GetBytes(CStr(value)))
                         If Not plp(i) Then
                             w.Write(CUShort(If(bytes Is Nothing, &HFFFF, bytes.Length)))
                             If bytes IsNot Nothing Then w.Write(bytes)
@@ -275,24 +269,14 @@ Public Class TdsSession
         Dim type = data(pos)
         pos += 1
         Select Case type
-            Case &H26, &H68, &H6D, &H6F ' INTN, BITN, FLTN, DATETIMN
+            Case &H26 ' INTN
                 Dim length = data(pos + 1), at = pos + 2
                 pos += 2 + length
                 If length = 0 Then Return Nothing
-                Select Case type
-                    Case &H68 : Return data(at) <> 0
-                    Case &H6D : Return If(length = 4, CDbl(BitConverter.ToSingle(data, at)), BitConverter.ToDouble(data, at))
-                    Case &H6F : Return New Date(1900, 1, 1).AddDays(BitConverter.ToInt32(data, at)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(data, at + 4) / 0.3))
-                End Select
-                Select Case length
-                    Case 1 : Return CInt(data(at))
-                    Case 2 : Return CInt(BitConverter.ToInt16(data, at))
-                    Case 4 : Return BitConverter.ToInt32(data, at)
-                    Case Else : Return BitConverter.ToInt64(data, at)
-                End Select
-            Case &HE7, &HEF, &HA7, &HAF, &HA5, &HAD ' NVARCHAR, NCHAR, VARCHAR, CHAR, VARBINARY, BINARY
+                Return If(length = 4, BitConverter.ToInt32(data, at), BitConverter.ToInt64(data, at))
+            Case &HE7 ' NVARCHAR
                 Dim max = BitConverter.ToUInt16(data, pos), bytes As Byte() = Nothing
-                pos += If(type = &HA5 OrElse type = &HAD, 2, 7)
+                pos += 7 ' max length, collation
                 If max = &HFFFF Then
                     Dim total = BitConverter.ToUInt64(data, pos)
                     pos += 8
@@ -311,24 +295,12 @@ Public Class TdsSession
                     pos += 2
                     If length <> &HFFFF Then bytes = data.AsSpan(pos, length).ToArray : pos += length
                 End If
-                If bytes Is Nothing OrElse type = &HA5 OrElse type = &HAD Then Return bytes
-                Return If(type = &HE7 OrElse type = &HEF, Encoding.Unicode, Encoding.Latin1).GetString(bytes)
-            Case &H2A ' DATETIME2N: time in 10^-scale seconds, then days since 0001-01-01
-                Dim scale = data(pos), length = data(pos + 1), at = pos + 2
-                pos += 2 + length
-                If length = 0 Then Return Nothing
-                Dim time = 0L
-                For i = length - 4 To 0 Step -1
-                    time = time * 256 + data(at + i)
-                Next
-                Dim days = data(at + length - 3) + data(at + length - 2) * 256 + data(at + length - 1) * 65536
-                Return New Date(TimeSpan.TicksPerDay * days + time * 10 ^ (7 - scale))
-            Case &H63, &H23, &H22 ' NTEXT, TEXT, IMAGE
-                pos += If(type = &H22, 4, 9)
-                Dim length = BitConverter.ToInt32(data, pos), bytes = If(length < 0, Nothing, data.AsSpan(pos + 4, length).ToArray)
+                Return If(bytes Is Nothing, Nothing, Encoding.Unicode.GetString(bytes))
+            Case &H63 ' NTEXT, as FreeTDS sends some ODBC string parameters
+                pos += 9 ' max length, collation
+                Dim length = BitConverter.ToInt32(data, pos), at = pos + 4
                 pos += 4 + Math.Max(length, 0)
-                If bytes Is Nothing OrElse type = &H22 Then Return bytes
-                Return If(type = &H63, Encoding.Unicode, Encoding.Latin1).GetString(bytes)
+                Return If(length < 0, Nothing, Encoding.Unicode.GetString(data, at, length))
             Case Else
                 Throw New NotSupportedException("Parameter type 0x" & type.ToString("X2") & " is not supported.")
         End Select
