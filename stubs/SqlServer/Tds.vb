@@ -1,4 +1,4 @@
-' Stand-in for SQL Server: one client connection speaking TDS 7.x, as Mono's System.Data.SqlClient and
+' Stand-in for SQL Server: one client connection speaking TDS 7.4, as Mono's System.Data.SqlClient and
 ' FreeTDS use it: PRELOGIN (no encryption), LOGIN7 (any login), SQL batches, RPC sp_executesql and attention.
 Imports System.IO
 Imports System.Net.Sockets
@@ -12,19 +12,13 @@ Public Class TdsSession
     Shared ReadOnly Collation As Byte() = {&H9, &H4, &HD0, 0, &H34}
     ReadOnly client As TcpClient, stream As NetworkStream, db As SqliteConnection
     ReadOnly response As New MemoryStream, w As New BinaryWriter(response)
-    Dim version As UInteger = &H74000004UI, packetSize As Integer = 4096
+    Dim packetSize As Integer = 4096
 
     Public Sub New(client As TcpClient, db As SqliteConnection)
         Me.client = client
         Me.db = db
         stream = client.GetStream()
     End Sub
-
-    ReadOnly Property Tds72 As Boolean
-        Get
-            Return version >= &H72000000UI
-        End Get
-    End Property
 
     Public Sub Run()
         Try
@@ -89,9 +83,9 @@ Public Class TdsSession
         Loop Until offset = data.Length
     End Sub
 
-    ''' <summary>TDS 7.2+ requests start with ALL_HEADERS; this is its length.</summary>
+    ''' <summary>Requests start with ALL_HEADERS (both clients speak TDS 7.4); this is its length.</summary>
     Function Headers(data As Byte()) As Integer
-        Return If(Tds72, BitConverter.ToInt32(data, 0), 0)
+        Return BitConverter.ToInt32(data, 0)
     End Function
 
     Sub PreLogin()
@@ -100,15 +94,13 @@ Public Class TdsSession
     End Sub
 
     Sub Login(data As Byte())
-        version = BitConverter.ToUInt32(data, 4)
         Dim size = BitConverter.ToInt32(data, 8)
         If size >= 512 AndAlso size <= 32767 Then packetSize = size
         Dim database = Encoding.Unicode.GetString(data, BitConverter.ToUInt16(data, 68), 2 * BitConverter.ToUInt16(data, 70))
         EnvChange(1, BVarChar(database), BVarChar("master"))
         EnvChange(7, New Byte() {5}.Concat(Collation).ToArray, {0})
         EnvChange(4, BVarChar(packetSize.ToString), BVarChar("4096"))
-        Dim name = BVarChar("Microsoft SQL Server"), tdsVersion = BitConverter.GetBytes(version)
-        Array.Reverse(tdsVersion)
+        Dim name = BVarChar("Microsoft SQL Server"), tdsVersion = data.Skip(4).Take(4).Reverse().ToArray
         w.Write(CByte(&HAD))
         w.Write(CUShort(1 + 4 + name.Length + 4))
         w.Write(CByte(1))
@@ -134,14 +126,14 @@ Public Class TdsSession
         w.Write(token)
         w.Write(CUShort(status))
         w.Write(CUShort(command))
-        If Tds72 Then w.Write(count) Else w.Write(CInt(count))
+        w.Write(count)
     End Sub
 
     Sub ErrorToken(message As String)
         message = Left(message, 2000)
         Dim server = BVarChar("SqlServer"), proc = BVarChar("")
         w.Write(CByte(&HAA))
-        w.Write(CUShort(4 + 1 + 1 + 2 + 2 * message.Length + server.Length + proc.Length + If(Tds72, 4, 2)))
+        w.Write(CUShort(4 + 1 + 1 + 2 + 2 * message.Length + server.Length + proc.Length + 4))
         w.Write(50000)
         w.Write(CByte(1))
         w.Write(CByte(16))
@@ -149,7 +141,7 @@ Public Class TdsSession
         w.Write(Encoding.Unicode.GetBytes(message))
         w.Write(server)
         w.Write(proc)
-        If Tds72 Then w.Write(1) Else w.Write(CShort(1))
+        w.Write(1)
     End Sub
 
     ''' <summary>Runs a batch and writes its results: per statement a result set and DONE (DONEINPROC in an RPC).</summary>
@@ -185,7 +177,7 @@ Public Class TdsSession
         w.Write(CByte(&H81))
         w.Write(CUShort(result.Names.Length))
         For i = 0 To result.Names.Length - 1
-            If Tds72 Then w.Write(0) Else w.Write(CShort(0))
+            w.Write(0) ' user type
             w.Write(CUShort(1)) ' nullable
             Select Case result.Types(i)
                 Case "int" : w.Write(New Byte() {&H26, 4})
@@ -235,26 +227,15 @@ Public Class TdsSession
         Next
     End Sub
 
-    ''' <summary>An RPC: sp_executesql with its statement, declarations and named parameters.</summary>
+    ''' <summary>An RPC: sp_executesql (both clients call it by its id, 10) with its statement, declarations and parameters.</summary>
     Sub Rpc(data As Byte())
-        Dim pos = Headers(data), nameLength = BitConverter.ToUInt16(data, pos), proc As String
-        If nameLength = &HFFFF Then
-            proc = BitConverter.ToUInt16(data, pos + 2).ToString
-            pos += 4
-        Else
-            proc = Encoding.Unicode.GetString(data, pos + 2, 2 * nameLength)
-            pos += 2 + 2 * nameLength
-        End If
-        pos += 2 ' option flags
+        Dim pos = Headers(data) + 6 ' &HFFFF, the procedure id, option flags
         Dim names As New List(Of String), values As New List(Of Object)
-        While pos < data.Length AndAlso data(pos) <> &H80 AndAlso data(pos) <> &HFF
+        While pos < data.Length
             names.Add(Encoding.Unicode.GetString(data, pos + 1, 2 * data(pos)))
             pos += 2 + 2 * data(pos) ' name, status flags
             values.Add(Value(data, pos))
         End While
-        If proc <> "10" AndAlso Not proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) Then
-            Throw New NotSupportedException("Could not find stored procedure '" & proc & "'.")
-        End If
         ' FreeTDS sends the values unnamed, in the order of the declarations (@P1 NVARCHAR(4000), ...).
         Dim declared = If(values.Count > 1, Regex.Matches(CStr(values(1)), "@\w+").Select(Function(m) m.Value).ToList, New List(Of String))
         Dim parameters As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
