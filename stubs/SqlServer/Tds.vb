@@ -33,7 +33,7 @@ Public Class TdsSession
                         Case 3 : Rpc(data)
                         Case 6 : Done(&HFD, &H20, 0, 0) ' attention: the request is already answered
                     End Select
-                Catch ex As Exception When Not TypeOf ex Is IOException
+                Catch ex As Exception ' a failed statement: the client gets the error instead of the results
                     response.SetLength(0)
                     ErrorToken(ex.Message)
                     Done(&HFD, 2, 0, 0)
@@ -146,29 +146,20 @@ Public Class TdsSession
 
     ''' <summary>Runs a batch and writes its results: per statement a result set and DONE (DONEINPROC in an RPC).</summary>
     Sub Results(sql As String, parameters As Dictionary(Of String, Object), rpc As Boolean)
-        Dim pending As StatementResult = Nothing, failed = False
+        Dim pending As StatementResult = Nothing
         Dim statementDone = Sub(more As Boolean) Done(If(rpc, &HFF, &HFD), If(more, 1, 0) Or If(pending.Count >= 0, &H10, 0), pending.Command, Math.Max(pending.Count, 0))
-        Try
-            For Each result In TSql.Execute(db, sql, parameters)
-                If pending IsNot Nothing Then statementDone(True)
-                If result.Names IsNot Nothing Then ResultSet(result)
-                pending = result
-            Next
-        Catch ex As Exception
+        For Each result In TSql.Execute(db, sql, parameters)
             If pending IsNot Nothing Then statementDone(True)
-            pending = Nothing
-            ErrorToken(ex.Message)
-            failed = True
-        End Try
+            If result.Names IsNot Nothing Then ResultSet(result)
+            pending = result
+        Next
         If rpc Then
-            If pending IsNot Nothing Then statementDone(True)
+            statementDone(True)
             w.Write(CByte(&H79))
             w.Write(0)
-            Done(&HFE, If(failed, 2, 0), &HE0, 0)
-        ElseIf pending IsNot Nothing Then
-            statementDone(False)
+            Done(&HFE, 0, &HE0, 0)
         Else
-            Done(&HFD, If(failed, 2, 0), 0, 0)
+            statementDone(False)
         End If
     End Sub
 
