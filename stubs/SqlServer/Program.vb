@@ -5,7 +5,6 @@
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 Imports System.Threading
 Imports Microsoft.Data.Sqlite
@@ -40,28 +39,14 @@ Module Program
             End Try
         End If
 
-        Dim listener As New TcpListener(IPAddress.Loopback, port), stopping = False
+        Dim listener As New TcpListener(IPAddress.Loopback, port)
         listener.Start()
         Console.WriteLine($"SqlServer stand-in listening on 127.0.0.1:{port}")
-        Dim onSignal = Sub(context As PosixSignalContext)
-                           context.Cancel = True
-                           stopping = True
-                           listener.Stop()
-                       End Sub
-        Using term = PosixSignalRegistration.Create(PosixSignal.SIGTERM, onSignal), interrupt = PosixSignalRegistration.Create(PosixSignal.SIGINT, onSignal)
-            Do
-                Dim client As TcpClient
-                Try
-                    client = listener.AcceptTcpClient()
-                Catch ex As SocketException When stopping
-                    Exit Do
-                End Try
-                Dim session As New TdsSession(client, TSql.Open(connectionString))
-                Dim thread As New Thread(AddressOf session.Run) With {.IsBackground = True}
-                thread.Start()
-            Loop
-        End Using
-        Return 0
+        Do
+            Dim session As New TdsSession(listener.AcceptTcpClient(), TSql.Open(connectionString))
+            Dim thread As New Thread(AddressOf session.Run) With {.IsBackground = True}
+            thread.Start()
+        Loop
     End Function
 
 End Module
