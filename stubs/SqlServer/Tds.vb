@@ -94,8 +94,7 @@ Public Class TdsSession
     End Sub
 
     Sub Login(data As Byte())
-        Dim size = BitConverter.ToInt32(data, 8)
-        If size >= 512 AndAlso size <= 32767 Then packetSize = size
+        packetSize = BitConverter.ToInt32(data, 8)
         Dim database = Encoding.Unicode.GetString(data, BitConverter.ToUInt16(data, 68), 2 * BitConverter.ToUInt16(data, 70))
         EnvChange(1, BVarChar(database), BVarChar("master"))
         EnvChange(7, New Byte() {5}.Concat(Collation).ToArray, {0})
@@ -130,7 +129,6 @@ Public Class TdsSession
     End Sub
 
     Sub ErrorToken(message As String)
-        message = Left(message, 2000)
         Dim server = BVarChar("SqlServer"), proc = BVarChar("")
         w.Write(CByte(&HAA))
         w.Write(CUShort(4 + 1 + 1 + 2 + 2 * message.Length + server.Length + proc.Length + 4))
