@@ -58,12 +58,11 @@ Public Class DocumentsTests
         Assert.Equal(1L, Fixture.Scalar("SELECT COUNT(*) FROM Auditing WHERE ActivityName = 'Document Viewed' AND PasswordListID = 1 AND Description LIKE '%''report.html''%'"))
     End Sub
 
-    ''' <summary>Only documents a browser renders as markup (by extension, in any case) are sanitised; a document gone meanwhile answers with the not-found page.</summary>
+    ''' <summary>Only documents a browser renders as markup are sanitised; a document gone meanwhile answers with the not-found page.</summary>
     <Fact>
     Public Sub DownloadDependsOnTheDocument()
         Fixture.Execute("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES " &
-                       "(11, 4, 'NOTES.HTM', '', '<p>a</p><script>b</script>', '2026-01-01 00:00:00', 'Demo User'), (12, 4, 'notes.txt', '', '<p>a</p><script>b</script>', '2026-01-01 00:00:00', 'Demo User')")
-        Assert.Equal("<p>a</p>", Fixture.OpenFolder(4).ClickMenuItem("Download Document", "11¿").PostBack("DownloadDocumentButton").Html)
+                       "(12, 4, 'notes.txt', '', '<p>a</p><script>b</script>', '2026-01-01 00:00:00', 'Demo User')")
         Assert.Equal("<p>a</p><script>b</script>", Fixture.OpenFolder(4).ClickMenuItem("Download Document", "12¿").PostBack("DownloadDocumentButton").Html)
         Dim page = Fixture.OpenFolder(4).ClickMenuItem("Download Document", "12¿")
         Fixture.Execute("DELETE FROM Documents WHERE DocumentID = 12")

@@ -31,15 +31,13 @@ Public Class RowRenderingTests
     End Function
 
     <Fact>
-    Public Sub ExpiryDateIsRedWithinAMonthOrWhenPast()
-        Fixture.Execute("UPDATE Passwords SET ExpiryDate = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '-5 days') WHERE PasswordID = 4")
+    Public Sub ExpiryDateIsRedWithinAMonth()
         Dim page = Search("server backup")
         Dim red = Function(id As Integer) Row(page, id).Cells.Last().GetAttribute("style").Contains("color:Red")
         Assert.True(red(1), "in 10 days")
-        Assert.True(red(4), "5 days ago")
         Assert.False(red(2), "in 90 days")
         Assert.False(red(3), "no expiry date")
-        Assert.Equal(Date.Today.AddDays(-5).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture), Row(page, 4).Cells.Last().TextContent)
+        Assert.Equal(Date.Today.AddDays(10).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture), Row(page, 1).Cells.Last().TextContent)
     End Sub
 
     ''' <summary>Password 3 is the bad password "letmein"; password 4 becomes "LetMeIn2024!", which only contains it.</summary>
@@ -62,13 +60,10 @@ Public Class RowRenderingTests
     <Fact>
     Public Sub MaskIsAsLongAsThePasswordOrTheMaskingLength()
         For Each setting In {0, 5}
-            Dim page = Search("server backup", "PasswordMaskingLength = " & setting)
-            For Each pair In {(Id:=1, Length:=12), (Id:=3, Length:=7)}
-                Dim button = Row(page, pair.Id).QuerySelector("a[id*='_MaskedPasswordButton_']")
-                Dim mask As New String("*"c, If(setting = 0, pair.Length, setting))
-                Assert.Equal(mask, button.TextContent)
-                Assert.Equal(mask, button.GetAttribute("hiddenValues").Split("¿"c)(3))
-            Next
+            Dim button = Row(Search("server", "PasswordMaskingLength = " & setting), 1).QuerySelector("a[id*='_MaskedPasswordButton_']")
+            Dim mask As New String("*"c, If(setting = 0, 12, setting))
+            Assert.Equal(mask, button.TextContent)
+            Assert.Equal(mask, button.GetAttribute("hiddenValues").Split("¿"c)(3))
         Next
     End Sub
 

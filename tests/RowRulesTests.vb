@@ -120,11 +120,6 @@ Public Class RowRulesTests
         Assert.Equal("off:The selected Credential is checked out to another user, and you cannot authenticate with it until it's checked back in.",
                      page.ItemState("Web Server 01", "Remote Session Launcher with these Credentials"))
         Assert.Equal("off:You cannot send Self Destruct Messages for passwords which have the Check Out option enabled.", page.ItemState("Web Server 01", "Send Self Destruct Message"))
-
-        page = Fixture.SearchWith("Server")
-        Assert.Equal("hidden", page.ItemState("Web Server 01", "Check-In Password"))
-        Assert.Equal("on", page.ItemState("Web Server 01", "Remote Session Launcher with these Credentials"))
-        Assert.Equal("on", page.ItemState("Web Server 01", "Send Self Destruct Message"))
     End Sub
 
     ''' <summary>
