@@ -23,7 +23,7 @@ until grep -q listening "$RUN_DIR/sqlserver.log"; do
   sleep 0.2
 done
 
-MONO_IOMAP=all fastcgi-mono-server4 /applications=/:"$here/site" /socket=tcp:127.0.0.1:"$FCGI_PORT" \
+fastcgi-mono-server4 /applications=/:"$here/site" /socket=tcp:127.0.0.1:"$FCGI_PORT" \
   > "$RUN_DIR/fastcgi.log" 2>&1 &
 pids+=($!)
 
