@@ -21,7 +21,7 @@ End Class
 Public Module TSql
 
     Const IgnoreCase As RegexOptions = RegexOptions.IgnoreCase
-    Const Commands = "SELECT:193,INSERT:195,DELETE:196,UPDATE:197"
+    Const Commands = "INSERT:195,DELETE:196,UPDATE:197"
 
     Public Function Open(connectionString As String) As SqliteConnection
         Dim db As New SqliteConnection(connectionString)
