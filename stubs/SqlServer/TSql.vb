@@ -9,7 +9,7 @@ Imports Microsoft.Data.Sqlite
 ''' <summary>What one statement gave back: a result set (Names not Nothing) and/or a count of changed rows.</summary>
 Public Class StatementResult
     Public Names As String()
-    ''' <summary>int, bigint, bit, float, datetime, nvarchar or varbinary</summary>
+    ''' <summary>int, bit, datetime or nvarchar</summary>
     Public Types As String()
     Public Rows As New List(Of Object())
     ''' <summary>Rows changed by INSERT/UPDATE/DELETE, rows read by SELECT; -1 when the statement counts nothing.</summary>
@@ -20,9 +20,8 @@ End Class
 
 Public Module TSql
 
-    Public Const DateFormat = "yyyy-MM-dd HH:mm:ss.fff"
     Const IgnoreCase As RegexOptions = RegexOptions.IgnoreCase
-    Const Commands = "SELECT:193,INSERT:195,DELETE:196,UPDATE:197,WITH:197"
+    Const Commands = "INSERT:195,DELETE:196,UPDATE:197"
 
     Public Function Open(connectionString As String) As SqliteConnection
         Dim db As New SqliteConnection(connectionString)
@@ -38,12 +37,11 @@ Public Module TSql
     Public Iterator Function Execute(db As SqliteConnection, batch As String, parameters As Dictionary(Of String, Object)) As IEnumerable(Of StatementResult)
         For Each sql In Translate(batch)
             Dim verb = Regex.Match(sql, "^\W*(\w+)").Groups(1).Value.ToUpperInvariant
-            If verb = "SET" Then Continue For ' SET NOCOUNT ON and the like
             Dim result As New StatementResult
             Using cmd = db.CreateCommand()
                 cmd.CommandText = sql
                 For Each name In Regex.Matches(sql, "@\w+").Select(Function(m) m.Value).Distinct()
-                    If parameters IsNot Nothing AndAlso parameters.ContainsKey(name) Then cmd.Parameters.AddWithValue(name, ToSqlite(parameters(name)))
+                    If parameters IsNot Nothing AndAlso parameters.ContainsKey(name) Then cmd.Parameters.AddWithValue(name, If(parameters(name), DBNull.Value))
                 Next
                 Dim command = Regex.Match(Commands, "(?<=^|,)" & verb & ":(\d+)")
                 Using reader = cmd.ExecuteReader()
@@ -76,16 +74,9 @@ Public Module TSql
     Function SqlType(declared As String, values As IEnumerable(Of Object)) As String
         If declared.Contains("BIT") Then Return "bit"
         If declared.Contains("DATE") Then Return "datetime"
-        If declared = "BIGINT" Then Return "bigint"
-        If declared.Contains("INT") AndAlso declared <> "INTEGER" Then Return "int"
-        If declared.Contains("FLOAT") OrElse declared.Contains("DEC") OrElse declared.Contains("NUMERIC") Then Return "float"
+        If declared.Contains("INT") Then Return "int"
         If declared.Contains("CHAR") Then Return "nvarchar"
-        If declared.Contains("BINARY") Then Return "varbinary"
-        Dim first = values.FirstOrDefault(Function(v) v IsNot DBNull.Value)
-        If TypeOf first Is Long Then Return If(values.All(Function(v) v Is DBNull.Value OrElse (v >= Integer.MinValue AndAlso v <= Integer.MaxValue)), "int", "bigint")
-        If TypeOf first Is Double Then Return "float"
-        If TypeOf first Is Byte() Then Return "varbinary"
-        Return "nvarchar"
+        Return If(TypeOf values.FirstOrDefault(Function(v) v IsNot DBNull.Value) Is Long, "int", "nvarchar")
     End Function
 
     ''' <summary>A SQLite value as the .NET value of its SQL Server type (Nothing for NULL).</summary>
@@ -93,24 +84,10 @@ Public Module TSql
         If value Is DBNull.Value Then Return Nothing
         Select Case type
             Case "int" : Return Convert.ToInt32(value, CultureInfo.InvariantCulture)
-            Case "bigint" : Return Convert.ToInt64(value, CultureInfo.InvariantCulture)
-            Case "float" : Return Convert.ToDouble(value, CultureInfo.InvariantCulture)
-            Case "bit"
-                If TypeOf value Is String Then Return value = "1" OrElse String.Equals(value, "True", StringComparison.OrdinalIgnoreCase)
-                Return Convert.ToDouble(value) <> 0
+            Case "bit" : Return Convert.ToDouble(value) <> 0
             Case "datetime" : Return Date.Parse(CStr(value), CultureInfo.InvariantCulture)
-            Case "varbinary" : Return If(TypeOf value Is Byte(), value, Encoding.UTF8.GetBytes(CStr(value)))
-            Case Else : Return If(TypeOf value Is Byte(), Encoding.UTF8.GetString(CType(value, Byte())), Convert.ToString(value, CultureInfo.InvariantCulture))
+            Case Else : Return Convert.ToString(value, CultureInfo.InvariantCulture)
         End Select
-    End Function
-
-    ''' <summary>A parameter's value as SQLite stores it: dates as sortable text, booleans as 0/1.</summary>
-    Function ToSqlite(value As Object) As Object
-        If value Is Nothing Then Return DBNull.Value
-        If TypeOf value Is Date Then Return CDate(value).ToString(DateFormat, CultureInfo.InvariantCulture)
-        If TypeOf value Is Boolean Then Return If(value, 1L, 0L)
-        If TypeOf value Is Decimal Then Return CDbl(value)
-        Return value
     End Function
 
     ''' <summary>Splits a batch into statements and rewrites the T-SQL that SQLite lacks.</summary>
@@ -133,15 +110,6 @@ Public Module TSql
             ElseIf rest = "--" Then
                 i = batch.IndexOf(vbLf, i)
                 If i < 0 Then i = batch.Length
-            ElseIf rest = "/*" Then
-                i = batch.IndexOf("*/", i)
-                i = If(i < 0, batch.Length, i + 2)
-                code.Append(" "c)
-            ElseIf rest.StartsWith("[") Then
-                Dim e = batch.IndexOf("]"c, i)
-                If e < 0 Then e = batch.Length - 1
-                code.Append(batch, i, e - i + 1)
-                i = e + 1
             Else
                 code.Append(batch(i))
                 i += 1
@@ -154,12 +122,8 @@ Public Module TSql
         s = Regex.Replace(s, "\b(BIG)?INT\s+IDENTITY\s*(\(\s*\d+\s*,\s*\d+\s*\))?", "INTEGER", IgnoreCase)
         s = Regex.Replace(s, "\bISNULL\s*\(", "ifnull(", IgnoreCase)
         s = Regex.Replace(s, "\bGETDATE\s*\(\s*\)", "(strftime('%Y-%m-%d %H:%M:%f','now','localtime'))", IgnoreCase)
-        s = Regex.Replace(s, "\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", IgnoreCase)
-        s = Regex.Replace(s, "(?<=\x02\s*)\+|\+(?=\s*\x01)", "||")
         s = RewriteCalls(s, "LEN", Function(a) $"length(rtrim({a(0)}, ' '))")
-        s = RewriteCalls(s, "CONVERT", Function(a) $"CAST({a(1)} AS {a(0)})")
         s = RewriteCalls(s, "DATEADD", Function(a) $"strftime('%Y-%m-%d %H:%M:%f', {a(2)}, ({a(1)}) || ' {a(0).ToLowerInvariant}s')")
-        s = Top(s)
 
         Return s.Split(";"c).Where(Function(statement) statement.Trim.Length > 0).Select(
             Function(statement)
@@ -184,22 +148,6 @@ Public Module TSql
             Loop
             args.Add(s.Substring(start, e - start).Trim)
             s = s.Substring(0, m.Index) & rewrite(args.ToArray) & s.Substring(e + 1)
-        Loop
-    End Function
-
-    ''' <summary>SELECT TOP n … → SELECT … LIMIT n, at the end of that SELECT (its closing parenthesis or statement end).</summary>
-    Function Top(s As String) As String
-        Do
-            Dim m = Regex.Match(s, "\bSELECT(\s+DISTINCT)?\s+TOP\s*(?:\(\s*([^)]+?)\s*\)|(\d+|@\w+))", IgnoreCase)
-            If Not m.Success Then Return s
-            Dim depth = 0, e = m.Index + m.Length
-            Do Until e = s.Length OrElse (depth = 0 AndAlso (s(e) = ")"c OrElse s(e) = ";"c))
-                If s(e) = "("c Then depth += 1
-                If s(e) = ")"c Then depth -= 1
-                e += 1
-            Loop
-            s = s.Substring(0, m.Index) & "SELECT" & m.Groups(1).Value & s.Substring(m.Index + m.Length, e - m.Index - m.Length) &
-                " LIMIT " & m.Groups(2).Value & m.Groups(3).Value & " " & s.Substring(e)
         Loop
     End Function
 
