@@ -23,13 +23,9 @@ Public Class SearchMenuTests
         Dim out = "CheckOutUserID = 'demo', CheckInAt = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+1 day'), LinkID = 101"
         Dim id = Fixture.AddPassword(2, "Checkin Alpha", out)
         Dim copy = Fixture.AddPassword(3, "Checkin Copy", out)
-        Dim page = Fixture.SearchWith("Checkin")
-        Fixture.Execute("UPDATE PasswordLists SET ChangeOnCheckin = 1 WHERE PasswordListID = 2")
-        Try
-            page.ClickMenu("Checkin Alpha", "Check-In Password")
-        Finally
-            Fixture.Execute("UPDATE PasswordLists SET ChangeOnCheckin = 0 WHERE PasswordListID = 2")
-        End Try
+        Dim page = Fixture.SearchWith("UPDATE PasswordLists SET ChangeOnCheckin = 1 WHERE PasswordListID = 2",
+                                      "UPDATE PasswordLists SET ChangeOnCheckin = 0 WHERE PasswordListID = 2", "Checkin")
+        page.ClickMenu("Checkin Alpha", "Check-In Password")
 
         Assert.Contains("displayPopupMessage('Password Checked Back In.');", page.Html)
         Assert.Equal(2L, Count("SELECT COUNT(*) FROM Passwords WHERE CheckOutUserID IS NULL AND CheckInAt IS NULL AND ExpiryDate <= strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime') AND PasswordID IN (" & id & ", " & copy & ")"))
@@ -92,6 +88,22 @@ Public Class SearchMenuTests
         Dim page = Fixture.SearchWith("Solo").ClickMenu("Solo Recycle", "Delete")
         Assert.Equal(1L, Count("SELECT COUNT(*) FROM Passwords WHERE Deleted = 1 AND DeletedBy = 'demo' AND PasswordID = " & id))
         Assert.DoesNotContain("Solo Recycle", page.Titles())
+    End Sub
+
+    ''' <summary>
+    ''' The history dialog points the Session at the clicked row's list and leaves the grid as it is; the next
+    ''' action still reaches the row the user clicked, not the one a new search would put in its place.
+    ''' </summary>
+    <Fact>
+    Public Sub ASecondActionOnThePageReachesTheRowClicked()
+        Dim first = Fixture.AddPassword(2, "Twin Servers")
+        Dim second = Fixture.AddPassword(3, "Twin Accounts")
+        Dim page = Fixture.SearchWith("Twin").ClickMenu("Twin Accounts", "View & Compare History of Changes")
+
+        page.ClickMenu("Twin Servers", "Delete")
+
+        Assert.Equal(1L, Count("SELECT COUNT(*) FROM Passwords WHERE Deleted = 1 AND PasswordID = " & first))
+        Assert.Equal(0L, Count("SELECT COUNT(*) FROM Passwords WHERE Deleted = 1 AND PasswordID = " & second))
     End Sub
 
     ''' <summary>With linked deletes synchronised, the page's own ODBC query finds every copy of the link.</summary>

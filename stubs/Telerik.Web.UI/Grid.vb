@@ -7,9 +7,10 @@
 '   so a control in a row has a UniqueID such as "SearchPasswordsGrid$r0$SearchPasswordsRadMenu"). Each item is
 '   data-bound, then ItemDataBound is raised. A command (CommandName/CommandArgument) from a control in a row
 '   bubbles up as ItemCommand.
-' - The grid binds in Load on a postback aimed at a control in its rows (before postback events, so those controls
-'   exist and get their events) and in PreRender when nothing bound it yet. Rebind() binds again. Other postbacks
-'   raise their events before NeedDataSource, as the real grid, which keeps its rows in ViewState, does.
+' - NeedDataSource is raised in PreRender of the first request (or when nothing bound the grid yet), by Rebind()
+'   and by the pager. The rows keep their controls' view state: on a postback the grid recreates the rows it
+'   rendered while its own view state loads, without NeedDataSource or data binding, so an event from a row
+'   reaches that row's controls and values, whatever the data holds now.
 ' - Pager links post back as __doPostBack('<grid UniqueID>', 'Page$<zero-based page>').
 ' - Paging, the pager mode, sort and filter expressions and column visibility are kept in ViewState.
 Imports System.Collections
@@ -121,13 +122,6 @@ Namespace Telerik.Web.UI
             Bind()
         End Sub
 
-        Protected Overrides Sub OnLoad(e As EventArgs)
-            MyBase.OnLoad(e)
-            Dim prefix = UniqueID & "$"
-            If Page.IsPostBack AndAlso Not _bound AndAlso (("" & Page.Request.Form("__EVENTTARGET")).StartsWith(prefix) OrElse
-                Page.Request.Form.AllKeys.Any(Function(k) k IsNot Nothing AndAlso k.StartsWith(prefix))) Then Bind()
-        End Sub
-
         Protected Overrides Sub OnPreRender(e As EventArgs)
             If Not _bound Then Bind()
             MyBase.OnPreRender(e)
@@ -162,28 +156,36 @@ Namespace Telerik.Web.UI
             Controls.Clear()
             MasterTableView.DataKeyValues.List.Clear()
             For i = 0 To count - 1
-                ' Rows are rebuilt from data on every request, so they keep no view state of their own.
-                Dim item As New GridDataItem(MasterTableView, i, rows(first + i)) With {.ID = "r" & i, .EnableViewState = False}
-                Controls.Add(item)
+                Dim item = CreateItem(i, rows(first + i))
                 Dim keys As New Hashtable
                 For Each key In MasterTableView.DataKeyNames
                     keys(key) = DataBinder.Eval(item.DataItem, key)
                 Next
                 MasterTableView.DataKeyValues.List.Add(keys)
-                For Each column In Columns.List
-                    Dim cell As New TableCell
-                    item.Cells(column.UniqueName) = cell
-                    item.Controls.Add(cell)
-                    column.InitializeCell(cell, item.DataItem)
-                Next
                 item.DataBind()
                 RaiseEvent ItemDataBound(Me, New GridItemEventArgs(item))
             Next
-            If count = 0 AndAlso MasterTableView.NoRecordsTemplate IsNot Nothing Then
-                Dim noRecords As New Control With {.ID = "NoRecords", .EnableViewState = False}
-                Controls.Add(noRecords)
-                MasterTableView.NoRecordsTemplate.InstantiateIn(noRecords)
-            End If
+            If count = 0 Then CreateNoRecords()
+        End Sub
+
+        ''' <summary>A row with a cell for each column; without a data item (a postback) the cells' controls get their values from view state.</summary>
+        Private Function CreateItem(index As Integer, dataItem As Object) As GridDataItem
+            Dim item As New GridDataItem(MasterTableView, index, dataItem) With {.ID = "r" & index}
+            Controls.Add(item)
+            For Each column In Columns.List
+                Dim cell As New TableCell
+                item.Cells(column.UniqueName) = cell
+                item.Controls.Add(cell)
+                column.InitializeCell(cell, dataItem)
+            Next
+            Return item
+        End Function
+
+        Private Sub CreateNoRecords()
+            If MasterTableView.NoRecordsTemplate Is Nothing Then Return
+            Dim noRecords As New Control With {.ID = "NoRecords", .EnableViewState = False}
+            Controls.Add(noRecords)
+            MasterTableView.NoRecordsTemplate.InstantiateIn(noRecords)
         End Sub
 
         Protected Overrides Function OnBubbleEvent(source As Object, args As EventArgs) As Boolean
@@ -258,7 +260,8 @@ Namespace Telerik.Web.UI
         Protected Overrides Function SaveViewState() As Object
             Return New Object() {MyBase.SaveViewState(), CurrentPageIndex, PageSize, AllowPaging, CInt(PagerStyle.Mode),
                 MasterTableView.FilterExpression, String.Join("|", MasterTableView.SortExpressions.List.Select(Function(s) s.FieldName)),
-                String.Concat(Columns.List.Select(Function(c) If(c.Visible, "1", "0")))}
+                String.Concat(Columns.List.Select(Function(c) If(c.Visible, "1", "0"))),
+                If(_bound, New Object() {Controls.OfType(Of GridDataItem).Count(), _rowCount, _pageCount}, Nothing)}
         End Function
 
         Protected Overrides Sub LoadViewState(savedState As Object)
@@ -277,6 +280,15 @@ Namespace Telerik.Web.UI
             For i = 0 To Math.Min(visible.Length, Columns.List.Count) - 1
                 Columns.List(i).Visible = visible(i) = "1"c
             Next
+            Dim rendered = DirectCast(s(8), Object())
+            If rendered Is Nothing Then Return
+            _bound = True
+            _rowCount = CInt(rendered(1))
+            _pageCount = CInt(rendered(2))
+            For i = 0 To CInt(rendered(0)) - 1
+                CreateItem(i, Nothing)
+            Next
+            If CInt(rendered(0)) = 0 Then CreateNoRecords()
         End Sub
     End Class
 
@@ -385,6 +397,7 @@ Namespace Telerik.Web.UI
 
         ''' <summary>An empty value leaves "&amp;nbsp;" in the cell, which the page tests for.</summary>
         Friend Overrides Sub InitializeCell(cell As TableCell, dataItem As Object)
+            If dataItem Is Nothing Then Return
             Dim value = DataBinder.Eval(dataItem, DataField)
             Dim text = If(value Is Nothing OrElse IsDBNull(value), "",
                           If(String.IsNullOrEmpty(DataFormatString), value.ToString(), String.Format(DataFormatString, value)))

@@ -13,7 +13,10 @@
 '   which raises ItemClick on the server with that item.
 ' - Disabled items render with class "rmDisabled", their ToolTip as title and no click script; invisible items
 '   are not rendered.
+' - What is set on the items after the menu is built (Value, Enabled, ToolTip, Visible, ...) is kept in the menu's
+'   view state, so a menu in a grid row keeps it when the row is recreated on a postback.
 Imports System.Collections.Generic
+Imports System.Linq
 Imports System.Drawing
 Imports System.Web
 Imports System.Web.UI
@@ -71,6 +74,38 @@ Namespace Telerik.Web.UI
             Next
             Return Nothing
         End Function
+
+        ''' <summary>Every item, depth first: the order their states are saved and loaded in.</summary>
+        Private Shared Iterator Function AllItems(items As RadMenuItemCollection) As IEnumerable(Of RadMenuItem)
+            For Each item In items.List
+                Yield item
+                For Each child In AllItems(item.Items)
+                    Yield child
+                Next
+            Next
+        End Function
+
+        Protected Overrides Sub TrackViewState()
+            MyBase.TrackViewState()
+            For Each item In AllItems(Items)
+                item.Track()
+            Next
+        End Sub
+
+        Protected Overrides Function SaveViewState() As Object
+            Return New Object() {MyBase.SaveViewState(), AllItems(Items).Select(Function(item) item.Save()).ToArray()}
+        End Function
+
+        Protected Overrides Sub LoadViewState(savedState As Object)
+            Dim s = DirectCast(savedState, Object())
+            MyBase.LoadViewState(s(0))
+            Dim itemStates = DirectCast(s(1), Object())
+            Dim i = 0
+            For Each item In AllItems(Items).Take(itemStates.Length)
+                item.Load(itemStates(i))
+                i += 1
+            Next
+        End Sub
 
         Protected Overrides Sub OnPreRender(e As EventArgs)
             MyBase.OnPreRender(e)
@@ -130,14 +165,42 @@ Namespace Telerik.Web.UI
     Public Class RadMenuItem
         Inherits WebControl
         Public Property Text As String
-        Public Property Value As String
-        Public Property ImageUrl As String
         Public Property HoveredImageUrl As String
         Public Property ExpandedImageUrl As String
         Public Property FocusedCssClass As String
         Public Property PostBack As Boolean
         Public ReadOnly Property GroupSettings As New MenuItemGroupSettings
         Public ReadOnly Property Items As New RadMenuItemCollection
+
+        Public Property Value As String
+            Get
+                Return CStr(ViewState("Value"))
+            End Get
+            Set(value As String)
+                ViewState("Value") = value
+            End Set
+        End Property
+
+        Public Property ImageUrl As String
+            Get
+                Return CStr(ViewState("ImageUrl"))
+            End Get
+            Set(value As String)
+                ViewState("ImageUrl") = value
+            End Set
+        End Property
+
+        Friend Sub Track()
+            TrackViewState()
+        End Sub
+
+        Friend Function Save() As Object
+            Return SaveViewState()
+        End Function
+
+        Friend Sub Load(state As Object)
+            If state IsNot Nothing Then LoadViewState(state)
+        End Sub
     End Class
 
     Public Class RadMenuItemCollection

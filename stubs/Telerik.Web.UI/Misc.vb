@@ -45,12 +45,21 @@ Namespace Telerik.Web.UI
             MyBase.New(HtmlTextWriterTag.Div)
         End Sub
 
-        Public Property Text As String
         Public Property TargetControlID As String
         Public Property RelativeTo As ToolTipRelativeDisplay
         Public Property Position As ToolTipPosition
         Public Property HideEvent As ToolTipHideEvent
         Public Property Skin As String
+
+        ''' <summary>Kept in view state: the page sets it while a grid row binds, and the row is recreated on a postback.</summary>
+        Public Property Text As String
+            Get
+                Return CStr(ViewState("Text"))
+            End Get
+            Set(value As String)
+                ViewState("Text") = value
+            End Set
+        End Property
 
         Protected Overrides Sub OnPreRender(e As EventArgs)
             MyBase.OnPreRender(e)
