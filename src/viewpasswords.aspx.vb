@@ -83,13 +83,16 @@ Partial Class passwords_shared_folder
                 Response.AddHeader("Content-Disposition", "attachment; filename=" + """" + dr("DocumentName") + """")
 
                 Dim isHTMLFile As Boolean = False
+                Dim documentBytes As Byte()
                 isHTMLFile = Passwordstate.Common.CheckIfHTMLTypeFile(dr("DocumentName").ToString())
                 If isHTMLFile = True Then
                     Dim sanitizer As Ganss.XSS.HtmlSanitizer = New Ganss.XSS.HtmlSanitizer()
-                    Response.BinaryWrite(System.Text.Encoding.Default.GetBytes(sanitizer.Sanitize(dr("DocumentContent"))))
+                    documentBytes = System.Text.Encoding.Default.GetBytes(sanitizer.Sanitize(dr("DocumentContent")))
                 Else
-                    Response.BinaryWrite(System.Text.Encoding.Default.GetBytes(dr("DocumentContent")))
+                    documentBytes = System.Text.Encoding.Default.GetBytes(dr("DocumentContent"))
                 End If
+                ' An empty document comes back as an empty attachment: Mono's BinaryWrite throws on no bytes.
+                If documentBytes.Length > 0 Then Response.BinaryWrite(documentBytes)
                 Response.End()
                 Response.Flush()
 

@@ -58,12 +58,29 @@ Public Class DocumentsTests
         Assert.Equal(1L, Fixture.Scalar("SELECT COUNT(*) FROM Auditing WHERE ActivityName = 'Document Viewed' AND PasswordListID = 1 AND Description LIKE '%''report.html''%'"))
     End Sub
 
-    ''' <summary>Only documents a browser renders as markup are sanitised; a document gone meanwhile answers with the not-found page.</summary>
+    ''' <summary>A type the site has no icon for shows the plain file icon, as a name without an extension does.</summary>
+    <Fact>
+    Public Sub TypeWithoutAnIconShowsTheFileIcon()
+        Fixture.Execute("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES " &
+                       "(14, 4, 'manual.pdf', '', 'x', '2026-01-01 00:00:00', 'Demo User')")
+        Dim row = Fixture.OpenFolder(4).Document.QuerySelectorAll("#RadGrid1 tbody tr").First(Function(tr) tr.TextContent.Contains("manual.pdf"))
+        Assert.Equal("/images/filetypes/file-16.png", row.QuerySelector("img[id*='_DocumentImage_']").GetAttribute("src"))
+    End Sub
+
+    ''' <summary>
+    ''' Only documents a browser renders as markup are sanitised; an empty document comes back as an empty
+    ''' attachment; a document gone meanwhile answers with the not-found page.
+    ''' </summary>
     <Fact>
     Public Sub DownloadDependsOnTheDocument()
         Fixture.Execute("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES " &
                        "(12, 4, 'notes.txt', '', '<p>a</p><script>b</script>', '2026-01-01 00:00:00', 'Demo User')")
         Assert.Equal("<p>a</p><script>b</script>", Fixture.OpenFolder(4).ClickMenuItem("Download Document", "12¿").PostBack("DownloadDocumentButton").Html)
+        Fixture.Execute("INSERT INTO Documents (DocumentID, PasswordListID, DocumentName, DocumentDescription, DocumentContent, Modified, ModifiedBy) VALUES " &
+                       "(13, 4, 'empty.txt', '', '', '2026-01-01 00:00:00', 'Demo User')")
+        Dim empty = Fixture.OpenFolder(4).ClickMenuItem("Download Document", "13¿").PostBack("DownloadDocumentButton")
+        Assert.Equal("attachment; filename=""empty.txt""", String.Join("", empty.Response.Content.Headers.GetValues("Content-Disposition")))
+        Assert.Equal("", empty.Html)
         Dim page = Fixture.OpenFolder(4).ClickMenuItem("Download Document", "12¿")
         Fixture.Execute("DELETE FROM Documents WHERE DocumentID = 12")
         Assert.Equal("/error/recordnotfound.aspx", page.PostBack("DownloadDocumentButton").Location)
@@ -89,7 +106,7 @@ Public Class DocumentsTests
         Assert.DoesNotContain("DocumentID", headers())
     End Sub
 
-    ''' <summary>Each choice is saved as the user's layout (Save keeps the page size in use, 0 = all records) and applies on the next open.</summary>
+    ''' <summary>Each choice is saved as the user's layout (Save keeps the page size in use, 0 = all records, also after all records) and applies on the next open.</summary>
     <Fact>
     Public Sub GridLayoutBoxSavesTheLayout()
         Dim saved = Function() Fixture.Scalar("SELECT PageSize FROM GridSettings WHERE UserID = 'demo' AND GridName = 'PasswordFolderDocuments' AND ScreenResolution = '1920x1080'")
@@ -104,6 +121,8 @@ Public Class DocumentsTests
         choose("0")
         Assert.Equal(0L, saved())
         Assert.Null(page.Document.QuerySelector("#RadGrid1 tr.rgPager"))
+        choose("Save")
+        Assert.Equal(0L, saved())
         Assert.Equal("Grid Layout Actions...", page.Document.QuerySelector("#GridActionsComboBox option[selected]").GetAttribute("value"))
         Assert.Null(New Browser(Fixture).Get("/passwords/shared/folder.aspx").Document.QuerySelector("#RadGrid1 tr.rgPager"))
     End Sub

@@ -56,6 +56,17 @@ Public Class RowRenderingTests
         Assert.Equal("Weak", Row(off, 3).QuerySelector("div.multiple[commandargument^='Password']").GetAttribute("commandargument").Split("¿"c)(6))
     End Sub
 
+    ''' <summary>A checked-out password's cell has white text; the tooltip in it takes a text colour of its own from its class.</summary>
+    <Fact>
+    Public Sub CheckedOutToolTipHasItsOwnTextColour()
+        Dim page = Fixture.SearchWith("UPDATE Passwords SET CheckOutUserID = 'demo', CheckInAt = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+1 hours') WHERE PasswordID = 1",
+                                      "UPDATE Passwords SET CheckOutUserID = NULL, CheckInAt = NULL WHERE PasswordID = 1", "Database Server")
+        Dim tip = page.RowElement("Database Server", "CheckedOutToolTip")
+        Assert.Contains("color:White", tip.Closest("td").GetAttribute("style"))
+        Dim css = New Browser(Fixture).Get(New Uri(New Uri(page.Url), page.Document.QuerySelector("link[href*='stylesheet']").GetAttribute("href")).PathAndQuery).Html
+        Assert.Matches("\." & tip.ClassName & " \{[^}]*[{;] color:", css)
+    End Sub
+
     ''' <summary>The button's text and its hiddenValues field 3 are the same mask: the client script compares them.</summary>
     <Fact>
     Public Sub MaskIsAsLongAsThePasswordOrTheMaskingLength()

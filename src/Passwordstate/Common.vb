@@ -83,12 +83,14 @@ Namespace Passwordstate
         End Function
 
         ''' <summary>
-        ''' The documents grid shows an icon for each file's type, named after its extension.
+        ''' The documents grid shows an icon for each file's type, named after its extension; a type
+        ''' the site has no icon for, or a name without an extension, gets the plain file icon.
         ''' </summary>
         Public Shared Function ReturnFileTypeImage(ByVal FileName As String) As String
             Dim Extension As String = System.IO.Path.GetExtension(FileName).TrimStart("."c).ToLower
-            If Extension = "" Then Extension = "file"
-            Return "/images/filetypes/" & Extension & "-16.png"
+            Dim Image As String = "/images/filetypes/" & Extension & "-16.png"
+            If Extension = "" OrElse Not System.IO.File.Exists(HttpContext.Current.Server.MapPath(Image)) Then Image = "/images/filetypes/file-16.png"
+            Return Image
         End Function
 
         ''' <summary>

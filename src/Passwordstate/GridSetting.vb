@@ -33,7 +33,8 @@ Namespace Passwordstate
         End Sub
 
         ''' <summary>
-        ''' Replaces the saved layout with the page size the user just chose (0 for all records).
+        ''' Replaces the saved layout with the page size the user just chose; a grid without paging
+        ''' shows all records, saved as 0 whatever page size it still holds.
         ''' </summary>
         Public Shared Sub SaveGridSettings(ByVal GridName As String, ByVal ScreenResolution As String, ByVal Grid As RadGrid, ByVal PageSize As Integer)
             Using SQLconn As New SqlConnection(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
@@ -43,7 +44,7 @@ Namespace Passwordstate
                 SQLcmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
                 SQLcmd.Parameters.AddWithValue("@GridName", GridName)
                 SQLcmd.Parameters.AddWithValue("@ScreenResolution", ScreenResolution)
-                SQLcmd.Parameters.AddWithValue("@PageSize", PageSize)
+                SQLcmd.Parameters.AddWithValue("@PageSize", If(Grid.AllowPaging, PageSize, 0))
                 SQLcmd.ExecuteNonQuery()
             End Using
         End Sub
