@@ -50,49 +50,6 @@ Partial Public Class passwords_shared_folder_aspx
         __BuildControl__control218(__ctrl.Columns)
     End Sub
 
-    <DebuggerNonUserCode>
-    Private Sub __BuildControl__control250(__ctrl As GridGroupingSettings)
-        __ctrl.CaseSensitive = False
-    End Sub
-
-    <DebuggerNonUserCode>
-    Private Sub __BuildControl__control252(__ctrl As GridSelecting)
-        __ctrl.AllowRowSelect = False
-    End Sub
-
-    <DebuggerNonUserCode>
-    Private Sub __BuildControl__control253(__ctrl As GridResizing)
-        __ctrl.AllowResizeToFit = True
-        __ctrl.AllowColumnResize = True
-        __ctrl.AllowRowResize = False
-        __ctrl.ResizeGridOnColumnResize = False
-        __ctrl.ClipCellContentOnResize = False
-        __ctrl.EnableRealTimeResize = False
-    End Sub
-
-    <DebuggerNonUserCode>
-    Private Sub __BuildControl__control251(__ctrl As GridClientSettings)
-        __ctrl.AllowColumnsReorder = True
-        __ctrl.ReorderColumnsOnClient = False
-        __ctrl.ColumnsReorderMethod = GridClientSettings.GridColumnsReorderMethod.Reorder
-        __ctrl.EnableRowHoverStyle = True
-        __BuildControl__control252(__ctrl.Selecting)
-        __BuildControl__control253(__ctrl.Resizing)
-    End Sub
-
-    <DebuggerNonUserCode>
-    Private Sub __BuildControl__control255(__ctrl As AnimationSettings)
-        __ctrl.Type = AnimationType.OutQuint
-        __ctrl.Duration = 200
-    End Sub
-
-    <DebuggerNonUserCode>
-    Private Sub __BuildControl__control254(__ctrl As GridFilterMenu)
-        __ctrl.Skin = "Metro"
-        __ctrl.EnableTheming = True
-        __BuildControl__control255(__ctrl.CollapseAnimation)
-    End Sub
-
     ''' <summary>
     ''' No AddHandler here: the grid's events are wired by the Handles clauses on the RadGrid1 field,
     ''' which attach when the field is assigned.
@@ -112,9 +69,10 @@ Partial Public Class passwords_shared_folder_aspx
         grid.ShowStatusBar = True
         grid.EnableLinqExpressions = False
         __BuildControl__control217(grid.MasterTableView)
-        __BuildControl__control250(grid.GroupingSettings)
-        __BuildControl__control251(grid.ClientSettings)
-        __BuildControl__control254(grid.FilterMenu)
+        ' The same grouping, client and filter-menu settings as the External Links grid (RadGrid2).
+        __BuildControl__control339(grid.GroupingSettings)
+        __BuildControl__control340(grid.ClientSettings)
+        __BuildControl__control343(grid.FilterMenu)
         Me.__PageInspector_SetTraceData(New Object() {grid, Nothing, 67038, 9592, False})
         Return grid
     End Function
@@ -217,105 +175,6 @@ Partial Public Class passwords_shared_folder_aspx
         Return ctrl
     End Function
 
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control264() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Grid Layout Actions..."
-        item.Font.Italic = True
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 77787, 76, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control265() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Save Grid Layout"
-        item.Value = "Save"
-        item.ImageUrl = "/images/black-save-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 77929, 101, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control266() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Reset to 10 Records"
-        item.Value = "10"
-        item.ImageUrl = "/images/black-bars-10-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 78096, 105, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control267() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Reset to 20 Records"
-        item.Value = "20"
-        item.ImageUrl = "/images/black-bars-20-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 78267, 105, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control268() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Reset to 30 Records"
-        item.Value = "30"
-        item.ImageUrl = "/images/black-bars-30-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 78438, 105, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control269() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Reset to 40 Records"
-        item.Value = "40"
-        item.ImageUrl = "/images/black-bars-40-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 78609, 105, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control270() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Reset to 50 Records"
-        item.Value = "50"
-        item.ImageUrl = "/images/black-bars-50-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 78780, 105, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control271() As RadComboBoxItem
-        Dim item As New RadComboBoxItem()
-        item.ApplyStyleSheetSkin(Me)
-        item.Text = "Reset to All Records"
-        item.Value = "0"
-        item.ImageUrl = "/images/black-bars-all-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 78951, 106, False})
-        Return item
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Sub __BuildControl__control263(__ctrl As RadComboBoxItemCollection)
-        __ctrl.Add(__BuildControl__control264())
-        __ctrl.Add(__BuildControl__control265())
-        __ctrl.Add(__BuildControl__control266())
-        __ctrl.Add(__BuildControl__control267())
-        __ctrl.Add(__BuildControl__control268())
-        __ctrl.Add(__BuildControl__control269())
-        __ctrl.Add(__BuildControl__control270())
-        __ctrl.Add(__BuildControl__control271())
-    End Sub
-
     ''' <summary>
     ''' No AddHandler: SelectedIndexChanged is wired by Handles on the GridActionsComboBox field.
     ''' </summary>
@@ -329,7 +188,8 @@ Partial Public Class passwords_shared_folder_aspx
         comboBox.Width = New Unit(160.0R, UnitType.Pixel)
         comboBox.OnClientSelectedIndexChanging = "GridActionsIndexChanging"
         comboBox.AutoPostBack = True
-        __BuildControl__control263(comboBox.Items)
+        ' The same items as the External Links grid's layout box (GridActionsComboBox2).
+        __BuildControl__control350(comboBox.Items)
         Me.__PageInspector_SetTraceData(New Object() {comboBox, Nothing, 77487, 1720, False})
         Return comboBox
     End Function
