@@ -78,13 +78,6 @@ Partial Public Class passwords_shared_folder_aspx
     End Function
 
     <DebuggerNonUserCode>
-    Private Function __BuildControl__control256() As LiteralControl
-        Dim ctrl As New LiteralControl(vbCrLf & Space(48))
-        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 76630, 50, True})
-        Return ctrl
-    End Function
-
-    <DebuggerNonUserCode>
     Private Function __BuildControlDocumentsPanel() As RadAjaxPanel
         Dim panel As New RadAjaxPanel()
         DocumentsPanel = panel
@@ -93,16 +86,9 @@ Partial Public Class passwords_shared_folder_aspx
         Dim parser As IParserAccessor = CType(panel, IParserAccessor)
         parser.AddParsedSubObject(__BuildControl__control216())
         parser.AddParsedSubObject(__BuildControlRadGrid1())
-        parser.AddParsedSubObject(__BuildControl__control256())
+        parser.AddParsedSubObject(__BuildControl__control345())
         Me.__PageInspector_SetTraceData(New Object() {panel, Nothing, 66928, 9775, False})
         Return panel
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control257() As LiteralControl
-        Dim ctrl As New LiteralControl(vbCrLf & vbCrLf & Space(49) & "<div style=""margin-top: 8px; margin-bottom: 10px;"">" & vbCrLf & Space(52))
-        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 76703, 158, True})
-        Return ctrl
     End Function
 
     <DebuggerNonUserCode>
@@ -131,13 +117,6 @@ Partial Public Class passwords_shared_folder_aspx
     End Function
 
     <DebuggerNonUserCode>
-    Private Function __BuildControl__control259() As LiteralControl
-        Dim ctrl As New LiteralControl("&nbsp;|&nbsp;" & vbCrLf & Space(52))
-        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 77027, 67, True})
-        Return ctrl
-    End Function
-
-    <DebuggerNonUserCode>
     Private Function __BuildControl__control260() As LiteralControl
         Dim ctrl As New LiteralControl("Toggle ID Column Visibility")
         Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 77257, 27, True})
@@ -161,20 +140,6 @@ Partial Public Class passwords_shared_folder_aspx
         Return button
     End Function
 
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control261() As LiteralControl
-        Dim ctrl As New LiteralControl("&nbsp;|&nbsp;" & vbCrLf & Space(52))
-        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 77301, 67, True})
-        Return ctrl
-    End Function
-
-    <DebuggerNonUserCode>
-    Private Function __BuildControl__control262() As LiteralControl
-        Dim ctrl As New LiteralControl(vbCrLf & Space(56))
-        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 77429, 58, True})
-        Return ctrl
-    End Function
-
     ''' <summary>
     ''' No AddHandler: SelectedIndexChanged is wired by Handles on the GridActionsComboBox field.
     ''' </summary>
@@ -195,22 +160,15 @@ Partial Public Class passwords_shared_folder_aspx
     End Function
 
     <DebuggerNonUserCode>
-    Private Function __BuildControl__control272() As LiteralControl
-        Dim ctrl As New LiteralControl(vbCrLf & Space(52))
-        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 79207, 54, True})
-        Return ctrl
-    End Function
-
-    <DebuggerNonUserCode>
     Private Function __BuildControlGridActions() As HtmlGenericControl
         Dim __ctrl As New HtmlGenericControl("div")
         Me.GridActions = __ctrl
         __ctrl.ID = "GridActions"
         CType(__ctrl, IAttributeAccessor).SetAttribute("style", "display:inline;")
         Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(__BuildControl__control262())
+        parser.AddParsedSubObject(__BuildControl__control349())
         parser.AddParsedSubObject(__BuildControlGridActionsComboBox())
-        parser.AddParsedSubObject(__BuildControl__control272())
+        parser.AddParsedSubObject(__BuildControl__control359())
         Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 77368, 1899, False})
         Return __ctrl
     End Function
@@ -224,7 +182,7 @@ Partial Public Class passwords_shared_folder_aspx
 
     ''' <summary>
     ''' Builds the body of the Documents dock (model: ExternalLinks_Div). The literals carry the
-    ''' surrounding markup: 214/215 open and close the header divs, 257 opens the div that 273 closes.
+    ''' surrounding markup: 214/215 open and close the header divs, 346 (shared with the External Links dock) opens the div that 273 closes.
     ''' </summary>
     <DebuggerNonUserCode>
     Private Function __BuildControlDocuments_Div() As HtmlGenericControl
@@ -238,11 +196,11 @@ Partial Public Class passwords_shared_folder_aspx
         parser.AddParsedSubObject(__BuildControlImage2())
         parser.AddParsedSubObject(__BuildControl__control215())
         parser.AddParsedSubObject(__BuildControlDocumentsPanel())
-        parser.AddParsedSubObject(__BuildControl__control257())
+        parser.AddParsedSubObject(__BuildControl__control346())
         parser.AddParsedSubObject(__BuildControlAddButton())
-        parser.AddParsedSubObject(__BuildControl__control259())
+        parser.AddParsedSubObject(__BuildControl__control348())
         parser.AddParsedSubObject(__BuildControlToggleIDsButton())
-        parser.AddParsedSubObject(__BuildControl__control261())
+        parser.AddParsedSubObject(__BuildControl__control348())
         parser.AddParsedSubObject(__BuildControlGridActions())
         parser.AddParsedSubObject(__BuildControl__control273())
         Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 66260, 13115, False})
