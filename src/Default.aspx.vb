@@ -114,6 +114,9 @@ Partial Class passwords_shared_folder
 
     Protected Sub RadAjaxManager1_AjaxRequest(sender As Object, e As Telerik.Web.UI.AjaxRequestEventArgs) Handles RadAjaxManager1.AjaxRequest
 
+        Session("PasswordListID") = Session("PasswordFolderID")
+        Session.Remove("PasswordID")
+
         RadGrid1.MasterTableView.SortExpressions.Clear()
         RadGrid1.MasterTableView.GroupByExpressions.Clear()
         RadGrid1.Rebind()
@@ -121,9 +124,6 @@ Partial Class passwords_shared_folder
         RadGrid2.MasterTableView.SortExpressions.Clear()
         RadGrid2.MasterTableView.GroupByExpressions.Clear()
         RadGrid2.Rebind()
-
-        Session("PasswordListID") = Session("PasswordFolderID")
-        Session.Remove("PasswordID")
 
         RefreshScreen()
     End Sub
@@ -304,7 +304,7 @@ Partial Class passwords_shared_folder
         End While
     End Sub
 
-    Private Sub RadGrid2_Init(sender As Object, e As EventArgs) Handles RadGrid1.Init
+    Private Sub RadGrid2_Init(sender As Object, e As EventArgs) Handles RadGrid2.Init
         Dim filterMenu2 As Telerik.Web.UI.GridFilterMenu = DirectCast(RadGrid2.FilterMenu, Telerik.Web.UI.GridFilterMenu)
         Dim j As Integer = 0
 

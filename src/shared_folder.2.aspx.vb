@@ -87,7 +87,7 @@ Partial Class passwords_shared_folder
                 passwordHiddenForAdmin = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("HidePasswords").ToString
                 hostID = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("HostID").ToString
                 passwordListResetEnabled = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("PasswordListResetEnabled").ToString
-                password = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("Password").ToString
+                password = DataBinder.Eval(e.Item.DataItem, "Password").ToString
                 provideReason = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("ProvideAccessReason").ToString
                 sessionRecording = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("SessionRecording").ToString
 
@@ -539,8 +539,7 @@ Partial Class passwords_shared_folder
 
                 ElseIf menu.FindItemByText("Remote Session Launcher with these Credentials").Visible = True AndAlso
                         ((sessionRecording = "True" Or Session("RecordSessions") = "True") And
-                        Session("BrowserRSL") = True And
-                        Session("DefaultRSL") = "True" And
+                        defaultRsl And
                         Session("SessionRecordingWarning") = "True") Then
 
                     menu.FindItemByText("Remote Session Launcher with these Credentials").ToolTip = "This Remote Session will be recorded."

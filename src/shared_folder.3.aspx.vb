@@ -101,7 +101,7 @@ Partial Public Class passwords_shared_folder
         numberOfHosts = dtCredentials.Rows.Count
         Dim drCredentials As DataRow
         For Each drCredentials In dtCredentials.Rows
-            HostID = Session("HostID")
+            HostID = drCredentials("HostID").ToString
             HostName = drCredentials("HostName").ToString
             HostType = drCredentials("HostType").ToString
             OperatingSystem = drCredentials("OperatingSystem").ToString
@@ -185,7 +185,7 @@ Partial Public Class passwords_shared_folder
                             If Session("SQLCheckOutUserID").ToString.ToLower <> Session("UserID") Then
                             End If
                         Else
-                            Password.CheckOutPassword(MenuItemArray(0), Session("PasswordListID"), Session("SQLCheckInHour"), Session("SQLCheckInMin"), Session("SQLLinkID"))
+                            Password.CheckOutPassword(MenuItemArray(0), MenuItemArray(3), Session("SQLCheckInHour"), Session("SQLCheckInMin"), Session("SQLLinkID"))
                         End If
                     Else
                         Password.QueryPasswordCheckeSettings(MenuItemArray(0), False)
@@ -194,7 +194,7 @@ Partial Public Class passwords_shared_folder
                             If Session("CheckOutUserID").ToString.ToLower <> Session("UserID") Then
                             End If
                         Else
-                            Password.CheckOutPassword(MenuItemArray(0), Session("PasswordListID"), Session("CheckInHour"), Session("CheckInMin"), Session("LinkID"))
+                            Password.CheckOutPassword(MenuItemArray(0), MenuItemArray(3), Session("CheckInHour"), Session("CheckInMin"), Session("LinkID"))
                         End If
                     End If
                 End If

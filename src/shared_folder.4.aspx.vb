@@ -283,12 +283,12 @@ Partial Class passwords_shared_folder
 
         If Session("UseRegExMatchingBadPasswords") = False Then
             If badPasswordsArray.IndexOf(strPassword) <> -1 Then
-                strBadPassword = "True"
+                strBadPassword = strPassword
             End If
         Else
             For Each str In badPasswordsArray
                 If strPassword.Contains(LCase(str)) Then
-                    strBadPassword = "True"
+                    strBadPassword = str
                     Exit For
                 End If
             Next
@@ -363,49 +363,50 @@ Partial Class passwords_shared_folder
         Dim sb As String = ""
 
         Try
-            Dim conn As New Odbc.OdbcConnection("Driver=FreeTDS;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
-            conn.Open()
+            Using conn As New Odbc.OdbcConnection("Driver=FreeTDS;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
+                conn.Open()
 
-            sb = ";WITH cteTreeViewState(PasswordListID, ParentListID) AS " & _
-                         "( " & _
-                         "SELECT PasswordListID, ParentListID " & _
-                         "FROM [TreeViewState] " & _
-                         "WHERE (TreeViewState.PasswordListID = ?) " & _
-                         "UNION ALL " & _
-                         "SELECT n.PasswordListID, n.ParentListID " & _
-                         "FROM [TreeViewState] AS n " & _
-                         "INNER JOIN cteTreeViewState AS a " & _
-                         "ON n.ParentListID = a.PasswordListID " & _
-                         ") " & _
-                         "SELECT DISTINCT cteTreeViewState.PasswordListID " & _
-                         "FROM [cteTreeViewState]" & _
-                         "LEFT OUTER JOIN [PasswordLists] " & _
-                         "ON cteTreeViewState.PasswordListID = PasswordLists.PasswordListID " & _
-                         "INNER JOIN PasswordListsACL ON PasswordListsACL.PasswordListID = PasswordLists.PasswordListID " & _
-                         "LEFT OUTER JOIN SecurityGroupsMembership ON PasswordListsACL.SecurityGroupID = SecurityGroupsMembership.SecurityGroupID " & _
-                         "LEFT OUTER JOIN SecurityGroups ON SecurityGroups.SecurityGroupID = SecurityGroupsMembership.SecurityGroupID " & _
-                         "WHERE (PasswordLists.Folder = 0) AND ((PasswordListsACL.UserID = ?) OR (SecurityGroupsMembership.UserID = ?)) " & _
-                         "OPTION (MAXRECURSION 0);"
+                sb = ";WITH cteTreeViewState(PasswordListID, ParentListID) AS " & _
+                             "( " & _
+                             "SELECT PasswordListID, ParentListID " & _
+                             "FROM [TreeViewState] " & _
+                             "WHERE (TreeViewState.PasswordListID = ?) " & _
+                             "UNION ALL " & _
+                             "SELECT n.PasswordListID, n.ParentListID " & _
+                             "FROM [TreeViewState] AS n " & _
+                             "INNER JOIN cteTreeViewState AS a " & _
+                             "ON n.ParentListID = a.PasswordListID " & _
+                             ") " & _
+                             "SELECT DISTINCT cteTreeViewState.PasswordListID " & _
+                             "FROM [cteTreeViewState]" & _
+                             "LEFT OUTER JOIN [PasswordLists] " & _
+                             "ON cteTreeViewState.PasswordListID = PasswordLists.PasswordListID " & _
+                             "INNER JOIN PasswordListsACL ON PasswordListsACL.PasswordListID = PasswordLists.PasswordListID " & _
+                             "LEFT OUTER JOIN SecurityGroupsMembership ON PasswordListsACL.SecurityGroupID = SecurityGroupsMembership.SecurityGroupID " & _
+                             "LEFT OUTER JOIN SecurityGroups ON SecurityGroups.SecurityGroupID = SecurityGroupsMembership.SecurityGroupID " & _
+                             "WHERE (PasswordLists.Folder = 0) AND ((PasswordListsACL.UserID = ?) OR (SecurityGroupsMembership.UserID = ?)) " & _
+                             "OPTION (MAXRECURSION 0);"
 
-            cmd = New Odbc.OdbcCommand(sb, conn)
-            cmd.CommandTimeout = 0
+                cmd = New Odbc.OdbcCommand(sb, conn)
+                cmd.CommandTimeout = 0
 
-            cmd.Parameters.AddWithValue("@PasswordListID", HttpContext.Current.Session("PasswordListID"))
-            cmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
-            cmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
+                cmd.Parameters.AddWithValue("@PasswordListID", HttpContext.Current.Session("PasswordListID"))
+                cmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
+                cmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
 
-            Dim Reader As Odbc.OdbcDataReader = cmd.ExecuteReader()
+                Dim Reader As Odbc.OdbcDataReader = cmd.ExecuteReader()
 
-            Dim passwordLists As New List(Of Passwordstate.PasswordListPath)
+                Dim passwordLists As New List(Of Passwordstate.PasswordListPath)
 
-            If Reader.HasRows Then
-                While Reader.Read()
-                    PasswordListID += Reader("PasswordListID") & ","
-                End While
-            End If
-            Reader.Dispose()
-            cmd.Dispose()
-            conn.Dispose()
+                If Reader.HasRows Then
+                    While Reader.Read()
+                        PasswordListID += Reader("PasswordListID") & ","
+                    End While
+                End If
+                Reader.Dispose()
+                cmd.Dispose()
+                conn.Dispose()
+            End Using
 
         Catch ex As Exception
             HttpContext.Current.Session("ErrorCode") = ex.Message.ToString

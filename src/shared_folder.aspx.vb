@@ -26,11 +26,8 @@ Partial Public Class passwords_shared_folder
                 Session("PasswordListID") = "0"
             End If
 
-            ' This is cleared before the "True" check further down reads it.
-            Session("NavigatedFromAdministration") = ""
-
-            ' Both redirects in CheckFolderPermissions pass False, so the response does not end.
-            ' Control comes back here and the rest of Page_Load still runs after a denial.
+            ' Both redirects in CheckFolderPermissions end the response, so nothing below runs
+            ' after a denial.
             CheckFolderPermissions()
 
             If Session("ViewAccessRequests") = "True" Then
@@ -89,6 +86,9 @@ Partial Public Class passwords_shared_folder
             End If
 
             PopulateFields()
+
+            ' Cleared once both "True" checks above (the last viewed list and PopulateFields) have read it.
+            Session("NavigatedFromAdministration") = ""
 
             QuerySites()
 
@@ -173,7 +173,7 @@ Partial Public Class passwords_shared_folder
 
             ' The page and method are recorded for the error page before redirecting.
             System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            Response.Redirect("/error/insufficientpermissions.aspx", False)
+            Response.Redirect("/error/insufficientpermissions.aspx", True)
 
         Else
 
@@ -187,9 +187,9 @@ Partial Public Class passwords_shared_folder
         dt.Dispose()
         dt = Nothing
 
-        ' This also catches the no-rows case, since ReturnValue stays empty then.
+        ' A row whose Permissions value is empty is denied as well.
         If ReturnValue = "" Then
-            Response.Redirect("/error/insufficientpermissions.aspx", False)
+            Response.Redirect("/error/insufficientpermissions.aspx", True)
         End If
 
     End Sub

@@ -117,15 +117,17 @@ Public Class FolderTests
         End Try
     End Sub
 
-    ''' <summary>No permission row, or a row with no permission, sends the user to the error page.</summary>
+    ''' <summary>No permission row, or a row with no permission, sends the user to the error page; nothing of the folder comes with the redirect.</summary>
     <Fact>
     Public Sub FolderWithoutRightsRedirects()
         Dim noRow = Fixture.OpenFolder(4, "DELETE FROM PasswordListsACL WHERE UserID = 'demo' AND PasswordListID = 4",
                                        "INSERT INTO PasswordListsACL (PasswordListID, UserID, Permissions) VALUES (4, 'demo', 'A')")
-        Assert.Equal("/error/insufficientpermissions.aspx", noRow.Location)
         Dim emptyRight = Fixture.OpenFolder(4, "UPDATE PasswordListsACL SET Permissions = '' WHERE UserID = 'demo' AND PasswordListID = 4",
                                             "UPDATE PasswordListsACL SET Permissions = 'A' WHERE UserID = 'demo' AND PasswordListID = 4")
-        Assert.Equal("/error/insufficientpermissions.aspx", emptyRight.Location)
+        For Each page In {noRow, emptyRight}
+            Assert.Equal("/error/insufficientpermissions.aspx", page.Location)
+            Assert.DoesNotContain("Credentials kept at the branch office.", page.Html)
+        Next
     End Sub
 
     <Fact>
@@ -146,7 +148,7 @@ Public Class FolderTests
         page.PostBack("RadComboBox1", "", New Dictionary(Of String, String) From {{"RadComboBox1", "Database Server"}})
         page.ClickMenuItem("View & Compare History of Changes", "2¿").PostBack("ToggleIDsButton")
         Assert.Empty(page.Document.QuerySelectorAll("#RadGrid1 a.GridHyperlink"))
-        page.PostBack("RadAjaxManager1", "Rebind").PostBack("RadAjaxManager1", "Rebind")
+        page.PostBack("RadAjaxManager1", "Rebind")
         Assert.Equal({"readme.txt", "report.html"}, page.Document.QuerySelectorAll("#RadGrid1 a.GridHyperlink").Select(Function(a) a.TextContent))
     End Sub
 End Class

@@ -78,6 +78,17 @@ Public Class RowRenderingTests
         Next
     End Sub
 
+    ''' <summary>The URL is JavaScript text in the link's attribute: a quote in it stays in the link, with the icon or as text.</summary>
+    <Fact>
+    Public Sub UrlWithAQuoteStaysInItsLink()
+        Dim id = Fixture.AddPassword(3, "Quoted Url", "URL = 'https://intranet.example.com/search?q=""staff""'")
+        For Each icon In {1, 0}
+            Dim page = Fixture.SearchWith("UPDATE Users SET ShowIconForURLFields = " & icon & " WHERE UserID = 'demo'", "UPDATE Users SET ShowIconForURLFields = 1 WHERE UserID = 'demo'", "Quoted")
+            Dim link = Row(page, id).QuerySelector("a[href^='javascript: MM_openBrWindow']")
+            Assert.Equal("javascript: MM_openBrWindow('https://intranet.example.com/search?q=\""staff\""', '" & id & "');", link.GetAttribute("href"))
+        Next
+    End Sub
+
     ''' <summary>decodeValue in the page's script: hex bytes XOR "9119", read as UTF-8.</summary>
     <Fact>
     Public Sub CopyDivsCarryTheValueXoredWithTheKey()

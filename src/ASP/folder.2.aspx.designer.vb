@@ -315,7 +315,7 @@ Partial Public Class passwords_shared_folder_aspx
 
         Dim Container As Telerik.Web.UI.GridItem
         Container = CType(__ctrl.BindingContainer, Telerik.Web.UI.GridItem)
-        __ctrl.SetDataBoundString(0, Convert.ToString(Global.System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(Eval("URL"))), System.Globalization.CultureInfo.CurrentCulture))
+        __ctrl.SetDataBoundString(0, Convert.ToString(Global.System.Web.HttpUtility.HtmlAttributeEncode(Global.System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(Eval("URL"))).Replace("%", "%25")), System.Globalization.CultureInfo.CurrentCulture))
         __ctrl.SetDataBoundString(1, Convert.ToString(Eval("PasswordID"), System.Globalization.CultureInfo.CurrentCulture))
         __ctrl.SetDataBoundString(2, Convert.ToString(Global.Microsoft.VisualBasic.Interaction.IIf(Global.System.Web.HttpUtility.HtmlEncode(DataBinder.Eval(Container.DataItem, "URL").ToString) = "", "none", "block"), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
@@ -336,7 +336,7 @@ Partial Public Class passwords_shared_folder_aspx
         __ctrl.ApplyStyleSheetSkin(Me.Page)
         __ctrl.ID = "LaunchURLImage"
         __ctrl.BorderWidth = New Global.System.Web.UI.WebControls.Unit(0.0R, Global.System.Web.UI.WebControls.UnitType.Pixel)
-        __ctrl.ImageUrl = "/images/black-internet-16.png"
+        __ctrl.ImageUrl = "~/images/black-internet-16.png"
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "vertical-align: text-top;")
 
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control155
@@ -544,7 +544,7 @@ Partial Public Class passwords_shared_folder_aspx
 
         Dim Container As Telerik.Web.UI.GridItem
         Container = CType(__ctrl.BindingContainer, Telerik.Web.UI.GridItem)
-        __ctrl.SetDataBoundString(0, Convert.ToString(Global.System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(Eval("URL"))), System.Globalization.CultureInfo.CurrentCulture))
+        __ctrl.SetDataBoundString(0, Convert.ToString(Global.System.Web.HttpUtility.HtmlAttributeEncode(Global.System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(Eval("URL"))).Replace("%", "%25")), System.Globalization.CultureInfo.CurrentCulture))
         __ctrl.SetDataBoundString(1, Convert.ToString(Eval("PasswordID"), System.Globalization.CultureInfo.CurrentCulture))
         __ctrl.SetDataBoundString(2, Convert.ToString(Global.Microsoft.VisualBasic.Interaction.IIf(Global.System.Web.HttpUtility.HtmlEncode(DataBinder.Eval(Container.DataItem, "URL").ToString) Is System.DBNull.Value Or Global.System.Web.HttpUtility.HtmlEncode(DataBinder.Eval(Container.DataItem, "URL").ToString) = "", "&nbsp;", Global.System.Web.HttpUtility.HtmlEncode(Eval("URL"))), System.Globalization.CultureInfo.CurrentCulture))
     End Sub

@@ -165,7 +165,7 @@ Partial Public Class passwords_shared_folder_aspx
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control81(ByVal __ctrl As GridTableView)
         __ctrl.NoRecordsTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control82))
-        __ctrl.DataKeyNames = New String() {"PasswordID", "PasswordListID", "PasswordList", "Title", "Description", "Permissions", "FavoritePasswordID", "PasswordACLID", "DocumentID", "LinkID", "PrivatePasswordList", "UserName", "ProvideAccessReason", "PasswordResetEnabled", "ScriptID", "AccountType", "CheckInAt", "RequiresCheckOut", "CheckOutUserID", "CheckOutUserName", "ChangeOnCheckin", "PropagatePermissions", "Notes", "HidePasswords", "HostID", "PasswordListResetEnabled", "Password", "ProvideAccessReason", "SessionRecording"}
+        __ctrl.DataKeyNames = New String() {"PasswordID", "PasswordListID", "PasswordList", "Title", "Description", "Permissions", "FavoritePasswordID", "PasswordACLID", "DocumentID", "LinkID", "PrivatePasswordList", "UserName", "ProvideAccessReason", "PasswordResetEnabled", "ScriptID", "AccountType", "CheckInAt", "RequiresCheckOut", "CheckOutUserID", "CheckOutUserName", "ChangeOnCheckin", "PropagatePermissions", "Notes", "HidePasswords", "HostID", "PasswordListResetEnabled", "ProvideAccessReason", "SessionRecording"}
         __BuildControl__control84(__ctrl.Columns)
     End Sub
 

@@ -137,8 +137,7 @@ Namespace Passwordstate
 
         ''' <summary>
         ''' Checks the password, and every copy linked to it, out to the user until the list's
-        ''' check-out duration has passed. The list is taken from the record, since the page
-        ''' passes the folder here.
+        ''' check-out duration has passed.
         ''' </summary>
         Public Shared Sub CheckOutPassword(ByVal PasswordID As String, ByVal PasswordListID As String, ByVal CheckInHour As String, ByVal CheckInMin As String, ByVal LinkID As String)
             Using SQLconn As New SqlConnection(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
