@@ -25,7 +25,6 @@ Partial Class passwords_shared_folder
     Protected WithEvents PasswordID As Global.System.Web.UI.WebControls.TextBox
 
     Public Sub PopulateFields()
-        Dim strPermissions As String = ""
         Dim dt As New DataTable
 
         If Session("NavigatedFromAdministration") = "True" Then
@@ -35,7 +34,7 @@ Partial Class passwords_shared_folder
         End If
 
         If dt.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod.Name.ToString
+            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod.Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             Dim dr As DataRow
@@ -59,21 +58,20 @@ Partial Class passwords_shared_folder
         dt.Dispose()
         dt = Nothing
 
-        Dim intPasswordListAccessCounts As String = "G"
+        Dim strPermissions As String = "G"
 
-        Dim flag As Boolean = True
         Dim PropagatePermissionsBool As Boolean = False
 
         Dim dt2 As New DataTable
         dt2 = PasswordList.QueryPasswordListAccess(New String() {Session("PasswordListID")})
         For Each dr2 As DataRow In dt2.Rows
 
-            intPasswordListAccessCounts = dr2("Permissions")
-            Session("FolderPermissions") = intPasswordListAccessCounts
+            strPermissions = dr2("Permissions")
+            Session("FolderPermissions") = strPermissions
             PropagatePermissionsBool = CType(dr2("PropagatePermissions"), Boolean)
             Session("PropagatePermissions") = dr2("PropagatePermissions")
 
-            If intPasswordListAccessCounts = "V" Or intPasswordListAccessCounts = "G" Then
+            If strPermissions = "V" Or strPermissions = "G" Then
                 CloneButton.Enabled = False
                 CloneButton.OnClientClick = Nothing
                 CloneButton.CssClass = "stLink_Disabled"
@@ -261,9 +259,9 @@ Partial Class passwords_shared_folder
             dt = Nothing
 
         Catch ex As Exception
-            HttpContext.Current.Session("ErrorCode") = ex.Message.ToString
-            HttpContext.Current.Session("stacktrace") = ex.StackTrace.ToString
-            Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message.ToString & ", StackTrace = " & ex.StackTrace.ToString, "Error")
+            HttpContext.Current.Session("ErrorCode") = ex.Message
+            HttpContext.Current.Session("stacktrace") = ex.StackTrace
+            Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message & ", StackTrace = " & ex.StackTrace, "Error")
         End Try
 
     End Sub
@@ -284,15 +282,15 @@ Partial Class passwords_shared_folder
             dt = Nothing
 
         Catch ex As Exception
-            HttpContext.Current.Session("ErrorCode") = ex.Message.ToString
-            HttpContext.Current.Session("stacktrace") = ex.StackTrace.ToString
-            Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message.ToString & ", StackTrace = " & ex.StackTrace.ToString, "Error")
+            HttpContext.Current.Session("ErrorCode") = ex.Message
+            HttpContext.Current.Session("stacktrace") = ex.StackTrace
+            Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message & ", StackTrace = " & ex.StackTrace, "Error")
         End Try
 
     End Sub
 
     Private Sub RadGrid1_Init(sender As Object, e As EventArgs) Handles RadGrid1.Init
-        Dim filterMenu As Telerik.Web.UI.GridFilterMenu = DirectCast(RadGrid1.FilterMenu, Telerik.Web.UI.GridFilterMenu)
+        Dim filterMenu As Telerik.Web.UI.GridFilterMenu = RadGrid1.FilterMenu
         Dim i As Integer = 0
 
         While i < filterMenu.Items.Count
@@ -305,7 +303,7 @@ Partial Class passwords_shared_folder
     End Sub
 
     Private Sub RadGrid2_Init(sender As Object, e As EventArgs) Handles RadGrid2.Init
-        Dim filterMenu2 As Telerik.Web.UI.GridFilterMenu = DirectCast(RadGrid2.FilterMenu, Telerik.Web.UI.GridFilterMenu)
+        Dim filterMenu2 As Telerik.Web.UI.GridFilterMenu = RadGrid2.FilterMenu
         Dim j As Integer = 0
 
         While j < filterMenu2.Items.Count
@@ -319,27 +317,27 @@ Partial Class passwords_shared_folder
 
     Protected Sub RadMenu1_ItemClick(sender As Object, e As Telerik.Web.UI.RadMenuEventArgs)
 
-        Dim MenuItemList As String = e.Item.Value.ToString
+        Dim MenuItemList As String = e.Item.Value
         Dim arrList As String() = MenuItemList.Split(CChar("¿"))
         Dim strTextValue As String = e.Item.Text
 
         If strTextValue = "Download Document" Then
             Session("DocumentID") = arrList(0)
-            Dim OpenOptions_UploadDocumentString As String = "initiateDownloadDocument();"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", OpenOptions_UploadDocumentString.ToString, True)
+            Dim OpenOptions_DownloadDocumentString As String = "initiateDownloadDocument();"
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", OpenOptions_DownloadDocumentString, True)
 
         ElseIf strTextValue = "Upload Updated Document" Then
             Session("DocumentID") = arrList(0)
             Session("LinkID") = ""
             Dim OpenOptions_UploadDocumentString As String = "UploadUpdatedDocument();"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", OpenOptions_UploadDocumentString.ToString, True)
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", OpenOptions_UploadDocumentString, True)
 
         ElseIf strTextValue = "Edit Properties" Then
             Session("DocumentID") = arrList(0)
             Session("LinkID") = ""
             Dim NavString As String = "/passwords/documents/editdocument.aspx?PasswordListDocument=True&Folder=True&LinkID="
             Dim builder_EditDocument As String = "top.openMyRadWindow('" & NavString & "', 600, 410);"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", builder_EditDocument.ToString, True)
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", builder_EditDocument, True)
 
         ElseIf strTextValue = "Delete" Then
             DeleteDocument(CInt(arrList(0)), arrList(1))
@@ -351,15 +349,15 @@ Partial Class passwords_shared_folder
 
     Protected Sub RadMenu2_ItemClick(sender As Object, e As Telerik.Web.UI.RadMenuEventArgs)
 
-        Dim MenuItemList As String = e.Item.Value.ToString
+        Dim MenuItemList As String = e.Item.Value
         Dim arrList As String() = MenuItemList.Split(CChar("¿"))
         Dim strTextValue As String = e.Item.Text
 
         If strTextValue = "Edit Properties" Then
             Session("ExternalLinkID") = arrList(0)
             Dim NavString As String = "/passwords/externallinks/editfolderlink.aspx"
-            Dim builder_EditDocument As String = "top.openMyRadWindow('" & NavString & "', 600, 410);"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", builder_EditDocument.ToString, True)
+            Dim builder_EditLink As String = "top.openMyRadWindow('" & NavString & "', 600, 410);"
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", builder_EditLink, True)
 
         ElseIf strTextValue = "Delete" Then
             ExternalLink.DeleteExternalLink(CInt(arrList(0)))
@@ -426,9 +424,9 @@ Partial Class passwords_shared_folder
                 'We need to ensure our dates are not all jacked up and causing the error page.
                 Response.Redirect("/error/dateerror.aspx")
             Else
-                HttpContext.Current.Session("ErrorCode") = ex.Message.ToString
-                HttpContext.Current.Session("stacktrace") = ex.StackTrace.ToString
-                Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message.ToString & ", StackTrace = " & ex.StackTrace.ToString, "Error")
+                HttpContext.Current.Session("ErrorCode") = ex.Message
+                HttpContext.Current.Session("stacktrace") = ex.StackTrace
+                Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message & ", StackTrace = " & ex.StackTrace, "Error")
             End If
         End Try
 

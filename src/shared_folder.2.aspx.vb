@@ -55,9 +55,9 @@ Partial Class passwords_shared_folder
                 Dim sessionRecording As String
                 Dim userName As String
                 Dim description As String
-                Dim schriptID As String
+                Dim scriptID As String
 
-                Dim menuToolTip As String
+                Dim menuItemValue As String
 
                 ' Each key read here must be listed in the grid's DataKeyNames, or the lookup
                 ' throws and the row stops being configured part way. A DBNull value's ToString
@@ -75,7 +75,7 @@ Partial Class passwords_shared_folder
                 userName = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("UserName").ToString
                 description = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("Description").ToString
                 passwordResetEnabled = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("PasswordResetEnabled").ToString
-                schriptID = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("ScriptID").ToString
+                scriptID = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("ScriptID").ToString
                 typeOfAccount = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("AccountType").ToString()
                 checkInAt = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("CheckInAt").ToString
                 requiresCheckOut = CType(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("RequiresCheckOut").ToString
@@ -105,23 +105,23 @@ Partial Class passwords_shared_folder
                 ' Value of every action item. Anything that splits it depends on this order and on
                 ' the count of 16 fields. A title, description or user name that contains ¿ would
                 ' shift every later field.
-                menuToolTip = passwordID + "¿" + title + "¿" + passwordlist + "¿" + passwordListID + "¿" + favoritePasswordID + "¿" + linkID + "¿" + permissions + "¿" + userName + "¿" + description + "¿" + schriptID + "¿" + isAD + "¿" + changeOnCheckIn + "¿" + privatePasswordList + "¿" + hostID + "¿" + typeOfAccount + "¿" + requiresCheckOut
+                menuItemValue = passwordID + "¿" + title + "¿" + passwordlist + "¿" + passwordListID + "¿" + favoritePasswordID + "¿" + linkID + "¿" + permissions + "¿" + userName + "¿" + description + "¿" + scriptID + "¿" + isAD + "¿" + changeOnCheckIn + "¿" + privatePasswordList + "¿" + hostID + "¿" + typeOfAccount + "¿" + requiresCheckOut
 
-                menu.FindItemByText("View Individual Password Permissions").Value = menuToolTip
-                menu.FindItemByText("View & Compare History of Changes").Value = menuToolTip
-                menu.FindItemByText("View Documents").Value = menuToolTip
-                menu.FindItemByText("Toggle Favorite Status").Value = menuToolTip
-                menu.FindItemByText("Copy or Move to Different Password List").Value = menuToolTip
-                menu.FindItemByText("View Password Reset Dependencies").Value = menuToolTip
-                menu.FindItemByText("View Linked Passwords").Value = menuToolTip
-                menu.FindItemByText("Unlink Password").Value = menuToolTip
-                menu.FindItemByText("Unlink & Delete Password").Value = menuToolTip
-                menu.FindItemByText("Copy or Email Password Permalink").Value = menuToolTip
-                menu.FindItemByText("Expire Password Now").Value = menuToolTip
-                menu.FindItemByText("Delete").Value = menuToolTip
-                menu.FindItemByText("Send Self Destruct Message").Value = menuToolTip
-                menu.FindItemByText("Check-In Password").Value = menuToolTip
-                menu.FindItemByText("Remote Session Launcher with these Credentials").Value = menuToolTip
+                menu.FindItemByText("View Individual Password Permissions").Value = menuItemValue
+                menu.FindItemByText("View & Compare History of Changes").Value = menuItemValue
+                menu.FindItemByText("View Documents").Value = menuItemValue
+                menu.FindItemByText("Toggle Favorite Status").Value = menuItemValue
+                menu.FindItemByText("Copy or Move to Different Password List").Value = menuItemValue
+                menu.FindItemByText("View Password Reset Dependencies").Value = menuItemValue
+                menu.FindItemByText("View Linked Passwords").Value = menuItemValue
+                menu.FindItemByText("Unlink Password").Value = menuItemValue
+                menu.FindItemByText("Unlink & Delete Password").Value = menuItemValue
+                menu.FindItemByText("Copy or Email Password Permalink").Value = menuItemValue
+                menu.FindItemByText("Expire Password Now").Value = menuItemValue
+                menu.FindItemByText("Delete").Value = menuItemValue
+                menu.FindItemByText("Send Self Destruct Message").Value = menuItemValue
+                menu.FindItemByText("Check-In Password").Value = menuItemValue
+                menu.FindItemByText("Remote Session Launcher with these Credentials").Value = menuItemValue
 
                 ' The V, M and A cases set some items to Enabled = True, and later blocks (hidden
                 ' passwords, impersonation, passive mode, remote site) only ever set Enabled =
@@ -560,9 +560,9 @@ Partial Class passwords_shared_folder
             If ex.Message.Contains("'Date' is not valid") Then
                 Response.Redirect("/error/dateerror.aspx")
             Else
-                System.Web.HttpContext.Current.Session("ErrorCode") = ex.Message.ToString
-                System.Web.HttpContext.Current.Session("stacktrace") = ex.StackTrace.ToString
-                Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " + ex.Message.ToString + ", StackTrace = " + ex.StackTrace.ToString, "Error")
+                System.Web.HttpContext.Current.Session("ErrorCode") = ex.Message
+                System.Web.HttpContext.Current.Session("stacktrace") = ex.StackTrace
+                Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " + ex.Message + ", StackTrace = " + ex.StackTrace, "Error")
             End If
 
         End Try

@@ -42,13 +42,11 @@ Partial Public Class passwords_shared_folder
             myColumn.DataFormatString = "{0:" & MyDateFormatInfo.ShortDatePattern & "}"
         End If
 
-        Dim myJavaScript2 As String = "HideLoadingAnimation();"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "myJavaScript", myJavaScript2.ToString(), True)
+        Dim myJavaScript As String = "HideLoadingAnimation();"
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "myJavaScript", myJavaScript, True)
     End Sub
 
     Sub ApplyScreenCustomisations()
-        Dim confirmJavascript As String = ""
-
         Select Case Session("PagerStyle")
             Case 0
                 SearchPasswordsGrid.MasterTableView.PagerStyle.Mode = GridPagerMode.NextPrevAndNumeric
@@ -112,13 +110,13 @@ Partial Public Class passwords_shared_folder
             If HostType = "Linux" Or HostType = "Unix" Then GenerateKiTTYLauncher = True
 
             ' Build auditing string
-            Dim strAudit2 As String = "" : HostTitle = drCredentials("HostTitle").ToString
+            Dim strAudit As String = "" : HostTitle = drCredentials("HostTitle").ToString
             If Not HostTitle = "" Then
-                strAudit2 = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") initiated a Remote Session connection to Host '" & HostName & "' (" & HostTitle & ") using credential '" & drCredentials("TreePath").ToString & " -> " & drCredentials("UserName").ToString & "'."
+                strAudit = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") initiated a Remote Session connection to Host '" & HostName & "' (" & HostTitle & ") using credential '" & drCredentials("TreePath").ToString & " -> " & drCredentials("UserName").ToString & "'."
             Else
-                strAudit2 = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") initiated a Remote Session connection to Host '" & HostName & "' using credential '" & drCredentials("TreePath").ToString & " -> " & drCredentials("UserName").ToString & "'."
+                strAudit = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") initiated a Remote Session connection to Host '" & HostName & "' using credential '" & drCredentials("TreePath").ToString & " -> " & drCredentials("UserName").ToString & "'."
             End If
-            Audit.AddHostAuditing("Remote Session Connection", strAudit2, drCredentials("PasswordListID").ToString(), drCredentials("PasswordID").ToString(), HostID)
+            Audit.AddHostAuditing("Remote Session Connection", strAudit, drCredentials("PasswordListID").ToString(), drCredentials("PasswordID").ToString(), HostID)
 
             Session.Remove("RSL_PasswordID")
             Session.Remove("RSL_HostID")
@@ -127,7 +125,7 @@ Partial Public Class passwords_shared_folder
 
             Dim strScript As String = "openConnection('" & LaunchURL & "');"
 
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", strScript.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", strScript, True)
 
         Next drCredentials
 
@@ -144,7 +142,7 @@ Partial Public Class passwords_shared_folder
 
     Protected Sub SearchPasswordsRadMenu_ItemClick(ByVal sender As Object, ByVal e As Telerik.Web.UI.RadMenuEventArgs)
 
-        Dim MenuItemInfo As String = e.Item.Value.ToString
+        Dim MenuItemInfo As String = e.Item.Value
         Dim MenuItemArray() As String = MenuItemInfo.Split(New Char() {"¿"c})
         Session("Description") = MenuItemArray(1)
 
@@ -157,7 +155,7 @@ Partial Public Class passwords_shared_folder
 
                 'Leave the following code in, as other CheckIn/Out logic is contained within the JavaScript "ShowCheckInConfirmation"
                 Dim confirmJavascript As String = "displayPopupMessage('Password Checked Back In.');"
-                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "MyJavaScript", confirmJavascript.ToString(), True)
+                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "MyJavaScript", confirmJavascript, True)
 
             Case "Copy or Move to Different Password List"
                 Session("PrivatePasswordList") = MenuItemArray(12)
@@ -166,7 +164,7 @@ Partial Public Class passwords_shared_folder
                 Session("PasswordID") = MenuItemArray(0)
                 Session("PasswordListID") = MenuItemArray(3)
                 Dim jsString As String = "top.openMyRadWindow('/passwords/shared/copymove.aspx?NavFrom=PasswordsHome', 580, 650);"
-                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString.ToString(), True)
+                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString, True)
 
             Case "Copy or Email Password Permalink"
                 Session("PasswordFolderID") = Session("PasswordListID")
@@ -174,12 +172,12 @@ Partial Public Class passwords_shared_folder
                 Session("PasswordListID") = MenuItemArray(3)
                 Session("Title") = MenuItemArray(1)
                 Dim jsString As String = "top.openMyRadWindow('/passwords/shared/emailpasswordlink.aspx', 715, 500);"
-                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString.ToString(), True)
+                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString, True)
 
             Case "Remote Session Launcher with these Credentials"
                 If MenuItemArray(15) = "True" Then
                     If MenuItemArray(14).ToLower = "ms sql server" Then
-                        Password.QueryPasswordCheckeSettings(MenuItemArray(0), True)
+                        Password.QueryPasswordCheckOutSettings(MenuItemArray(0), True)
 
                         If Session("SQLCheckOutUserID") <> "" Then
                             If Session("SQLCheckOutUserID").ToString.ToLower <> Session("UserID") Then
@@ -188,7 +186,7 @@ Partial Public Class passwords_shared_folder
                             Password.CheckOutPassword(MenuItemArray(0), MenuItemArray(3), Session("SQLCheckInHour"), Session("SQLCheckInMin"), Session("SQLLinkID"))
                         End If
                     Else
-                        Password.QueryPasswordCheckeSettings(MenuItemArray(0), False)
+                        Password.QueryPasswordCheckOutSettings(MenuItemArray(0), False)
 
                         If Session("CheckOutUserID") <> "" Then
                             If Session("CheckOutUserID").ToString.ToLower <> Session("UserID") Then
@@ -223,7 +221,7 @@ Partial Public Class passwords_shared_folder
                     Session("RSL_SiteID") = Session("SiteID")
                     Session("RSL_AccountType") = MenuItemArray(14)
                     Dim jsString As String = "window.open('/hosts/launchfrompasswordstab.aspx');"
-                    ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString.ToString(), True)
+                    ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString, True)
                 Else
                     LaunchRemoteSession(MenuItemArray(13), MenuItemArray(0), False, MenuItemArray(14))
                 End If
@@ -245,7 +243,7 @@ Partial Public Class passwords_shared_folder
                 Session("PasswordListID") = MenuItemArray(3)
                 Session("PasswordID") = MenuItemArray(0)
                 Dim jsString As String = "top.openMyRadWindow('/passwords/shared/viewhistory.aspx?NavFrom=PasswordsHone', 820, 550);"
-                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString.ToString(), True)
+                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString, True)
 
             Case "View Linked Passwords"
                 Session("PasswordFolderID") = Session("PasswordListID")
@@ -254,7 +252,7 @@ Partial Public Class passwords_shared_folder
                 Session("LinkID") = MenuItemArray(5)
                 Session("Title") = MenuItemArray(1)
                 Dim jsString As String = "top.openMyRadWindow('/passwords/shared/viewlinkedpasswords.aspx', 850, 420);"
-                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString.ToString(), True)
+                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", jsString, True)
 
             Case "View Documents"
                 Session("PasswordFolderID") = Session("PasswordListID")
@@ -272,21 +270,19 @@ Partial Public Class passwords_shared_folder
                 Response.Redirect("viewdependencies.aspx?NavFrom=PasswordsHome")
 
             Case "Delete"
-                If Session("SyncLinkedPasswordDeleteStatus") = True And Not MenuItemArray(5).ToString = "" Then
-                    Dim strPWID As String = ""
-                    Dim Audit2 As String = ""
-                    Dim PasswordListLevel As Integer = 0
+                If Session("SyncLinkedPasswordDeleteStatus") = True And Not MenuItemArray(5) = "" Then
+                    Dim strSQL As String = ""
                     Dim cn As New OdbcConnection("Driver=FreeTDS;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
-                    Dim cmd As New OdbcCommand(Audit2, cn)
+                    Dim cmd As OdbcCommand
                     Dim dr As OdbcDataReader
                     cn.Open()
 
-                    Audit2 = "SELECT Passwords.PasswordID, Passwords.Title, PasswordLists.PasswordList, Passwords.PasswordListID, Passwords.UserName, Passwords.Description "
-                    Audit2 += "FROM [Passwords] "
-                    Audit2 += "INNER JOIN [PasswordLists] ON PasswordLists.PasswordListID = Passwords.PasswordListID "
-                    Audit2 += "WHERE (Passwords.LinkID = ?)"
-                    cmd = New OdbcCommand(Audit2, cn)
-                    cmd.Parameters.AddWithValue("LinkID", MenuItemArray(5).ToString)
+                    strSQL = "SELECT Passwords.PasswordID, Passwords.Title, PasswordLists.PasswordList, Passwords.PasswordListID, Passwords.UserName, Passwords.Description "
+                    strSQL += "FROM [Passwords] "
+                    strSQL += "INNER JOIN [PasswordLists] ON PasswordLists.PasswordListID = Passwords.PasswordListID "
+                    strSQL += "WHERE (Passwords.LinkID = ?)"
+                    cmd = New OdbcCommand(strSQL, cn)
+                    cmd.Parameters.AddWithValue("LinkID", MenuItemArray(5))
                     dr = cmd.ExecuteReader()
                     If dr.HasRows = True Then
                         While dr.Read()
@@ -321,15 +317,15 @@ Partial Public Class passwords_shared_folder
     End Sub
 
     Protected Sub AddAuditEvent(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim fieldInfo As String = hiddenPasswordField.Value.ToString
+        Dim fieldInfo As String = hiddenPasswordField.Value
         Dim fieldInfoArray() As String = fieldInfo.Split(New Char() {"¿"c})
 
         Dim FieldThatWasCopied As String = fieldInfoArray(0)
         Dim Title As String = fieldInfoArray(1)
         Dim Description As String = fieldInfoArray(2)
-        Dim PasswordListID As String = fieldInfoArray(3)
-        Dim PasswordID As String = fieldInfoArray(4)
-        Dim LinkID As String = fieldInfoArray(5)
+        Dim PasswordID As String = fieldInfoArray(3)
+        Dim PasswordList As String = fieldInfoArray(4)
+        Dim PasswordListID As String = fieldInfoArray(5)
         Dim strAuditTitle As String = ""
         Dim strAudit As String = ""
         Dim UserName As String = fieldInfoArray(6)
@@ -340,22 +336,22 @@ Partial Public Class passwords_shared_folder
         Try
             If FieldThatWasCopied = "Password" Then
                 strAuditTitle = "Password Copied to Clipboard"
-                strAudit = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") copied the password for '" & Title & "' (" & PasswordID & ") to the clipboard. "
+                strAudit = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") copied the password for '" & Title & "' (" & PasswordList & ") to the clipboard. "
 
                 strDetails = "(Title = " & Title
                 If Not UserName = "" Then strDetails += ", UserName = " & UserName
                 If Not Description = "" Then strDetails += ", Description = " & Description
                 strAudit = strAudit & strDetails & ")."
 
-                Email.NotifySubscribers("Password Copied To Clipboard", LinkID, PasswordID, PasswordListID, Title, "")
+                Email.NotifySubscribers("Password Copied To Clipboard", PasswordListID, PasswordList, PasswordID, Title, "")
                 ' We do not want to check the password checkout workflow if using this function for a 'Passive Node'
                 If HttpContext.Current.Session("PassiveNode") = False Then
-                    PasswordExists = Password.CheckIfOneTimeAccess(PasswordListID, Title, LinkID, PasswordID)
+                    PasswordExists = Password.CheckIfOneTimeAccess(PasswordID, Title, PasswordListID, PasswordList)
                 End If
                 SearchPasswordsGrid.Rebind()
             Else
                 strAuditTitle = "UserName Copied to Clipboard"
-                strAudit = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") copied the UserName for '" & Title & "' (" & PasswordID & ") to the clipboard. "
+                strAudit = HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") copied the UserName for '" & Title & "' (" & PasswordList & ") to the clipboard. "
 
                 strDetails = "(Title = " & Title
                 If Not UserName = "" Then strDetails += ", UserName = " & UserName
@@ -363,15 +359,15 @@ Partial Public Class passwords_shared_folder
                 strAudit = strAudit & strDetails & ")."
             End If
 
-            If FieldThatWasCopied = "Password" Or FieldThatWasCopied = "UserName" Then Audit.AddAuditing(strAuditTitle, strAudit, LinkID, PasswordListID)
+            If FieldThatWasCopied = "Password" Or FieldThatWasCopied = "UserName" Then Audit.AddAuditing(strAuditTitle, strAudit, PasswordListID, PasswordID)
 
             script = "top.initiateClipboardClear();"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "ClearClipboard", script.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "ClearClipboard", script, True)
 
         Catch ex As Exception
-            HttpContext.Current.Session("ErrorCode") = ex.Message.ToString()
-            HttpContext.Current.Session("stacktrace") = ex.StackTrace.ToString()
-            Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message.ToString() & ", StackTrace = " & ex.StackTrace.ToString(), "Error")
+            HttpContext.Current.Session("ErrorCode") = ex.Message
+            HttpContext.Current.Session("stacktrace") = ex.StackTrace
+            Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message & ", StackTrace = " & ex.StackTrace, "Error")
         End Try
 
     End Sub

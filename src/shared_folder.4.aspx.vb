@@ -34,26 +34,24 @@ Partial Class passwords_shared_folder
     End Sub
 
     Protected Function MaskPassword(ByVal strPassword As String) As String
-        Dim intNumberMaskedCharacters As Integer
         Dim intLength As Integer
         Dim i As Integer
-        Dim strCharaters As String
+        Dim strCharacters As String
 
         intLength = strPassword.Length
-        intNumberMaskedCharacters = 0
-        strCharaters = "*"
+        strCharacters = "*"
 
         If HttpContext.Current.Session("PasswordMaskingLength") = 0 Then
             For i = 0 To intLength - 2
-                strCharaters += "*"
+                strCharacters += "*"
             Next
         Else
             For i = 0 To Session("PasswordMaskingLength") - 2
-                strCharaters += "*"
+                strCharacters += "*"
             Next
         End If
 
-        Return strCharaters
+        Return strCharacters
     End Function
 
     Protected Sub RadComboBox1_TextChanged(sender As Object, e As EventArgs) Handles RadComboBox1.TextChanged
@@ -71,10 +69,9 @@ Partial Class passwords_shared_folder
     End Sub
 
     Public Sub ApplySearchFilter()
-        Dim strSearchText As String = RadComboBox1.Text.ToString()
+        Dim strSearchText As String = RadComboBox1.Text
         Dim hwords() As String
         Dim i As Integer
-        Dim strExpressionID As String
 
         Dim providerSql As Telerik.Web.UI.RadFilterSqlQueryProvider
 
@@ -84,47 +81,37 @@ Partial Class passwords_shared_folder
 
         ' Title
         For i = 1 To hwords.Length
-            strExpressionID = "expression" & i.ToString
-
             Dim expression1 As New Telerik.Web.UI.RadFilterContainsFilterExpression("Title")
             RadFilter1.RootGroup.AddExpression(expression1)
-            expression1.Value = hwords(i - 1).ToString()
+            expression1.Value = hwords(i - 1)
         Next
 
         ' UserName
         For i = 1 To hwords.Length
-            strExpressionID = "expression" & i.ToString
-
             Dim expression1 As New Telerik.Web.UI.RadFilterContainsFilterExpression("UserName")
             RadFilter1.RootGroup.AddExpression(expression1)
-            expression1.Value = hwords(i - 1).ToString()
+            expression1.Value = hwords(i - 1)
         Next
 
         ' Description
         For i = 1 To hwords.Length
-            strExpressionID = "expression" & i.ToString
-
             Dim expression1 As New Telerik.Web.UI.RadFilterContainsFilterExpression("Description")
             RadFilter1.RootGroup.AddExpression(expression1)
-            expression1.Value = hwords(i - 1).ToString()
+            expression1.Value = hwords(i - 1)
         Next
 
         ' Notes
         For i = 1 To hwords.Length
-            strExpressionID = "expression" & i.ToString
-
             Dim expression1 As New Telerik.Web.UI.RadFilterContainsFilterExpression("Notes")
             RadFilter1.RootGroup.AddExpression(expression1)
-            expression1.Value = hwords(i - 1).ToString()
+            expression1.Value = hwords(i - 1)
         Next
 
         ' URL
         For i = 1 To hwords.Length
-            strExpressionID = "expression" & i.ToString
-
             Dim expression1 As New Telerik.Web.UI.RadFilterContainsFilterExpression("URL")
             RadFilter1.RootGroup.AddExpression(expression1)
-            expression1.Value = hwords(i - 1).ToString()
+            expression1.Value = hwords(i - 1)
         Next
 
         providerSql = New Telerik.Web.UI.RadFilterSqlQueryProvider()
@@ -315,14 +302,13 @@ Partial Class passwords_shared_folder
 
         bIsOneTimeAccess = False
 
-        params = hiddenPasswordField.Value.ToString.Split("¿"c)
+        params = hiddenPasswordField.Value.Split("¿"c)
         pwList = params(5)
 
-        oneTimePasswordTable = New DataTable()
         oneTimePasswordTable = Passwordstate.Password.QueryPassword(New String() {pwList, PasswordID.Text})
 
         If oneTimePasswordTable.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each row As DataRow In oneTimePasswordTable.Rows()
@@ -340,7 +326,7 @@ Partial Class passwords_shared_folder
 
         strJavascriptToExecute = "showHidePassword('" & bIsOneTimeAccess & "');"
 
-        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "myJavaScript", strJavascriptToExecute.ToString, True)
+        System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "myJavaScript", strJavascriptToExecute, True)
     End Sub
 
     Public Function ReturnFullTreePath(ByVal TreePath As String, ByVal PasswordList As String) As String
@@ -360,13 +346,13 @@ Partial Class passwords_shared_folder
 
         Dim PasswordListID As String = ""
         Dim cmd As Odbc.OdbcCommand
-        Dim sb As String = ""
+        Dim strSQL As String = ""
 
         Try
             Using conn As New Odbc.OdbcConnection("Driver=FreeTDS;" & ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
                 conn.Open()
 
-                sb = ";WITH cteTreeViewState(PasswordListID, ParentListID) AS " & _
+                strSQL = ";WITH cteTreeViewState(PasswordListID, ParentListID) AS " & _
                              "( " & _
                              "SELECT PasswordListID, ParentListID " & _
                              "FROM [TreeViewState] " & _
@@ -387,7 +373,7 @@ Partial Class passwords_shared_folder
                              "WHERE (PasswordLists.Folder = 0) AND ((PasswordListsACL.UserID = ?) OR (SecurityGroupsMembership.UserID = ?)) " & _
                              "OPTION (MAXRECURSION 0);"
 
-                cmd = New Odbc.OdbcCommand(sb, conn)
+                cmd = New Odbc.OdbcCommand(strSQL, conn)
                 cmd.CommandTimeout = 0
 
                 cmd.Parameters.AddWithValue("@PasswordListID", HttpContext.Current.Session("PasswordListID"))
@@ -395,8 +381,6 @@ Partial Class passwords_shared_folder
                 cmd.Parameters.AddWithValue("@UserID", HttpContext.Current.Session("UserID"))
 
                 Dim Reader As Odbc.OdbcDataReader = cmd.ExecuteReader()
-
-                Dim passwordLists As New List(Of Passwordstate.PasswordListPath)
 
                 If Reader.HasRows Then
                     While Reader.Read()
@@ -409,9 +393,9 @@ Partial Class passwords_shared_folder
             End Using
 
         Catch ex As Exception
-            HttpContext.Current.Session("ErrorCode") = ex.Message.ToString
-            HttpContext.Current.Session("stacktrace") = ex.StackTrace.ToString
-            Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message.ToString & ", StackTrace = " & ex.StackTrace.ToString, "Error")
+            HttpContext.Current.Session("ErrorCode") = ex.Message
+            HttpContext.Current.Session("stacktrace") = ex.StackTrace
+            Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message & ", StackTrace = " & ex.StackTrace, "Error")
         End Try
 
         Return PasswordListID

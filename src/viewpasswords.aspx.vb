@@ -39,9 +39,9 @@ Partial Class passwords_shared_folder
             If ex.Message.Contains("'Date' is not valid") Then
                 Response.Redirect("/error/dateerror.aspx")
             Else
-                HttpContext.Current.Session("ErrorCode") = ex.Message.ToString()
-                HttpContext.Current.Session("stacktrace") = ex.StackTrace.ToString()
-                Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message.ToString() & ", StackTrace = " & ex.StackTrace.ToString(), "Error")
+                HttpContext.Current.Session("ErrorCode") = ex.Message
+                HttpContext.Current.Session("stacktrace") = ex.StackTrace
+                Passwordstate.Common.AddDebugInfoData("General Error", "Error Code = " & ex.Message & ", StackTrace = " & ex.StackTrace, "Error")
             End If
         End Try
     End Sub
@@ -60,7 +60,7 @@ Partial Class passwords_shared_folder
             Session("DocumentType") = "Folder"
 
             Dim window As String = "openInNewTab();"
-            ScriptManager.RegisterStartupScript(Me, [GetType](), "CloseWindow", window.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, [GetType](), "CloseWindow", window, True)
         End If
 
     End Sub
@@ -72,7 +72,7 @@ Partial Class passwords_shared_folder
         dt = Passwordstate.Document.QueryPasswordListDocument(DocumentID)
 
         If dt.Rows.Count = 0 Then
-            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each dr As DataRow In dt.Rows
@@ -165,7 +165,7 @@ Partial Class passwords_shared_folder
         GridActionsComboBox.SelectedValue = "Grid Layout Actions..."
 
         Dim script As String = "displayPopupMessage('Grid Settings Successfully Saved.');"
-        ScriptManager.RegisterStartupScript(Me, [GetType](), "runJavaScript", script.ToString(), True)
+        ScriptManager.RegisterStartupScript(Me, [GetType](), "runJavaScript", script, True)
 
     End Sub
 
@@ -188,7 +188,7 @@ Partial Class passwords_shared_folder
         GridActionsComboBox2.SelectedValue = "Grid Layout Actions..."
 
         Dim script2 As String = "displayPopupMessage('Grid Settings Successfully Saved.');"
-        ScriptManager.RegisterStartupScript(Me, [GetType](), "runJavaScript", script2.ToString(), True)
+        ScriptManager.RegisterStartupScript(Me, [GetType](), "runJavaScript", script2, True)
 
     End Sub
 
@@ -218,7 +218,7 @@ Partial Class passwords_shared_folder
             Dim url As String = "/passwords/shared/editpassword.aspx?NavFrom=PasswordsHome"
 
             Dim script = "OpenAddEditPasswordWindow('" & url & "');"
-            ScriptManager.RegisterStartupScript(Me, [GetType](), "OpenWindow", script.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, [GetType](), "OpenWindow", script, True)
 
         End If
 
@@ -253,7 +253,7 @@ Partial Class passwords_shared_folder
             Session("LinkID") = CommandArguments(4)
 
             Dim script = "top.openMyRadWindow('/passwords/shared/viewlinkedpasswords.aspx?NavFrom=PasswordsHome', 850, 420);"
-            ScriptManager.RegisterStartupScript(Me, [GetType](), "OpenWindow", script.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, [GetType](), "OpenWindow", script, True)
 
         End If
 
@@ -269,7 +269,7 @@ Partial Class passwords_shared_folder
             Session("PasswordList") = CommandArguments(3)
 
             Dim script = "top.openMyRadWindow('/passwords/shared/viewindividualpermissions.aspx?NavFrom=PasswordsHome', 850, 420);"
-            ScriptManager.RegisterStartupScript(Me, [GetType](), "OpenWindow", script.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, [GetType](), "OpenWindow", script, True)
 
         End If
 

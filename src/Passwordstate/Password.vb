@@ -118,7 +118,7 @@ Namespace Passwordstate
         ''' who holds it ("" when free), its list's check-out duration and its link. They go into
         ''' Session, with the prefix "SQL" for SQL Server accounts, where the page reads them.
         ''' </summary>
-        Public Shared Sub QueryPasswordCheckeSettings(ByVal PasswordID As String, ByVal SQLServerAccount As Boolean)
+        Public Shared Sub QueryPasswordCheckOutSettings(ByVal PasswordID As String, ByVal SQLServerAccount As Boolean)
             Dim dt As New DataTable
             Using SQLconn As New SqlConnection(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
                 Dim SQLcmd As New SqlCommand("SELECT Passwords.CheckOutUserID, PasswordLists.CheckInHour, PasswordLists.CheckInMin, Passwords.LinkID FROM [Passwords] INNER JOIN [PasswordLists] ON PasswordLists.PasswordListID = Passwords.PasswordListID WHERE Passwords.PasswordID = @PasswordID", SQLconn)
