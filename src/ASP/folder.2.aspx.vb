@@ -1,11 +1,7 @@
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Web.UI.HtmlControls
-Imports System.Data.SqlClient
-Imports System.Security.Cryptography
 Imports Telerik.Web.UI
-Imports System.Drawing
-Imports System.Web
 
 Namespace ASP
 Partial Public Class passwords_shared_folder_aspx

@@ -11,16 +11,6 @@ Namespace ASP
 Partial Public Class passwords_shared_folder_aspx
     Inherits Global.passwords_shared_folder
 
-    '''<summary>
-    '''Control SearchResults_Div.
-    '''</summary>
-    Protected WithEvents SearchResults_Div As HtmlGenericControl
-
-    '''<summary>
-    '''Control Image2.
-    '''</summary>
-    Protected WithEvents Image2 As WebControls.Image
-
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control193() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(76) & "Requires Checkout" & vbCrLf & Space(72))
@@ -165,7 +155,7 @@ Partial Public Class passwords_shared_folder_aspx
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control81(ByVal __ctrl As GridTableView)
         __ctrl.NoRecordsTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control82))
-        __ctrl.DataKeyNames = New String() {"PasswordID", "PasswordListID", "PasswordList", "Title", "Description", "Permissions", "FavoritePasswordID", "PasswordACLID", "DocumentID", "LinkID", "PrivatePasswordList", "UserName", "ProvideAccessReason", "PasswordResetEnabled", "ScriptID", "AccountType", "CheckInAt", "RequiresCheckOut", "CheckOutUserID", "CheckOutUserName", "ChangeOnCheckin", "PropagatePermissions", "Notes", "HidePasswords", "HostID", "PasswordListResetEnabled", "ProvideAccessReason", "SessionRecording"}
+        __ctrl.DataKeyNames = New String() {"PasswordID", "PasswordListID", "PasswordList", "Title", "Description", "Permissions", "FavoritePasswordID", "PasswordACLID", "DocumentID", "LinkID", "PrivatePasswordList", "UserName", "ProvideAccessReason", "PasswordResetEnabled", "ScriptID", "AccountType", "CheckInAt", "RequiresCheckOut", "CheckOutUserID", "CheckOutUserName", "ChangeOnCheckin", "PropagatePermissions", "Notes", "HidePasswords", "HostID", "PasswordListResetEnabled", "SessionRecording"}
         __BuildControl__control84(__ctrl.Columns)
     End Sub
 

@@ -8,32 +8,26 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control16() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "RadGrid1"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control17() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "RadGrid2"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control18() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchPasswordsGrid"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -48,21 +42,17 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control14() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "RadAjaxManager1"
             __BuildControl__control15(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control21() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "PasswordsPanel"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -73,30 +63,24 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control19() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "PasswordsPanel"
             __BuildControl__control20(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control24() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchPasswordsGrid"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control25() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "FavoritePasswordsGrid"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -109,21 +93,17 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control22() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "OneTimeAccessButton"
             __BuildControl__control23(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control28() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchPasswordsGrid"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -134,21 +114,17 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control26() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "SearchPasswordsGrid"
             __BuildControl__control27(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control31() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchPasswordsGrid"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -159,21 +135,17 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control29() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "AddAuditLink"
             __BuildControl__control30(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control34() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "PasswordsPanel"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -184,30 +156,24 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control32() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "multiple"
             __BuildControl__control33(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control37() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "TheValue"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control38() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "hiddenPasswordField"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -220,42 +186,34 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control35() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "GetValueButton"
             __BuildControl__control36(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control41() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchPasswordsGrid"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control42() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "EraseButton"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control43() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchButton"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -270,42 +228,34 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control39() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "SearchButton"
             __BuildControl__control40(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control46() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchPasswordsGrid"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control47() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "EraseButton"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control48() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "RadComboBox1"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -320,22 +270,18 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control44() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "RadComboBox1"
             __BuildControl__control45(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control51() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "RadGrid1"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -346,22 +292,18 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control49() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "RadGrid1"
             __BuildControl__control50(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control54() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "RadGrid2"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -372,21 +314,17 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control52() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "RadGrid2"
             __BuildControl__control53(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control57() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "OpenDocumentButton"
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -397,42 +335,34 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control55() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "OpenDocumentButton"
             __BuildControl__control56(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control60() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "RadComboBox1"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control61() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "EraseButton"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control62() As Global.Telerik.Web.UI.AjaxUpdatedControl
-            Dim result As Global.Telerik.Web.UI.AjaxUpdatedControl
             Dim updatedControl As New Global.Telerik.Web.UI.AjaxUpdatedControl()
             updatedControl.ControlID = "SearchPasswordsGrid"
             updatedControl.UpdatePanelRenderMode = Global.System.Web.UI.UpdatePanelRenderMode.Inline
-            result = updatedControl
-            Return result
+            Return updatedControl
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
@@ -447,19 +377,16 @@ Namespace ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control58() As Global.Telerik.Web.UI.AjaxSetting
-            Dim result As Global.Telerik.Web.UI.AjaxSetting
             Dim setting As New Global.Telerik.Web.UI.AjaxSetting()
             setting.AjaxControlID = "EraseButton"
             __BuildControl__control59(setting.UpdatedControls)
-            result = setting
-            Return result
+            Return setting
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control13(ByVal __ctrl As Global.Telerik.Web.UI.AjaxSettingsCollection)
             Dim setting1 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control14()
             __ctrl.Add(setting1)
-            Dim setting10, setting11, setting12, setting13 As Global.Telerik.Web.UI.AjaxSetting
             Dim setting2 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control19()
             __ctrl.Add(setting2)
             Dim setting3 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control22()
@@ -476,153 +403,88 @@ Namespace ASP
             __ctrl.Add(setting8)
             Dim setting9 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control44()
             __ctrl.Add(setting9)
-            setting10 = __BuildControl__control49()
+            Dim setting10 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control49()
             __ctrl.Add(setting10)
-            setting11 = __BuildControl__control52()
+            Dim setting11 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control52()
             __ctrl.Add(setting11)
-            setting12 = __BuildControl__control55()
+            Dim setting12 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control55()
             __ctrl.Add(setting12)
-            setting13 = __BuildControl__control58()
+            Dim setting13 As Global.Telerik.Web.UI.AjaxSetting = __BuildControl__control58()
             __ctrl.Add(setting13)
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlRadAjaxManager1() As Global.Telerik.Web.UI.RadAjaxManager
-            Dim result As Global.Telerik.Web.UI.RadAjaxManager
             Dim manager As New Global.Telerik.Web.UI.RadAjaxManager()
             RadAjaxManager1 = manager
             manager.ApplyStyleSheetSkin(Me)
             manager.ID = "RadAjaxManager1"
             DirectCast(manager, Global.System.Web.UI.IAttributeAccessor).SetAttribute("AsyncPostBackTimeout", "3600")
             __BuildControl__control13(manager.AjaxSettings)
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = manager
-            traceData(1) = Nothing
-            traceData(2) = 24482
-            traceData(3) = 4672
-            traceData(4) = False
-            Me.__PageInspector_SetTraceData(traceData)
-            result = manager
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {manager, Nothing, 24482, 4672, False})
+            Return manager
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control63() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "        <div id=""d_clip_container3""></div>" & vbCrLf & "    ")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 29154
-            traceData(3) = 50
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 29154, 50, True})
+            Return literal
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control64() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "        ")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 29310
-            traceData(3) = 10
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 29310, 10, True})
+            Return literal
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control65() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "        <div id=""innerPageContainer"" class=""innerPageContainer"" style=""overflow: visible;"">" & vbCrLf & "            <div id=""paddingContainer"" class=""paddingContainer"">" & vbCrLf & vbCrLf & "            <table style=""border: 0px;"">" & vbCrLf & "                <tr>" & vbCrLf & "                    <td><div class=""homePageTitle"" style=""padding-right: 15px;"">")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 29420
-            traceData(3) = 307
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 29420, 307, True})
+            Return literal
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlTitleLabel() As Global.System.Web.UI.WebControls.Label
-            Dim result As Global.System.Web.UI.WebControls.Label
             Dim label As New Global.System.Web.UI.WebControls.Label()
             TitleLabel = label
             label.ApplyStyleSheetSkin(Me)
             label.ID = "TitleLabel"
             label.CssClass = "homePageTitle"
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = label
-            traceData(1) = Nothing
-            traceData(2) = 29727
-            traceData(3) = 79
-            traceData(4) = False
-            Me.__PageInspector_SetTraceData(traceData)
-            result = label
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {label, Nothing, 29727, 79, False})
+            Return label
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control66() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl("</div></td>" & vbCrLf & "                    <td>" & vbCrLf & "                        ")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 29806
-            traceData(3) = 63
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 29806, 63, True})
+            Return literal
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlScreenOptionsIcon() As Global.System.Web.UI.HtmlControls.HtmlImage
-            Dim result As Global.System.Web.UI.HtmlControls.HtmlImage
             Dim image As New Global.System.Web.UI.HtmlControls.HtmlImage()
             ScreenOptionsIcon = image
             image.ID = "ScreenOptionsIcon"
             image.Src = "/images/black-screen-options-16.png"
             image.Alt = ""
             DirectCast(image, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 14px; height: 14px; border-style: none; padding-right: 3px; margin-bottom: -1px;")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = image
-            traceData(1) = Nothing
-            traceData(2) = 30049
-            traceData(3) = 190
-            traceData(4) = False
-            Me.__PageInspector_SetTraceData(traceData)
-            result = image
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {image, Nothing, 30049, 190, False})
+            Return image
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control67() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "                            Screen Options" & vbCrLf & "                        ")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 30239
-            traceData(3) = 70
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 30239, 70, True})
+            Return literal
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlScreenOptionsButton() As Global.System.Web.UI.WebControls.LinkButton
-            Dim result As Global.System.Web.UI.WebControls.LinkButton
             Dim button As New Global.System.Web.UI.WebControls.LinkButton()
             ScreenOptionsButton = button
             button.ApplyStyleSheetSkin(Me)
@@ -636,60 +498,29 @@ Namespace ASP
             parser.AddParsedSubObject(icon)
             caption = __BuildControl__control67()
             parser.AddParsedSubObject(caption)
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = button
-            traceData(1) = Nothing
-            traceData(2) = 29869
-            traceData(3) = 457
-            traceData(4) = False
-            Me.__PageInspector_SetTraceData(traceData)
-            result = button
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {button, Nothing, 29869, 457, False})
+            Return button
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control68() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "                    </td>" & vbCrLf & "                </tr>" & vbCrLf & "            </table>" & vbCrLf & "           " & vbCrLf & "            <div class=""line"" style=""width: 100%; margin-top: -5px;""></div> " & vbCrLf & "                           " & vbCrLf & "                ")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 30326
-            traceData(3) = 210
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 30326, 210, True})
+            Return literal
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control69() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "                    <table style=""width: 100%;"">" & vbCrLf & "                        <tr>" & vbCrLf & "                            ")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 30635
-            traceData(3) = 110
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 30635, 110, True})
+            Return literal
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control70() As Global.System.Web.UI.LiteralControl
-            Dim result As Global.System.Web.UI.LiteralControl
             Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "                                ")
-            Dim traceData As Object() = New Object(4) {}
-            traceData(0) = literal
-            traceData(1) = Nothing
-            traceData(2) = 30813
-            traceData(3) = 34
-            traceData(4) = True
-            Me.__PageInspector_SetTraceData(traceData)
-            result = literal
-            Return result
+            Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 30813, 34, True})
+            Return literal
         End Function
 
     End Class

@@ -293,9 +293,10 @@ Partial Public Class passwords_shared_folder_aspx
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/passwords/shared/folder.aspx", 16900, 27, True})
             __w.Write(") * 1000;" & vbCrLf & "                ")
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
-            ' This trace scope is left open on purpose. It is closed by the first End call that
-            ' runs next: 260, 273 or 285, depending on which settings are set. Every Begin thus
-            ' meets exactly one End, whichever branches run.
+            ' This trace scope is left open on purpose. It is closed by the next End call that
+            ' runs: the first one of the complexity branch, of the length branch, or the one after
+            ' both, depending on which settings are set. Every Begin thus meets exactly one End,
+            ' whichever branches run.
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/passwords/shared/folder.aspx", 16927, 111, False})
         End If
         ' The complexity setting is written between two static chunks (14215+343, 14558+971) and
@@ -313,8 +314,8 @@ Partial Public Class passwords_shared_folder_aspx
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/passwords/shared/folder.aspx", 18395, 105, False})
         End If
-        ' The length setting follows the same pattern with chunks 15529+337 and 15866+680. When
-        ' either setting is empty, those chunks are left out of the script.
+        ' The length setting follows the same pattern with chunks 15529+337 and 15866+680. When a
+        ' setting is empty, its chunks are left out of the script.
         If Session("AutoHidePasswordsLength").ToString() <> "" Then
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/passwords/shared/folder.aspx", 18500, 337, True})

@@ -22,7 +22,6 @@ Partial Public Class passwords_shared_folder_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control169() As LinkButton
-        Dim result As LinkButton
         Dim button As New LinkButton()
         button.ApplyStyleSheetSkin(Me)
         button.ID = "MaskedPasswordButton"
@@ -35,8 +34,7 @@ Partial Public Class passwords_shared_folder_aspx
         parser.AddParsedSubObject(literal)
         AddHandler button.DataBinding, AddressOf __DataBinding__control169
         Me.__PageInspector_SetTraceData(New Object() {button, Nothing, 57297, 729, False})
-        result = button
-        Return result
+        Return button
     End Function
 
     Public Sub __DataBinding__control169(sender As Object, e As System.EventArgs)
@@ -51,15 +49,13 @@ Partial Public Class passwords_shared_folder_aspx
 #Region "Masked Password Template - Copy Icon"
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control171() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim literal As New DataBoundLiteralControl(3, 2)
         literal.SetStaticString(0, vbCrLf & Space(84) & "<div class=""multiple"" id=""")
         literal.SetStaticString(1, """ clipValue="""" commandargument=""")
         literal.SetStaticString(2, """ title=""Copy password to clipboard"">")
         AddHandler literal.DataBinding, AddressOf __DataBind__control171
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 58026, 591, False})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     Public Sub __DataBind__control171(sender As Object, e As System.EventArgs)
@@ -75,7 +71,6 @@ Partial Public Class passwords_shared_folder_aspx
 #Region "ProvideAccessReason = False Template"
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control167() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim div As New HtmlGenericControl("div")
         div.ID = "ProvideAccessReasonFalseDiv"
         CType(div, IAttributeAccessor).SetAttribute("style", "width: 100%;")
@@ -90,8 +85,7 @@ Partial Public Class passwords_shared_folder_aspx
         parser.AddParsedSubObject(copyLiteral)
         AddHandler div.DataBinding, AddressOf __DataBinding__control167
         Me.__PageInspector_SetTraceData(New Object() {div, Nothing, 57059, 1601, False})
-        result = div
-        Return result
+        Return div
     End Function
 
     Public Sub __DataBinding__control167(sender As Object, e As System.EventArgs)
@@ -104,32 +98,26 @@ Partial Public Class passwords_shared_folder_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control172() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(80) & "</div>" & vbCrLf & Space(80))
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 58660, 170, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 #End Region
 
 #Region "ProvideAccessReason = True Template"
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control174() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(84))
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 58981, 86, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control176() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim literal As New DataBoundLiteralControl(1, 1)
         AddHandler literal.DataBinding, AddressOf __DataBind__control176
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 59754, 35, False})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     Public Sub __DataBind__control176(sender As Object, e As System.EventArgs)
@@ -141,7 +129,6 @@ Partial Public Class passwords_shared_folder_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control175() As LinkButton
-        Dim result As LinkButton
         Dim button As New LinkButton()
         button.ApplyStyleSheetSkin(Me)
         button.ID = "MaskedPasswordButton2"
@@ -154,8 +141,7 @@ Partial Public Class passwords_shared_folder_aspx
         parser.AddParsedSubObject(literal)
         AddHandler button.DataBinding, AddressOf __DataBinding__control175
         Me.__PageInspector_SetTraceData(New Object() {button, Nothing, 59067, 739, False})
-        result = button
-        Return result
+        Return button
     End Function
 
     Public Sub __DataBinding__control175(sender As Object, e As System.EventArgs)
@@ -168,15 +154,13 @@ Partial Public Class passwords_shared_folder_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control177() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim literal As New DataBoundLiteralControl(3, 2)
         literal.SetStaticString(0, vbCrLf & Space(84) & "<div class=""multiple2"" id=""")
         literal.SetStaticString(1, """ hiddenvalues=""")
         literal.SetStaticString(2, """ title=""Copy password to clipboard"" onclick=""ProvideAccessReason(this.id, 'Copy'); return false;"">")
         AddHandler literal.DataBinding, AddressOf __DataBind__control177
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 59806, 473, False})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     Public Sub __DataBind__control177(sender As Object, e As System.EventArgs)
@@ -190,7 +174,6 @@ Partial Public Class passwords_shared_folder_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control173() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim div As New HtmlGenericControl("div")
         div.ID = "ProvideAccessReasonTrueDiv"
         CType(div, IAttributeAccessor).SetAttribute("style", "width: 100%;")
@@ -205,8 +188,7 @@ Partial Public Class passwords_shared_folder_aspx
         parser.AddParsedSubObject(copyLiteral)
         AddHandler div.DataBinding, AddressOf __DataBinding__control173
         Me.__PageInspector_SetTraceData(New Object() {div, Nothing, 58830, 1554, False})
-        result = div
-        Return result
+        Return div
     End Function
 
     Public Sub __DataBinding__control173(sender As Object, e As System.EventArgs)
@@ -219,18 +201,15 @@ Partial Public Class passwords_shared_folder_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control178() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(80))
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 60384, 82, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 #End Region
 
 #Region "Passwords Can Be Viewed"
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control165() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim div As New HtmlGenericControl("div")
         div.TemplateControl = Me
         div.ID = "PasswordsCanBeViewed"
@@ -251,32 +230,27 @@ Partial Public Class passwords_shared_folder_aspx
         trailingLiteral = __BuildControl__control178()
         parser.AddParsedSubObject(trailingLiteral)
         Me.__PageInspector_SetTraceData(New Object() {div, Nothing, 56806, 3666, False})
-        result = div
-        Return result
+        Return div
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control179() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(76) & "</div>" & vbCrLf & Space(72) & "</div>" & vbCrLf & Space(72))
         literal.TemplateControl = Me
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 60472, 238, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 #End Region
 
 #Region "Blank Password - Don't Show Mask Icon"
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control181() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim literal As New DataBoundLiteralControl(2, 1)
         literal.SetStaticString(0, vbCrLf & Space(80))
         literal.SetStaticString(1, vbCrLf & Space(76))
         AddHandler literal.DataBinding, AddressOf __DataBind__control181
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 60791, 225, False})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     Public Sub __DataBind__control181(sender As Object, e As System.EventArgs)
@@ -289,7 +263,6 @@ Partial Public Class passwords_shared_folder_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control182() As WebControls.Image
-        Dim result As WebControls.Image
         Dim maskImage As New WebControls.Image()
         maskImage.ApplyStyleSheetSkin(Me)
         maskImage.ID = "MaskImage"
@@ -298,22 +271,18 @@ Partial Public Class passwords_shared_folder_aspx
         CType(maskImage, IAttributeAccessor).SetAttribute("Style", "vertical-align: text-top;")
         CType(maskImage, IAttributeAccessor).SetAttribute("title", "This password is intentially masked and hidden from all users.")
         Me.__PageInspector_SetTraceData(New Object() {maskImage, Nothing, 61094, 213, False})
-        result = maskImage
-        Return result
+        Return maskImage
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control183() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(72))
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 61307, 74, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control180() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim div As New HtmlGenericControl("div")
         div.TemplateControl = Me
         div.ID = "PasswordToBeHidden"
@@ -329,34 +298,28 @@ Partial Public Class passwords_shared_folder_aspx
         trailingLiteral = __BuildControl__control183()
         parser.AddParsedSubObject(trailingLiteral)
         Me.__PageInspector_SetTraceData(New Object() {div, Nothing, 60710, 677, False})
-        result = div
-        Return result
+        Return div
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control184() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & vbCrLf & Space(73))
         literal.TemplateControl = Me
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 61387, 77, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 #End Region
 
 #Region "Password Checked Out"
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control186() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(76) & "Checked Out&nbsp;&nbsp;")
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 61508, 101, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control187() As ImageButton
-        Dim result As ImageButton
         Dim checkedOutImage As New ImageButton()
         checkedOutImage.ApplyStyleSheetSkin(Me)
         checkedOutImage.ID = "CheckedOutImage"
@@ -364,22 +327,18 @@ Partial Public Class passwords_shared_folder_aspx
         checkedOutImage.ImageUrl = "/images/white-info-16.png"
         CType(checkedOutImage, IAttributeAccessor).SetAttribute("Style", "vertical-align: text-top;")
         Me.__PageInspector_SetTraceData(New Object() {checkedOutImage, Nothing, 61609, 160, False})
-        result = checkedOutImage
-        Return result
+        Return checkedOutImage
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control188() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(76))
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 61769, 78, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control189() As RadToolTip
-        Dim result As RadToolTip
         Dim tip As New RadToolTip()
         tip.ApplyStyleSheetSkin(Me)
         tip.ID = "CheckedOutToolTip"
@@ -390,22 +349,18 @@ Partial Public Class passwords_shared_folder_aspx
         tip.Skin = "Silk"
         tip.HideEvent = ToolTipHideEvent.LeaveToolTip
         Me.__PageInspector_SetTraceData(New Object() {tip, Nothing, 61847, 222, False})
-        result = tip
-        Return result
+        Return tip
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control190() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(72))
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 62069, 74, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control185() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim div As New HtmlGenericControl("div")
         div.TemplateControl = Me
         div.ID = "PasswordCheckedOut"
@@ -425,18 +380,15 @@ Partial Public Class passwords_shared_folder_aspx
         trailingLiteral = __BuildControl__control190()
         parser.AddParsedSubObject(trailingLiteral)
         Me.__PageInspector_SetTraceData(New Object() {div, Nothing, 61464, 685, False})
-        result = div
-        Return result
+        Return div
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control191() As LiteralControl
-        Dim result As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & Space(44) & vbCrLf & Space(72))
         literal.TemplateControl = Me
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 62149, 120, True})
-        result = literal
-        Return result
+        Return literal
     End Function
 #End Region
 

@@ -9,11 +9,6 @@ Partial Public Class passwords_shared_folder_aspx
     Private Shared __stringResource As Object
     Private Shared __fileDependencies As Object
 
-    '''<summary>
-    '''form1 control.
-    '''</summary>
-    Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
-
     <Global.System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlform1() As Global.System.Web.UI.HtmlControls.HtmlForm
         Dim form As New Global.System.Web.UI.HtmlControls.HtmlForm()
@@ -74,26 +69,14 @@ Partial Public Class passwords_shared_folder_aspx
         parser.AddParsedSubObject(addAuditLink)
         Dim literal375 As Global.System.Web.UI.LiteralControl = __BuildControl__control375()
         parser.AddParsedSubObject(literal375)
-        Dim traceData(4) As Object
-        traceData(0) = form
-        traceData(1) = Nothing
-        traceData(2) = 24197
-        traceData(3) = 75393
-        traceData(4) = False
-        Me.__PageInspector_SetTraceData(traceData)
+        Me.__PageInspector_SetTraceData(New Object() {form, Nothing, 24197, 75393, False})
         Return form
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control376() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf)
-        Dim traceData(4) As Object
-        traceData(0) = literal
-        traceData(1) = Nothing
-        traceData(2) = 99590
-        traceData(3) = 20
-        traceData(4) = True
-        Me.__PageInspector_SetTraceData(traceData)
+        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 99590, 20, True})
         Return literal
     End Function
 

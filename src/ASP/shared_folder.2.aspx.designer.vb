@@ -31,9 +31,7 @@ Partial Public Class passwords_shared_folder_aspx
         ctrl.CollapseAnimation.Duration = 1
         Me.__BuildControl__control89(ctrl.Items)
         AddHandler ctrl.ItemClick, AddressOf Me.SearchPasswordsRadMenu_ItemClick
-        Dim __ctrl As Telerik.Web.UI.RadMenu
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 35808, 5109, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 35808, 5109, False})
         Return ctrl
     End Function
 
@@ -112,9 +110,7 @@ Partial Public Class passwords_shared_folder_aspx
         ctrl.BorderWidth = New System.Web.UI.WebControls.Unit(0, System.Web.UI.WebControls.UnitType.Pixel)
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "vertical-align: middle; padding-right: 8px; padding-left: 3px;")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control111
-        Dim __ctrl As System.Web.UI.WebControls.Image
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 41582, 603, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 41582, 603, False})
         Return ctrl
     End Function
 
@@ -143,9 +139,7 @@ Partial Public Class passwords_shared_folder_aspx
         Dim ctrl As System.Web.UI.DataBoundLiteralControl
         ctrl = New System.Web.UI.DataBoundLiteralControl(1,1)
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control114
-        Dim __ctrl As System.Web.UI.DataBoundLiteralControl
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 42530, 43, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 42530, 43, False})
         Return ctrl
     End Function
 
@@ -174,17 +168,15 @@ Partial Public Class passwords_shared_folder_aspx
         ctrl.ID = "LinkButton1"
         ctrl.CssClass = "GridHyperlink"
         ctrl.CommandName = "EditPassword"
-        Dim __ctrl As System.Web.UI.WebControls.LinkButton
-        __ctrl = ctrl
 
         Dim __ctrl1 as System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control114()
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl,System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = CType(ctrl,System.Web.UI.IParserAccessor)
 
         __parser.AddParsedSubObject(__ctrl1)
 
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control113
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 42261, 329, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 42261, 329, False})
         Return ctrl
     End Function
 
@@ -225,9 +217,7 @@ Partial Public Class passwords_shared_folder_aspx
         ctrl.Height = New System.Web.UI.WebControls.Unit(14, System.Web.UI.WebControls.UnitType.Pixel)
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "vertical-align: middle;")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control116
-        Dim __ctrl As System.Web.UI.WebControls.Image
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 42772, 739, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 42772, 739, False})
         Return ctrl
     End Function
 
@@ -270,9 +260,7 @@ Partial Public Class passwords_shared_folder_aspx
         ctrl.Position = Telerik.Web.UI.ToolTipPosition.BottomCenter
         ctrl.Skin = "Silk"
         ctrl.HideEvent = Telerik.Web.UI.ToolTipHideEvent.LeaveToolTip
-        Dim __ctrl As Telerik.Web.UI.RadToolTip
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 43589, 211, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 43589, 211, False})
         Return ctrl
     End Function
 
@@ -304,9 +292,7 @@ Partial Public Class passwords_shared_folder_aspx
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "vertical-align: middle;")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("title", "Favorite Password")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control120
-        Dim __ctrl As System.Web.UI.WebControls.Image
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 43880, 502, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 43880, 502, False})
         Return ctrl
     End Function
 
@@ -350,9 +336,7 @@ Partial Public Class passwords_shared_folder_aspx
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "vertical-align: middle;")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("title", "Click to view documents")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control122
-        Dim __ctrl As System.Web.UI.WebControls.ImageButton
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 44462, 717, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 44462, 717, False})
         Return ctrl
     End Function
 
@@ -397,9 +381,7 @@ Partial Public Class passwords_shared_folder_aspx
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("title", "Click to view Linked Passwords")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "vertical-align: middle;")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control124
-        Dim __ctrl As System.Web.UI.WebControls.ImageButton
-        __ctrl = ctrl
-        Me.__PageInspector_SetTraceData(New Object() {__ctrl, Nothing, 45259, 957, False})
+        Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 45259, 957, False})
         Return ctrl
     End Function
 

@@ -22,7 +22,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control221() As System.Web.UI.LiteralControl
         Dim ctrl As System.Web.UI.LiteralControl = New System.Web.UI.LiteralControl
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.Text = "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                    "
 
         Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 67888, 70, True})
@@ -154,7 +154,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control222() As Telerik.Web.UI.RadMenu
         Dim ctrl As Telerik.Web.UI.RadMenu = New Telerik.Web.UI.RadMenu
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "RadMenu1"
         ctrl.Skin = "Metro"
@@ -180,7 +180,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control230() As System.Web.UI.LiteralControl
         Dim ctrl As System.Web.UI.LiteralControl = New System.Web.UI.LiteralControl
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.Text = "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                "
 
         Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 70242, 66, True})
@@ -231,7 +231,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control233() As System.Web.UI.DataBoundLiteralControl
         Dim ctrl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(1, 1)
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control233
 
         Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 70942, 23, False})
@@ -300,7 +300,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control237() As System.Web.UI.LiteralControl
         Dim ctrl As System.Web.UI.LiteralControl = New System.Web.UI.LiteralControl
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.Text = "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                "
 
         Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 71521, 66, True})
@@ -314,7 +314,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control238() As System.Web.UI.WebControls.Image
         Dim ctrl As System.Web.UI.WebControls.Image = New System.Web.UI.WebControls.Image
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "DocumentImage"
         ctrl.BorderWidth = New System.Web.UI.WebControls.Unit(0, System.Web.UI.WebControls.UnitType.Pixel)
@@ -342,7 +342,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control239() As System.Web.UI.LiteralControl
         Dim ctrl As System.Web.UI.LiteralControl = New System.Web.UI.LiteralControl
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.Text = "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                "
 
         Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 71799, 66, True})
@@ -379,7 +379,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control240() As System.Web.UI.WebControls.LinkButton
         Dim ctrl As System.Web.UI.WebControls.LinkButton = New System.Web.UI.WebControls.LinkButton
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "LinkButton1"
         ctrl.CssClass = "GridHyperlink"
@@ -409,7 +409,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control242() As System.Web.UI.LiteralControl
         Dim ctrl As System.Web.UI.LiteralControl = New System.Web.UI.LiteralControl
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.Text = "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                "
 
         Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 72110, 108, True})
@@ -466,7 +466,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control245() As System.Web.UI.DataBoundLiteralControl
         Dim ctrl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                    ")
         ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control245
@@ -544,7 +544,7 @@ Partial Public Class passwords_shared_folder_aspx
     Private Function __BuildControl__control249() As System.Web.UI.DataBoundLiteralControl
         Dim ctrl As System.Web.UI.DataBoundLiteralControl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        ctrl.TemplateControl = CType(Me, System.Web.UI.TemplateControl)
+        ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                    ")
         ctrl.SetStaticString(1, "                                            " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                                ")
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control249

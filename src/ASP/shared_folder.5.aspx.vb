@@ -10,7 +10,7 @@ Partial Public Class passwords_shared_folder_aspx
     <DebuggerNonUserCode>
     Private Sub __BuildControl__control248(__ctrl As Control)
         Dim literal As DataBoundLiteralControl = __BuildControl__control249()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(literal)
     End Sub
 
@@ -40,7 +40,7 @@ Partial Public Class passwords_shared_folder_aspx
 
     ''' <summary>
     ''' The data keys are read back per row by RadGrid1_ItemDataBound (DocumentName, DocumentID) to
-    ''' build the action menu values; ExternalLinks' grid (317) is the model.
+    ''' build the action menu values.
     ''' </summary>
     <DebuggerNonUserCode>
     Private Sub __BuildControl__control217(__ctrl As GridTableView)
@@ -83,7 +83,7 @@ Partial Public Class passwords_shared_folder_aspx
         DocumentsPanel = panel
         panel.ApplyStyleSheetSkin(Me)
         panel.ID = "DocumentsPanel"
-        Dim parser As IParserAccessor = CType(panel, IParserAccessor)
+        Dim parser As IParserAccessor = panel
         parser.AddParsedSubObject(__BuildControl__control216())
         parser.AddParsedSubObject(__BuildControlRadGrid1())
         parser.AddParsedSubObject(__BuildControl__control345())
@@ -181,7 +181,7 @@ Partial Public Class passwords_shared_folder_aspx
     End Function
 
     ''' <summary>
-    ''' Builds the body of the Documents dock (model: ExternalLinks_Div). The literals carry the
+    ''' Builds the body of the Documents dock, laid out like ExternalLinks_Div. The literals carry the
     ''' surrounding markup: 214/215 open and close the header divs, 346 (shared with the External Links dock) opens the div that 273 closes.
     ''' </summary>
     <DebuggerNonUserCode>

@@ -99,21 +99,21 @@ Namespace ASP
             ' is taller.
             CType(cell, IAttributeAccessor).SetAttribute("style", "vertical-align: top;")
             Dim openingLiteral As LiteralControl = __BuildControl__control70()
-            Dim firstZone As Telerik.Web.UI.RadDockZone
+            Dim zone1 As Telerik.Web.UI.RadDockZone
             Dim middleLiteral As LiteralControl
-            Dim thirdZone As Telerik.Web.UI.RadDockZone
+            Dim zone3 As Telerik.Web.UI.RadDockZone
             Dim closingLiteral As LiteralControl
             Dim parser As IParserAccessor = cell
             ' Render order inside the cell is: opening literal, Zone1, middle literal, Zone3,
             ' closing literal. Moving Zone3's call above Zone1's call moves it above Zone1 on the
             ' page.
             parser.AddParsedSubObject(openingLiteral)
-            firstZone = __BuildControlZone1()
-            parser.AddParsedSubObject(firstZone)
+            zone1 = __BuildControlZone1()
+            parser.AddParsedSubObject(zone1)
             middleLiteral = __BuildControl__control210()
             parser.AddParsedSubObject(middleLiteral)
-            thirdZone = __BuildControlZone3()
-            parser.AddParsedSubObject(thirdZone)
+            zone3 = __BuildControlZone3()
+            parser.AddParsedSubObject(zone3)
             closingLiteral = __BuildControl__control278()
             parser.AddParsedSubObject(closingLiteral)
             Me.__PageInspector_SetTraceData(New Object() {cell, Nothing, 30745, 48837, False})
