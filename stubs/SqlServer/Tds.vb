@@ -29,7 +29,7 @@ Public Class TdsSession
                     Select Case type
                         Case &H12 : PreLogin()
                         Case &H10 : Login(data)
-                        Case 1 : Results(Encoding.Unicode.GetString(data, Headers(data), data.Length - Headers(data)), Nothing, False)
+                        Case 1 : Results(Encoding.Unicode.GetString(data, AllHeadersLength(data), data.Length - AllHeadersLength(data)), Nothing, False)
                         Case 3 : Rpc(data)
                         Case 6 : Done(&HFD, &H20, 0, 0) ' attention: the request is already answered
                     End Select
@@ -84,7 +84,7 @@ Public Class TdsSession
     End Sub
 
     ''' <summary>Requests start with ALL_HEADERS (both clients speak TDS 7.4); this is its length.</summary>
-    Function Headers(data As Byte()) As Integer
+    Function AllHeadersLength(data As Byte()) As Integer
         Return BitConverter.ToInt32(data, 0)
     End Function
 
@@ -218,7 +218,7 @@ Public Class TdsSession
 
     ''' <summary>An RPC: sp_executesql (both clients call it by its id, 10) with its statement, declarations and parameters.</summary>
     Sub Rpc(data As Byte())
-        Dim pos = Headers(data) + 6 ' &HFFFF, the procedure id, option flags
+        Dim pos = AllHeadersLength(data) + 6 ' &HFFFF, the procedure id, option flags
         Dim names As New List(Of String), values As New List(Of Object)
         While pos < data.Length
             names.Add(Encoding.Unicode.GetString(data, pos + 1, 2 * data(pos)))

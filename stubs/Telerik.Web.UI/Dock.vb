@@ -34,8 +34,8 @@ Namespace Telerik.Web.UI
         End Sub
 
         ''' <summary>
-        ''' Instantiated as soon as it is set: a handler on one grid's Init reaches a grid in a later dock, so every
-        ''' dock's content has to exist when the page's control tree is built.
+        ''' Instantiated as soon as it is set, so every dock's content exists once the page's control tree is
+        ''' built.
         ''' </summary>
         Public Property ContentTemplate As ITemplate
             Get

@@ -232,9 +232,9 @@ Namespace Telerik.Web.UI
             Dim mode = PagerStyle.Mode
             Dim nextPrev = mode <> GridPagerMode.NumericPages
             Dim numeric = mode <> GridPagerMode.NextPrev
-            Dim link = Sub(text As String, page As Integer, enabled As Boolean)
+            Dim link = Sub(text As String, pageIndex As Integer, enabled As Boolean)
                            If enabled Then
-                               w.Write("<a href=""" & HttpUtility.HtmlAttributeEncode(Me.Page.ClientScript.GetPostBackClientHyperlink(Me, "Page$" & page)) & """>" & text & "</a> ")
+                               w.Write("<a href=""" & HttpUtility.HtmlAttributeEncode(Page.ClientScript.GetPostBackClientHyperlink(Me, "Page$" & pageIndex)) & """>" & text & "</a> ")
                            Else
                                w.Write("<span class=""rgCurrentPage"">" & text & "</span> ")
                            End If
@@ -276,9 +276,9 @@ Namespace Telerik.Web.UI
             For Each field In CStr(s(6)).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
                 MasterTableView.SortExpressions.AddSortExpression(New GridSortExpression With {.FieldName = field})
             Next
-            Dim visible = CStr(s(7))
-            For i = 0 To Math.Min(visible.Length, Columns.List.Count) - 1
-                Columns.List(i).Visible = visible(i) = "1"c
+            Dim columnVisibility = CStr(s(7))
+            For i = 0 To Math.Min(columnVisibility.Length, Columns.List.Count) - 1
+                Columns.List(i).Visible = columnVisibility(i) = "1"c
             Next
             Dim rendered = DirectCast(s(8), Object())
             If rendered Is Nothing Then Return

@@ -16,7 +16,6 @@
 '   AutoPostBack postback.
 Imports System.Collections.Generic
 Imports System.Collections.Specialized
-Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
@@ -58,7 +57,7 @@ Namespace Telerik.Web.UI
                 Return Items.List(SelectedIndex).OptionValue
             End Get
             Set(value As String)
-                SelectedIndex = Items.List.FindIndex(Function(i) i.OptionValue = value)
+                SelectedIndex = Items.List.FindIndex(Function(item) item.OptionValue = value)
             End Set
         End Property
 
@@ -88,7 +87,7 @@ Namespace Telerik.Web.UI
         End Sub
 
         Private Function LoadPostData(postDataKey As String, postCollection As NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData
-            Dim index = Items.List.FindIndex(Function(i) i.OptionValue = postCollection(postDataKey))
+            Dim index = Items.List.FindIndex(Function(item) item.OptionValue = postCollection(postDataKey))
             If index < 0 OrElse index = SelectedIndex Then Return False
             SelectedIndex = index
             Return True

@@ -102,7 +102,7 @@ Namespace Telerik.Web.UI
             Dim itemStates = DirectCast(s(1), Object())
             Dim i = 0
             For Each item In AllItems(Items).Take(itemStates.Length)
-                item.Load(itemStates(i))
+                item.LoadState(itemStates(i))
                 i += 1
             Next
         End Sub
@@ -198,7 +198,7 @@ Namespace Telerik.Web.UI
             Return SaveViewState()
         End Function
 
-        Friend Sub Load(state As Object)
+        Friend Sub LoadState(state As Object)
             If state IsNot Nothing Then LoadViewState(state)
         End Sub
     End Class
