@@ -9,10 +9,10 @@ Public Module FolderRows
 
     ''' <summary>Opens the page in a new session while the change holds, then undoes the change.</summary>
     <Extension>
-    Public Function OpenWith(fixture As PageFixture, change As String, undo As String, Optional query As String = "") As Browser
+    Public Function OpenWith(fixture As PageFixture, change As String, undo As String) As Browser
         fixture.Execute(change)
         Try
-            Return New Browser(fixture).Get("/passwords/shared/folder.aspx" & query)
+            Return New Browser(fixture).Get("/passwords/shared/folder.aspx")
         Finally
             fixture.Execute(undo)
         End Try

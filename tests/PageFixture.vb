@@ -16,7 +16,7 @@ Public Class PageFixture
 
     Public ReadOnly BaseUrl As String
     Public ReadOnly DatabaseFile As String
-    Private ReadOnly StartProcess As Process
+    Private ReadOnly ServerProcess As Process
     Private ReadOnly RunDir As String
 
     Public Sub New()
@@ -33,12 +33,12 @@ Public Class PageFixture
         info.Environment("FCGI_PORT") = FreePort().ToString
         info.Environment("DB_FILE") = DatabaseFile
         info.Environment("RUN_DIR") = RunDir
-        StartProcess = Process.Start(info)
+        ServerProcess = Process.Start(info)
         Using client As New HttpClient()
             Dim deadline As Date = Date.Now.AddMinutes(3)
             Do
                 Threading.Thread.Sleep(500)
-                If StartProcess.HasExited Then Throw New Exception("start.sh stopped: " & Logs())
+                If ServerProcess.HasExited Then Throw New Exception("start.sh stopped: " & Logs())
                 Try
                     If client.GetAsync(BaseUrl & "/passwords/shared/folder.aspx").Result.StatusCode = HttpStatusCode.OK Then Exit Do
                 Catch ex As AggregateException
@@ -80,8 +80,8 @@ Public Class PageFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        StartProcess.Kill(True)
-        StartProcess.WaitForExit()
+        ServerProcess.Kill(True)
+        ServerProcess.WaitForExit()
     End Sub
 End Class
 

@@ -1,5 +1,4 @@
 Imports System.Text
-Imports AngleSharp.Dom
 Imports AngleSharp.Html.Dom
 
 ''' <summary>
@@ -21,7 +20,7 @@ Public Class RowRenderingTests
     End Function
 
     ''' <summary>The row of a password, found by the PasswordID in its user name's copy div.</summary>
-    Private Shared Function Row(page As Browser, passwordId As Integer) As IHtmlTableRowElement
+    Private Shared Function Row(page As Browser, passwordId As Long) As IHtmlTableRowElement
         Return page.Document.QuerySelectorAll("#SearchPasswordsGrid tr").OfType(Of IHtmlTableRowElement).Single(
             Function(tr) tr.QuerySelector("div.multiple[commandargument^='UserName']")?.GetAttribute("commandargument").Split("¿"c)(3) = passwordId.ToString)
     End Function

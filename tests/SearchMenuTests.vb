@@ -20,9 +20,9 @@ Public Class SearchMenuTests
     ''' <summary>The list changes passwords on check-in, so both copies fall due as they come back.</summary>
     <Fact>
     Public Sub CheckInHandsThePasswordAndItsLinkedCopyBack()
-        Dim out = "CheckOutUserID = 'demo', CheckInAt = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+1 day'), LinkID = 101"
-        Dim id = Fixture.AddPassword(2, "Checkin Alpha", out)
-        Dim copy = Fixture.AddPassword(3, "Checkin Copy", out)
+        Dim checkedOut = "CheckOutUserID = 'demo', CheckInAt = strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime', '+1 day'), LinkID = 101"
+        Dim id = Fixture.AddPassword(2, "Checkin Alpha", checkedOut)
+        Dim copy = Fixture.AddPassword(3, "Checkin Copy", checkedOut)
         Dim page = Fixture.SearchWith("UPDATE PasswordLists SET ChangeOnCheckin = 1 WHERE PasswordListID = 2",
                                       "UPDATE PasswordLists SET ChangeOnCheckin = 0 WHERE PasswordListID = 2", "Checkin")
         page.ClickMenu("Checkin Alpha", "Check-In Password")
@@ -111,7 +111,7 @@ Public Class SearchMenuTests
     Public Sub DeleteOfALinkedPasswordRecyclesEveryCopy()
         Dim id = Fixture.AddPassword(2, "Pair Delete", "LinkID = 102")
         Dim copy = Fixture.AddPassword(3, "Pair Copy", "LinkID = 102")
-        Dim other = Fixture.AddPassword(3, "Pair Other", "LinkID = 103")
+        Fixture.AddPassword(3, "Pair Other", "LinkID = 103")
         Dim page = Fixture.SearchWith("UPDATE SystemSettings SET SyncLinkedPasswordDeleteStatus = 1", "UPDATE SystemSettings SET SyncLinkedPasswordDeleteStatus = 0", "Pair")
 
         page.ClickMenu("Pair Delete", "Delete")
@@ -170,7 +170,7 @@ Public Class SearchMenuTests
 
     ''' <summary>The row's last cell, the Expiry Date column.</summary>
     Private Shared Function ExpiryCell(page As Browser, title As String) As AngleSharp.Dom.IElement
-        Return page.Document.QuerySelectorAll("#SearchPasswordsGrid tr.rgRow, #SearchPasswordsGrid tr.rgAltRow")(page.Row(title)).LastElementChild
+        Return page.Document.QuerySelectorAll("#SearchPasswordsGrid tr.rgRow, #SearchPasswordsGrid tr.rgAltRow")(page.RowIndex(title)).LastElementChild
     End Function
 
 End Class

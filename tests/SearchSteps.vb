@@ -49,7 +49,7 @@ Public Module SearchSteps
     End Function
 
     <Extension>
-    Public Function Row(page As Browser, title As String) As Integer
+    Public Function RowIndex(page As Browser, title As String) As Integer
         Dim index = page.Titles().IndexOf(title)
         Assert.True(index >= 0, "no row " & title)
         Return index
@@ -58,8 +58,8 @@ Public Module SearchSteps
     ''' <summary>A row's element by its control id (e.g. "Password" cell controls), or Nothing.</summary>
     <Extension>
     Public Function RowElement(page As Browser, title As String, id As String) As IElement
-        Dim r = page.Row(title)
-        Return page.Document.QuerySelector("[id^='SearchPasswordsGrid_r" & r & "_" & id & "_']")
+        Dim rowIndex = page.RowIndex(title)
+        Return page.Document.QuerySelector("[id^='SearchPasswordsGrid_r" & rowIndex & "_" & id & "_']")
     End Function
 
     ''' <summary>The link of a row's menu item as rendered, or Nothing when the item is hidden.</summary>
@@ -91,7 +91,7 @@ Public Module SearchSteps
     <Extension>
     Public Function Press(page As Browser, title As String, id As String) As Browser
         Assert.NotNull(page.RowElement(title, id))
-        Dim name = "SearchPasswordsGrid$r" & page.Row(title) & "$" & id
+        Dim name = "SearchPasswordsGrid$r" & page.RowIndex(title) & "$" & id
         If page.Document.QuerySelector("input[name='" & name & "']") IsNot Nothing Then Return page.Click(name)
         Return page.PostBack(name)
     End Function

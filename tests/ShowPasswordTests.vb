@@ -21,7 +21,7 @@ Public Class ShowPasswordTests
             {"hiddenPasswordField", values}, {"PasswordID", values.Split("¿"c)(0)}, {"ObjectID", button.Id}})
     End Function
 
-    ''' <summary>The description's apostrophe comes back in hiddenValues HTML-encoded ("&amp;#39;"), as the page encodes it.</summary>
+    ''' <summary>The view is audited with the stored description, apostrophe intact, though hiddenValues carries it HTML-encoded ("&amp;#39;").</summary>
     <Fact>
     Public Sub ShowsThePasswordAndRecordsTheView()
         Fixture.Execute("UPDATE Passwords SET Description = 'IIS web server (Bob''s)' WHERE PasswordID = 1")
