@@ -2,7 +2,7 @@
 # Starts the folder page: the SQL Server stand-in on its database file (made from src/Database when
 # it does not exist yet), fastcgi-mono-server4 serving site/, and nginx in front of it on loopback.
 # Builds nothing (run the README's build first). Ctrl-C stops all three.
-# Variables: HTTP_PORT (8080), FCGI_PORT (9080), DB_FILE (./demo.db), RUN_DIR (a new temporary folder).
+# Variables: HTTP_PORT (8080), FCGI_PORT (9080), DB_FILE (demo.db beside this script), RUN_DIR (a new temporary folder).
 # The SQL Server port is the one in site/web.config.
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)

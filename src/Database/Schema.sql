@@ -17,7 +17,7 @@ CREATE TABLE [Users] (
     ViewAccessRequests       NVARCHAR(5)   NOT NULL DEFAULT N'False',
     ScreenResolution         NVARCHAR(20)  NOT NULL DEFAULT N'',      -- grid layouts are saved per resolution
     UserCultureInfo          NVARCHAR(20)  NOT NULL DEFAULT N'',      -- '' = the system culture
-    PagerStyle               INT           NOT NULL DEFAULT 1,        -- 0 NextPrev, 1 Advanced, 2 NumericPages
+    PagerStyle               INT           NOT NULL DEFAULT 1,        -- 0 NextPrev (NextPrevAndNumeric on first load), 1 Advanced, 2 NumericPages
     HomePage_Records         INT           NOT NULL DEFAULT 20,       -- search grid page size, 0 = no paging
     ShowAccountTypeLabel     BIT           NOT NULL DEFAULT 1,
     ShowIconForURLFields     BIT           NOT NULL DEFAULT 1,

@@ -3,8 +3,8 @@ Imports System.Text
 Namespace Passwordstate
 
     ''' <summary>
-    ''' Light obfuscation for values the page writes into element ids and query strings, where the
-    ''' client script decodes them again.
+    ''' Light obfuscation for values the page writes into element ids, which the client script
+    ''' decodes again, and into query strings for other pages.
     ''' </summary>
     Public Class Crypto
 
